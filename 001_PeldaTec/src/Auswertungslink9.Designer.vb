@@ -1,0 +1,226 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Auswertungslink9
+    Inherits Telerik.WinControls.UI.RadForm
+
+    'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim GridViewDecimalColumn1 As Telerik.WinControls.UI.GridViewDecimalColumn = New Telerik.WinControls.UI.GridViewDecimalColumn()
+        Dim GridViewDecimalColumn2 As Telerik.WinControls.UI.GridViewDecimalColumn = New Telerik.WinControls.UI.GridViewDecimalColumn()
+        Dim GridViewDateTimeColumn1 As Telerik.WinControls.UI.GridViewDateTimeColumn = New Telerik.WinControls.UI.GridViewDateTimeColumn()
+        Dim GridViewTextBoxColumn1 As Telerik.WinControls.UI.GridViewTextBoxColumn = New Telerik.WinControls.UI.GridViewTextBoxColumn()
+        Dim GridViewTextBoxColumn2 As Telerik.WinControls.UI.GridViewTextBoxColumn = New Telerik.WinControls.UI.GridViewTextBoxColumn()
+        Dim GridViewTextBoxColumn3 As Telerik.WinControls.UI.GridViewTextBoxColumn = New Telerik.WinControls.UI.GridViewTextBoxColumn()
+        Dim GridViewTextBoxColumn4 As Telerik.WinControls.UI.GridViewTextBoxColumn = New Telerik.WinControls.UI.GridViewTextBoxColumn()
+        Dim GridViewDateTimeColumn2 As Telerik.WinControls.UI.GridViewDateTimeColumn = New Telerik.WinControls.UI.GridViewDateTimeColumn()
+        Dim GridViewSummaryItem1 As Telerik.WinControls.UI.GridViewSummaryItem = New Telerik.WinControls.UI.GridViewSummaryItem()
+        Dim GridViewSummaryItem2 As Telerik.WinControls.UI.GridViewSummaryItem = New Telerik.WinControls.UI.GridViewSummaryItem()
+        Dim TableViewDefinition2 As Telerik.WinControls.UI.TableViewDefinition = New Telerik.WinControls.UI.TableViewDefinition()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Auswertungslink9))
+        Me.RadGridView18 = New Telerik.WinControls.UI.RadGridView()
+        Me.BeitragseinzugslisteBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.PeldatecDataSet11 = New PeldaTec.PELDATECDataSet1()
+        Me.RadMenu1 = New Telerik.WinControls.UI.RadMenu()
+        Me.RadMenuItem1 = New Telerik.WinControls.UI.RadMenuItem()
+        Me.RadMenuItem2 = New Telerik.WinControls.UI.RadMenuItem()
+        Me.RadMenuItem3 = New Telerik.WinControls.UI.RadMenuItem()
+        Me.BeitragseinzugslisteTableAdapter1 = New PeldaTec.PELDATECDataSet1TableAdapters.beitragseinzugslisteTableAdapter()
+        CType(Me.RadGridView18, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RadGridView18.MasterTemplate, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BeitragseinzugslisteBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PeldatecDataSet11, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RadMenu1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'RadGridView18
+        '
+        Me.RadGridView18.AutoSizeRows = True
+        Me.RadGridView18.BackColor = System.Drawing.Color.White
+        Me.RadGridView18.ColumnChooserSortOrder = Telerik.WinControls.UI.RadSortOrder.Ascending
+        Me.RadGridView18.Cursor = System.Windows.Forms.Cursors.Default
+        Me.RadGridView18.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.RadGridView18.ForeColor = System.Drawing.Color.Black
+        Me.RadGridView18.HideSelection = True
+        Me.RadGridView18.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.RadGridView18.Location = New System.Drawing.Point(0, 31)
+        '
+        'RadGridView18
+        '
+        Me.RadGridView18.MasterTemplate.AllowSearchRow = True
+        Me.RadGridView18.MasterTemplate.AutoSizeColumnsMode = Telerik.WinControls.UI.GridViewAutoSizeColumnsMode.Fill
+        GridViewDecimalColumn1.DataType = GetType(Integer)
+        GridViewDecimalColumn1.EnableExpressionEditor = False
+        GridViewDecimalColumn1.FieldName = "KontaktID"
+        GridViewDecimalColumn1.HeaderText = "Ident-Nr."
+        GridViewDecimalColumn1.IsAutoGenerated = True
+        GridViewDecimalColumn1.Name = "KontaktID"
+        GridViewDecimalColumn1.Width = 91
+        GridViewDecimalColumn2.DataType = GetType(Double)
+        GridViewDecimalColumn2.EnableExpressionEditor = False
+        GridViewDecimalColumn2.FieldName = "Beitrag"
+        GridViewDecimalColumn2.FormatString = "{0:C2}"
+        GridViewDecimalColumn2.HeaderText = "Beitrag €"
+        GridViewDecimalColumn2.IsAutoGenerated = True
+        GridViewDecimalColumn2.Name = "Beitrag"
+        GridViewDecimalColumn2.Width = 172
+        GridViewDateTimeColumn1.EnableExpressionEditor = False
+        GridViewDateTimeColumn1.FieldName = "Naechste_Zahlung"
+        GridViewDateTimeColumn1.FormatString = "{0:dd.MM.yyyy}"
+        GridViewDateTimeColumn1.HeaderText = "Nächste Zahlung"
+        GridViewDateTimeColumn1.IsAutoGenerated = True
+        GridViewDateTimeColumn1.Name = "Naechste_Zahlung"
+        GridViewDateTimeColumn1.Width = 136
+        GridViewTextBoxColumn1.EnableExpressionEditor = False
+        GridViewTextBoxColumn1.FieldName = "Kontoinhaber"
+        GridViewTextBoxColumn1.HeaderText = "Kontoinhaber"
+        GridViewTextBoxColumn1.IsAutoGenerated = True
+        GridViewTextBoxColumn1.Name = "Kontoinhaber"
+        GridViewTextBoxColumn1.Width = 526
+        GridViewTextBoxColumn2.EnableExpressionEditor = False
+        GridViewTextBoxColumn2.FieldName = "Zahlungsweise"
+        GridViewTextBoxColumn2.HeaderText = "Zahlungsweise"
+        GridViewTextBoxColumn2.IsAutoGenerated = True
+        GridViewTextBoxColumn2.IsVisible = False
+        GridViewTextBoxColumn2.Name = "Zahlungsweise"
+        GridViewTextBoxColumn3.EnableExpressionEditor = False
+        GridViewTextBoxColumn3.FieldName = "IBAN"
+        GridViewTextBoxColumn3.HeaderText = "IBAN"
+        GridViewTextBoxColumn3.IsAutoGenerated = True
+        GridViewTextBoxColumn3.Name = "IBAN"
+        GridViewTextBoxColumn3.Width = 227
+        GridViewTextBoxColumn4.EnableExpressionEditor = False
+        GridViewTextBoxColumn4.FieldName = "Mandat"
+        GridViewTextBoxColumn4.HeaderText = "Mandat"
+        GridViewTextBoxColumn4.IsAutoGenerated = True
+        GridViewTextBoxColumn4.Name = "Mandat"
+        GridViewTextBoxColumn4.Width = 160
+        GridViewDateTimeColumn2.EnableExpressionEditor = False
+        GridViewDateTimeColumn2.FieldName = "Mandat_vom"
+        GridViewDateTimeColumn2.FormatString = "{0:dd.MM.yyyy}"
+        GridViewDateTimeColumn2.HeaderText = "Mandat vom"
+        GridViewDateTimeColumn2.IsAutoGenerated = True
+        GridViewDateTimeColumn2.Name = "Mandat_vom"
+        GridViewDateTimeColumn2.Width = 93
+        Me.RadGridView18.MasterTemplate.Columns.AddRange(New Telerik.WinControls.UI.GridViewDataColumn() {GridViewDecimalColumn1, GridViewDecimalColumn2, GridViewDateTimeColumn1, GridViewTextBoxColumn1, GridViewTextBoxColumn2, GridViewTextBoxColumn3, GridViewTextBoxColumn4, GridViewDateTimeColumn2})
+        Me.RadGridView18.MasterTemplate.DataSource = Me.BeitragseinzugslisteBindingSource
+        Me.RadGridView18.MasterTemplate.EnableAlternatingRowColor = True
+        Me.RadGridView18.MasterTemplate.EnableFiltering = True
+        Me.RadGridView18.MasterTemplate.PageSize = 30
+        Me.RadGridView18.MasterTemplate.ShowGroupedColumns = True
+        GridViewSummaryItem1.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Sum
+        GridViewSummaryItem1.AggregateExpression = Nothing
+        GridViewSummaryItem1.FormatString = "{0:C2}"
+        GridViewSummaryItem1.Name = "Beitrag"
+        Me.RadGridView18.MasterTemplate.SummaryRowsBottom.Add(New Telerik.WinControls.UI.GridViewSummaryRowItem(New Telerik.WinControls.UI.GridViewSummaryItem() {GridViewSummaryItem1}))
+        GridViewSummaryItem2.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Sum
+        GridViewSummaryItem2.AggregateExpression = Nothing
+        GridViewSummaryItem2.FormatString = "{0:C2}"
+        GridViewSummaryItem2.Name = "Beitrag"
+        Me.RadGridView18.MasterTemplate.SummaryRowsTop.Add(New Telerik.WinControls.UI.GridViewSummaryRowItem(New Telerik.WinControls.UI.GridViewSummaryItem() {GridViewSummaryItem2}))
+        Me.RadGridView18.MasterTemplate.ViewDefinition = TableViewDefinition2
+        Me.RadGridView18.Name = "RadGridView18"
+        Me.RadGridView18.ReadOnly = True
+        Me.RadGridView18.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.RadGridView18.Size = New System.Drawing.Size(1420, 776)
+        Me.RadGridView18.TabIndex = 6
+        Me.RadGridView18.TabStop = False
+        '
+        'BeitragseinzugslisteBindingSource
+        '
+        Me.BeitragseinzugslisteBindingSource.DataMember = "beitragseinzugsliste"
+        Me.BeitragseinzugslisteBindingSource.DataSource = Me.PeldatecDataSet11
+        '
+        'PeldatecDataSet11
+        '
+        Me.PeldatecDataSet11.DataSetName = "PELDATECDataSet1"
+        Me.PeldatecDataSet11.SchemaSerializationMode = System.Data.SchemaSerializationMode.IncludeSchema
+        '
+        'RadMenu1
+        '
+        Me.RadMenu1.Font = New System.Drawing.Font("Segoe UI", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.RadMenu1.Items.AddRange(New Telerik.WinControls.RadItem() {Me.RadMenuItem1})
+        Me.RadMenu1.Location = New System.Drawing.Point(0, 0)
+        Me.RadMenu1.Name = "RadMenu1"
+        Me.RadMenu1.Size = New System.Drawing.Size(1420, 26)
+        Me.RadMenu1.TabIndex = 7
+        '
+        'RadMenuItem1
+        '
+        Me.RadMenuItem1.Items.AddRange(New Telerik.WinControls.RadItem() {Me.RadMenuItem2, Me.RadMenuItem3})
+        Me.RadMenuItem1.Name = "RadMenuItem1"
+        Me.RadMenuItem1.Text = "Datenexport"
+        Me.RadMenuItem1.UseCompatibleTextRendering = False
+        '
+        'RadMenuItem2
+        '
+        Me.RadMenuItem2.AccessibleDescription = "RadMenuItem2"
+        Me.RadMenuItem2.AccessibleName = "RadMenuItem2"
+        Me.RadMenuItem2.Name = "RadMenuItem2"
+        Me.RadMenuItem2.Text = "Excel XLSX"
+        Me.RadMenuItem2.UseCompatibleTextRendering = False
+        '
+        'RadMenuItem3
+        '
+        Me.RadMenuItem3.AccessibleDescription = "RadMenuItem3"
+        Me.RadMenuItem3.AccessibleName = "RadMenuItem3"
+        Me.RadMenuItem3.Name = "RadMenuItem3"
+        Me.RadMenuItem3.Text = "Text CSV"
+        Me.RadMenuItem3.UseCompatibleTextRendering = False
+        '
+        'BeitragseinzugslisteTableAdapter1
+        '
+        Me.BeitragseinzugslisteTableAdapter1.ClearBeforeFill = True
+        '
+        'Auswertungslink9
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Gainsboro
+        Me.ClientSize = New System.Drawing.Size(1420, 866)
+        Me.Controls.Add(Me.RadMenu1)
+        Me.Controls.Add(Me.RadGridView18)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Location = New System.Drawing.Point(181, 0)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "Auswertungslink9"
+        Me.Text = "Auswertungslink9"
+        CType(Me.RadGridView18.MasterTemplate, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RadGridView18, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BeitragseinzugslisteBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PeldatecDataSet11, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RadMenu1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents RadGridView18 As Telerik.WinControls.UI.RadGridView
+    Friend WithEvents BeitragseinzugslisteBindingSource As BindingSource
+    Friend WithEvents RadMenu1 As Telerik.WinControls.UI.RadMenu
+    Friend WithEvents RadMenuItem1 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuItem2 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuItem3 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents PeldatecDataSet11 As PELDATECDataSet1
+    Friend WithEvents BeitragseinzugslisteTableAdapter1 As PELDATECDataSet1TableAdapters.beitragseinzugslisteTableAdapter
+End Class

@@ -1,0 +1,80 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class KontaktAdd
+    Inherits Telerik.WinControls.UI.RadForm
+
+    'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Dim resources As ComponentModel.ComponentResourceManager = New ComponentModel.ComponentResourceManager(GetType(KontaktAdd))
+        Me.But_OK = New Telerik.WinControls.UI.RadButton()
+        Me.Lbl_Prompt = New Telerik.WinControls.UI.RadLabel()
+        CType(Me.But_OK, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Lbl_Prompt, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'But_OK
+        '
+        Me.But_OK.BackColor = System.Drawing.Color.Transparent
+        Me.But_OK.Font = New System.Drawing.Font("Segoe UI", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.But_OK.Location = New System.Drawing.Point(468, 110)
+        Me.But_OK.Name = "But_OK"
+        Me.But_OK.Size = New System.Drawing.Size(100, 36)
+        Me.But_OK.TabIndex = 0
+        Me.But_OK.Text = "OK"
+        CType(Me.But_OK.GetChildAt(0), Telerik.WinControls.RadItem).Text = "OK"
+        CType(Me.But_OK.GetChildAt(0), Telerik.WinControls.VisualElement).Font = New System.Drawing.Font("Segoe UI", 11.25!)
+        '
+        'Lbl_Prompt
+        '
+        Me.Lbl_Prompt.AutoSize = False
+        Me.Lbl_Prompt.Font = New System.Drawing.Font("Segoe UI", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Lbl_Prompt.Location = New System.Drawing.Point(18, 29)
+        Me.Lbl_Prompt.Name = "Lbl_Prompt"
+        Me.Lbl_Prompt.Size = New System.Drawing.Size(550, 56)
+        Me.Lbl_Prompt.TabIndex = 10
+        Me.Lbl_Prompt.Text = "Info"
+        '
+        'KontaktAdd
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.SystemColors.Control
+        Me.ClientSize = New System.Drawing.Size(583, 165)
+        Me.Controls.Add(Me.But_OK)
+        Me.Controls.Add(Me.Lbl_Prompt)
+        Me.Font = New System.Drawing.Font("Segoe UI", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "KontaktAdd"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Kontakt hinzufügen"
+        CType(Me.But_OK, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Lbl_Prompt, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents But_OK As Telerik.WinControls.UI.RadButton
+    Friend WithEvents Lbl_Prompt As Telerik.WinControls.UI.RadLabel
+End Class

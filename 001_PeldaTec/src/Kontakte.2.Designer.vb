@@ -1,0 +1,62 @@
+Partial Class Kontakte
+
+    Inherits Telerik.WinControls.UI.RadForm
+
+    Friend WithEvents RadGridView4 As Telerik.WinControls.UI.RadGridView
+    Friend WithEvents RadDropDownList2 As Telerik.WinControls.UI.RadDropDownList
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents RadMenuItem3 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadBindingNavigator2 As Telerik.WinControls.UI.RadBindingNavigator
+    Friend WithEvents RadBindingNavigator2RowElement As Telerik.WinControls.UI.CommandBarRowElement
+    Friend WithEvents RadBindingNavigator2FirstStrip As Telerik.WinControls.UI.CommandBarStripElement
+    Friend WithEvents RadBindingNavigator2MoveFirstItem As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents CommandBarSeparator9 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents RadBindingNavigator2MovePreviousItem As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents CommandBarSeparator10 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents RadBindingNavigator2PositionItem As Telerik.WinControls.UI.CommandBarTextBox
+    Friend WithEvents RadBindingNavigator2CountItem As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents CommandBarSeparator11 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents RadBindingNavigator2MoveNextItem As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents CommandBarSeparator12 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents RadBindingNavigator2MoveLastItem As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents RadBindingNavigator2SecondStrip As Telerik.WinControls.UI.CommandBarStripElement
+    Friend WithEvents CommandBarSeparator13 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents KampagnenBindingSource As BindingSource
+    Friend WithEvents KampagnenTableAdapter As PELDATECDataSet1TableAdapters.kampagnenTableAdapter
+    Friend WithEvents SpendenartBindingSource As BindingSource
+    Friend WithEvents SpendenartTableAdapter As PELDATECDataSet1TableAdapters.spendenartTableAdapter
+    Friend WithEvents SpendenzweckBindingSource As BindingSource
+    Friend WithEvents SpendenzweckTableAdapter As PELDATECDataSet1TableAdapters.spendenzweckTableAdapter
+    Friend WithEvents ZahlungsmethodeBindingSource As BindingSource
+    Friend WithEvents ZahlungsmethodeTableAdapter As PELDATECDataSet1TableAdapters.zahlungsmethodeTableAdapter
+    Friend WithEvents CommandBarSeparator14 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents CommandBarButton3 As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents CommandBarButton4 As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents CommandBarButton5 As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents CommandBarSeparator15 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents RadDropDownList2_1 As Telerik.WinControls.UI.RadDropDownList
+    Friend WithEvents RadPanel2 As Telerik.WinControls.UI.RadPanel
+    Friend WithEvents RadLabel24 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadLabel23 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadTextBox2_2 As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents RadLabel22 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadTextBox2_1 As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents RadDropDownList2_4 As Telerik.WinControls.UI.RadDropDownList
+    Friend WithEvents RadDropDownList2_3 As Telerik.WinControls.UI.RadDropDownList
+    Friend WithEvents RadDropDownList2_2 As Telerik.WinControls.UI.RadDropDownList
+    Friend WithEvents RadLabel35 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadTextBox2_6 As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents RadDateTimePicker2_2 As Telerik.WinControls.UI.RadDateTimePicker
+    Friend WithEvents RadLabel34 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadLabel33 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadTextBox2_5 As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents RadLabel32 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadTextBox2_4 As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents RadLabel31 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadLabel30 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadLabel29 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadLabel28 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadDateTimePicker2_1 As Telerik.WinControls.UI.RadDateTimePicker
+    Friend WithEvents RadLabel27 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadCheckBox2_1 As Telerik.WinControls.UI.RadCheckBox
+End Class

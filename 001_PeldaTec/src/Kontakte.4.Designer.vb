@@ -1,0 +1,71 @@
+Imports Telerik.WinControls.UI
+
+Partial Class Kontakte
+    Inherits Telerik.WinControls.UI.RadForm
+
+    Friend WithEvents CommandBarStripElement1 As Telerik.WinControls.UI.CommandBarStripElement
+    Friend WithEvents CommandBarButton12 As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents CommandBarSeparator1 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents CommandBarButton13 As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents CommandBarSeparator2 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents CommandBarTextBox1 As Telerik.WinControls.UI.CommandBarTextBox
+    Friend WithEvents CommandBarLabel1 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents CommandBarSeparator3 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents CommandBarButton14 As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents CommandBarSeparator4 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents CommandBarButton15 As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents CommandBarStripElement2 As Telerik.WinControls.UI.CommandBarStripElement
+    Friend WithEvents CommandBarLabel6 As Telerik.WinControls.UI.CommandBarLabel
+    Friend WithEvents CommandBarButton17 As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents CommandBarSeparator25 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents CommandBarButton16 As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents CommandBarSeparator24 As Telerik.WinControls.UI.CommandBarSeparator
+    Friend WithEvents CommandBarButton18 As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents RadTextBox3_3 As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents RadDateTimePicker3_3 As Telerik.WinControls.UI.RadDateTimePicker
+    Friend WithEvents RadLabel48 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadTextBox3_2 As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents RadDateTimePicker3_2 As Telerik.WinControls.UI.RadDateTimePicker
+    Friend WithEvents RadLabel37 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadLabel47 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadLabel46 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadDropDownList3_7 As Telerik.WinControls.UI.RadDropDownList
+    Friend WithEvents RadLabel45 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadDropDownList3_6 As Telerik.WinControls.UI.RadDropDownList
+    Friend WithEvents RadLabel44 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadDropDownList3_5 As Telerik.WinControls.UI.RadDropDownList
+    Friend WithEvents RadLabel43 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadDropDownList3_4 As Telerik.WinControls.UI.RadDropDownList
+    Friend WithEvents RadLabel42 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadDropDownList3_3 As Telerik.WinControls.UI.RadDropDownList
+    Friend WithEvents RadTextBox3_1 As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents RadDateTimePicker3_1 As Telerik.WinControls.UI.RadDateTimePicker
+    Friend WithEvents RadLabel41 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadLabel40 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadDropDownList3_2 As Telerik.WinControls.UI.RadDropDownList
+    Friend WithEvents RadLabel39 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadDropDownList3_1 As Telerik.WinControls.UI.RadDropDownList
+    Friend WithEvents RadLabel36 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadTextBox3_4 As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents RadTextBox3_5 As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents RadTextBox3_6 As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents CommandBarButton19 As Telerik.WinControls.UI.CommandBarButton
+    Friend WithEvents RadButton6 As Telerik.WinControls.UI.RadButton
+    Friend WithEvents RadPanel4 As Telerik.WinControls.UI.RadPanel
+    Friend WithEvents RadLabel38 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadPanel5 As Telerik.WinControls.UI.RadPanel
+    Friend WithEvents RadLabel7 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadLabel49 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents Adresse_Zusatz As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents Adresse As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents Email As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents RadLabel8 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents Tel_gesch As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents Tel_priv As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents RadLabel10 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents Ort As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents Mobil As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents Fax As Telerik.WinControls.UI.RadTextBox
+    Friend WithEvents RadLabel16 As Telerik.WinControls.UI.RadLabel
+    Friend WithEvents RadLabel11 As Telerik.WinControls.UI.RadLabel
+End Class

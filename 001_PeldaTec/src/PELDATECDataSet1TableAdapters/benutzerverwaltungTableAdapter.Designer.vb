@@ -1,0 +1,646 @@
+Namespace PELDATECDataSet1TableAdapters
+    
+    '''<summary>
+    '''Represents the connection and commands used to retrieve and save data.
+    '''</summary>
+    <Global.System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     Global.System.ComponentModel.ToolboxItem(true),  _
+     Global.System.ComponentModel.DataObjectAttribute(true),  _
+     Global.System.ComponentModel.DesignerAttribute("Microsoft.VSDesigner.DataSource.Design.TableAdapterDesigner, Microsoft.VSDesigner"& _ 
+        ", Version=10.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a"),  _
+     Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")>  _
+    Public Class benutzerverwaltungTableAdapter
+        Inherits Global.System.ComponentModel.Component
+        
+        Private WithEvents _adapter As Devart.Data.MySql.MySqlDataAdapter
+        
+        Private _connection As Devart.Data.MySql.MySqlConnection
+        
+        Private _transaction As Global.System.Data.Common.DbTransaction
+        
+        Private _commandCollection() As Devart.Data.MySql.MySqlCommand
+        
+        Private _clearBeforeFill As Boolean
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Sub New()
+            MyBase.New
+            Me.ClearBeforeFill = true
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected Friend ReadOnly Property Adapter() As Devart.Data.MySql.MySqlDataAdapter
+            Get
+                If (Me._adapter Is Nothing) Then
+                    Me.InitAdapter
+                End If
+                Return Me._adapter
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Friend Property Connection() As Devart.Data.MySql.MySqlConnection
+            Get
+                If (Me._connection Is Nothing) Then
+                    Me.InitConnection
+                End If
+                Return Me._connection
+            End Get
+            Set
+                Me._connection = value
+                If (Not (Me.Adapter.InsertCommand) Is Nothing) Then
+                    Me.Adapter.InsertCommand.Connection = value
+                End If
+                If (Not (Me.Adapter.DeleteCommand) Is Nothing) Then
+                    Me.Adapter.DeleteCommand.Connection = value
+                End If
+                If (Not (Me.Adapter.UpdateCommand) Is Nothing) Then
+                    Me.Adapter.UpdateCommand.Connection = value
+                End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        Me.CommandCollection(i).Connection = value
+                    End If
+                    i = (i + 1)
+                Loop
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Friend Property Transaction() As Global.System.Data.Common.DbTransaction
+            Get
+                Return Me._transaction
+            End Get
+            Set
+                Me._transaction = value
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    Me.CommandCollection(i).Transaction = Me._transaction
+                    i = (i + 1)
+                Loop
+                If ((Not (Me.Adapter) Is Nothing)  _
+                            AndAlso (Not (Me.Adapter.DeleteCommand) Is Nothing)) Then
+                    Me.Adapter.DeleteCommand.Transaction = Me._transaction
+                End If
+                If ((Not (Me.Adapter) Is Nothing)  _
+                            AndAlso (Not (Me.Adapter.InsertCommand) Is Nothing)) Then
+                    Me.Adapter.InsertCommand.Transaction = Me._transaction
+                End If
+                If ((Not (Me.Adapter) Is Nothing)  _
+                            AndAlso (Not (Me.Adapter.UpdateCommand) Is Nothing)) Then
+                    Me.Adapter.UpdateCommand.Transaction = Me._transaction
+                End If
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected ReadOnly Property CommandCollection() As Devart.Data.MySql.MySqlCommand()
+            Get
+                If (Me._commandCollection Is Nothing) Then
+                    Me.InitCommandCollection
+                End If
+                Return Me._commandCollection
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property ClearBeforeFill() As Boolean
+            Get
+                Return Me._clearBeforeFill
+            End Get
+            Set
+                Me._clearBeforeFill = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Private Sub InitAdapter()
+            Me._adapter = New Devart.Data.MySql.MySqlDataAdapter()
+            Dim tableMapping As Global.System.Data.Common.DataTableMapping = New Global.System.Data.Common.DataTableMapping()
+            tableMapping.SourceTable = "Table"
+            tableMapping.DataSetTable = "benutzerverwaltung"
+            tableMapping.ColumnMappings.Add("id", "id")
+            tableMapping.ColumnMappings.Add("Benutzername", "Benutzername")
+            tableMapping.ColumnMappings.Add("Passwort", "Passwort")
+            tableMapping.ColumnMappings.Add("unterschrift", "unterschrift")
+            tableMapping.ColumnMappings.Add("Administrator", "Administrator")
+            tableMapping.ColumnMappings.Add("Mitarbeiter", "Mitarbeiter")
+            tableMapping.ColumnMappings.Add("Gast", "Gast")
+            tableMapping.ColumnMappings.Add("LKZ", "LKZ")
+            Me._adapter.TableMappings.Add(tableMapping)
+            Me._adapter.DeleteCommand = New Devart.Data.MySql.MySqlCommand()
+            Me._adapter.DeleteCommand.Connection = Me.Connection
+            Me._adapter.DeleteCommand.CommandText = "DELETE FROM `peldatec`.`benutzerverwaltung` WHERE ((`id` = :Original_id) AND (`Ben"& _ 
+                "utzername` = :Original_Benutzername) AND ((:IsNull_Passwort = 1 AND `Passwort` I"& _ 
+                "S NULL) OR (`Passwort` = :Original_Passwort)) AND ((:IsNull_unterschrift = 1 AND "& _ 
+                "`unterschrift` IS NULL) OR (`unterschrift` = :Original_unterschrift)) AND (`Admi"& _ 
+                "nistrator` = :Original_Administrator) AND (`Mitarbeiter` = :Original_Mitarbeiter"& _ 
+                ") AND (`Gast` = :Original_Gast) AND (`LKZ` = :Original_LKZ))"
+            Me._adapter.DeleteCommand.CommandType = Global.System.Data.CommandType.Text
+            Dim param As Devart.Data.MySql.MySqlParameter = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_id"
+            param.DbType = Global.System.Data.DbType.Int32
+            param.MySqlType = Devart.Data.MySql.MySqlType.Int
+            param.IsNullable = true
+            param.SourceColumn = "id"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Benutzername"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Benutzername"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "IsNull_Passwort"
+            param.DbType = Global.System.Data.DbType.Int32
+            param.MySqlType = Devart.Data.MySql.MySqlType.Int
+            param.IsNullable = true
+            param.SourceColumn = "Passwort"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            param.SourceColumnNullMapping = true
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Passwort"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Passwort"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "IsNull_unterschrift"
+            param.DbType = Global.System.Data.DbType.Int32
+            param.MySqlType = Devart.Data.MySql.MySqlType.Int
+            param.IsNullable = true
+            param.SourceColumn = "unterschrift"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            param.SourceColumnNullMapping = true
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_unterschrift"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "unterschrift"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Administrator"
+            param.DbType = Global.System.Data.DbType.Int16
+            param.MySqlType = Devart.Data.MySql.MySqlType.SmallInt
+            param.IsNullable = true
+            param.SourceColumn = "Administrator"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Mitarbeiter"
+            param.DbType = Global.System.Data.DbType.Int16
+            param.MySqlType = Devart.Data.MySql.MySqlType.SmallInt
+            param.IsNullable = true
+            param.SourceColumn = "Mitarbeiter"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Gast"
+            param.DbType = Global.System.Data.DbType.Int16
+            param.MySqlType = Devart.Data.MySql.MySqlType.SmallInt
+            param.IsNullable = true
+            param.SourceColumn = "Gast"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_LKZ"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "LKZ"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            Me._adapter.InsertCommand = New Devart.Data.MySql.MySqlCommand()
+            Me._adapter.InsertCommand.Connection = Me.Connection
+            Me._adapter.InsertCommand.CommandText = "INSERT INTO `peldatec`.`benutzerverwaltung` (`Benutzername`, `Passwort`, `unterschr"& _ 
+                "ift`, `Administrator`, `Mitarbeiter`, `Gast`, `LKZ`) VALUES (:Benutzername, :Pas"& _ 
+                "swort, :unterschrift, :Administrator, :Mitarbeiter, :Gast, :LKZ)"
+            Me._adapter.InsertCommand.CommandType = Global.System.Data.CommandType.Text
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Benutzername"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Benutzername"
+            Me._adapter.InsertCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Passwort"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Passwort"
+            Me._adapter.InsertCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "unterschrift"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "unterschrift"
+            Me._adapter.InsertCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Administrator"
+            param.DbType = Global.System.Data.DbType.Int16
+            param.MySqlType = Devart.Data.MySql.MySqlType.SmallInt
+            param.IsNullable = true
+            param.SourceColumn = "Administrator"
+            Me._adapter.InsertCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Mitarbeiter"
+            param.DbType = Global.System.Data.DbType.Int16
+            param.MySqlType = Devart.Data.MySql.MySqlType.SmallInt
+            param.IsNullable = true
+            param.SourceColumn = "Mitarbeiter"
+            Me._adapter.InsertCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Gast"
+            param.DbType = Global.System.Data.DbType.Int16
+            param.MySqlType = Devart.Data.MySql.MySqlType.SmallInt
+            param.IsNullable = true
+            param.SourceColumn = "Gast"
+            Me._adapter.InsertCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "LKZ"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "LKZ"
+            Me._adapter.InsertCommand.Parameters.Add(param)
+            Me._adapter.UpdateCommand = New Devart.Data.MySql.MySqlCommand()
+            Me._adapter.UpdateCommand.Connection = Me.Connection
+            Me._adapter.UpdateCommand.CommandText = "UPDATE `peldatec`.`benutzerverwaltung` SET `Benutzername` = :Benutzername, `Passwor"& _ 
+                "t` = :Passwort, `unterschrift` = :unterschrift, `Administrator` = :Administrator"& _ 
+                ", `Mitarbeiter` = :Mitarbeiter, `Gast` = :Gast, `LKZ` = :LKZ WHERE ((`id` = :Ori"& _ 
+                "ginal_id) AND (`Benutzername` = :Original_Benutzername) AND ((:IsNull_Passwort ="& _ 
+                " 1 AND `Passwort` IS NULL) OR (`Passwort` = :Original_Passwort)) AND ((:IsNull_un"& _ 
+                "terschrift = 1 AND `unterschrift` IS NULL) OR (`unterschrift` = :Original_unters"& _ 
+                "chrift)) AND (`Administrator` = :Original_Administrator) AND (`Mitarbeiter` = :O"& _ 
+                "riginal_Mitarbeiter) AND (`Gast` = :Original_Gast) AND (`LKZ` = :Original_LKZ))"
+            Me._adapter.UpdateCommand.CommandType = Global.System.Data.CommandType.Text
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Benutzername"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Benutzername"
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Passwort"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Passwort"
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "unterschrift"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "unterschrift"
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Administrator"
+            param.DbType = Global.System.Data.DbType.Int16
+            param.MySqlType = Devart.Data.MySql.MySqlType.SmallInt
+            param.IsNullable = true
+            param.SourceColumn = "Administrator"
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Mitarbeiter"
+            param.DbType = Global.System.Data.DbType.Int16
+            param.MySqlType = Devart.Data.MySql.MySqlType.SmallInt
+            param.IsNullable = true
+            param.SourceColumn = "Mitarbeiter"
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Gast"
+            param.DbType = Global.System.Data.DbType.Int16
+            param.MySqlType = Devart.Data.MySql.MySqlType.SmallInt
+            param.IsNullable = true
+            param.SourceColumn = "Gast"
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "LKZ"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "LKZ"
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_id"
+            param.DbType = Global.System.Data.DbType.Int32
+            param.MySqlType = Devart.Data.MySql.MySqlType.Int
+            param.IsNullable = true
+            param.SourceColumn = "id"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Benutzername"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Benutzername"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "IsNull_Passwort"
+            param.DbType = Global.System.Data.DbType.Int32
+            param.MySqlType = Devart.Data.MySql.MySqlType.Int
+            param.IsNullable = true
+            param.SourceColumn = "Passwort"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            param.SourceColumnNullMapping = true
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Passwort"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Passwort"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "IsNull_unterschrift"
+            param.DbType = Global.System.Data.DbType.Int32
+            param.MySqlType = Devart.Data.MySql.MySqlType.Int
+            param.IsNullable = true
+            param.SourceColumn = "unterschrift"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            param.SourceColumnNullMapping = true
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_unterschrift"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "unterschrift"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Administrator"
+            param.DbType = Global.System.Data.DbType.Int16
+            param.MySqlType = Devart.Data.MySql.MySqlType.SmallInt
+            param.IsNullable = true
+            param.SourceColumn = "Administrator"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Mitarbeiter"
+            param.DbType = Global.System.Data.DbType.Int16
+            param.MySqlType = Devart.Data.MySql.MySqlType.SmallInt
+            param.IsNullable = true
+            param.SourceColumn = "Mitarbeiter"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Gast"
+            param.DbType = Global.System.Data.DbType.Int16
+            param.MySqlType = Devart.Data.MySql.MySqlType.SmallInt
+            param.IsNullable = true
+            param.SourceColumn = "Gast"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_LKZ"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "LKZ"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Private Sub InitConnection()
+            Me._connection = New Devart.Data.MySql.MySqlConnection()
+            Me._connection.ConnectionString = Replace(Replace(Replace(Replace(Global.PeldaTec.My.MySettings.Default.PELDATECConnectionString1, "XXX", My.Forms.LoginForm1.Servername), "YYY", My.Forms.LoginForm1.DBPeldaTecName), "ZZZ", My.Forms.LoginForm1.Port), "PPP", My.Forms.LoginForm1.PWRenverelMgtuser)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Private Sub InitCommandCollection()
+            Me._commandCollection = New Devart.Data.MySql.MySqlCommand(0) {}
+            Me._commandCollection(0) = New Devart.Data.MySql.MySqlCommand()
+            Me._commandCollection(0).Connection = Me.Connection
+            Me._commandCollection(0).CommandText = "SELECT id, Benutzername, Passwort, unterschrift, Administrator, Mitarbeiter, Gast"& _ 
+                ", LKZ FROM PELDATEC.benutzerverwaltung"
+            Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, true)>  _
+        Public Overloads Overridable Function Fill(ByVal dataTable As PELDATECDataSet1.benutzerverwaltungDataTable) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(0)
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], true)>  _
+        Public Overloads Overridable Function GetData() As PELDATECDataSet1.benutzerverwaltungDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(0)
+            Dim dataTable As PELDATECDataSet1.benutzerverwaltungDataTable = New PELDATECDataSet1.benutzerverwaltungDataTable()
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")>  _
+        Public Overloads Overridable Function Update(ByVal dataTable As PELDATECDataSet1.benutzerverwaltungDataTable) As Integer
+            Return Me.Adapter.Update(dataTable)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")>  _
+        Public Overloads Overridable Function Update(ByVal dataSet As PELDATECDataSet1) As Integer
+            Return Me.Adapter.Update(dataSet, "benutzerverwaltung")
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")>  _
+        Public Overloads Overridable Function Update(ByVal dataRow As Global.System.Data.DataRow) As Integer
+            Return Me.Adapter.Update(New Global.System.Data.DataRow() {dataRow})
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")>  _
+        Public Overloads Overridable Function Update(ByVal dataRows() As Global.System.Data.DataRow) As Integer
+            Return Me.Adapter.Update(dataRows)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Delete, true)>  _
+        Public Overloads Overridable Function Delete(ByVal Original_id As Integer, ByVal Original_Benutzername As String, ByVal Original_Passwort As String, ByVal Original_unterschrift As String, ByVal Original_Administrator As Short, ByVal Original_Mitarbeiter As Short, ByVal Original_Gast As Short, ByVal Original_LKZ As String) As Integer
+            Me.Adapter.DeleteCommand.Parameters(0).Value = CType(Original_id,Integer)
+            If (Original_Benutzername Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Original_Benutzername")
+            Else
+                Me.Adapter.DeleteCommand.Parameters(1).Value = CType(Original_Benutzername,String)
+            End If
+            If (Original_Passwort Is Nothing) Then
+                Me.Adapter.DeleteCommand.Parameters(2).Value = CType(1,Object)
+                Me.Adapter.DeleteCommand.Parameters(3).Value = Global.System.DBNull.Value
+            Else
+                Me.Adapter.DeleteCommand.Parameters(2).Value = CType(0,Object)
+                Me.Adapter.DeleteCommand.Parameters(3).Value = CType(Original_Passwort,String)
+            End If
+            If (Original_unterschrift Is Nothing) Then
+                Me.Adapter.DeleteCommand.Parameters(4).Value = CType(1,Object)
+                Me.Adapter.DeleteCommand.Parameters(5).Value = Global.System.DBNull.Value
+            Else
+                Me.Adapter.DeleteCommand.Parameters(4).Value = CType(0,Object)
+                Me.Adapter.DeleteCommand.Parameters(5).Value = CType(Original_unterschrift,String)
+            End If
+            Me.Adapter.DeleteCommand.Parameters(6).Value = CType(Original_Administrator,Short)
+            Me.Adapter.DeleteCommand.Parameters(7).Value = CType(Original_Mitarbeiter,Short)
+            Me.Adapter.DeleteCommand.Parameters(8).Value = CType(Original_Gast,Short)
+            If (Original_LKZ Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Original_LKZ")
+            Else
+                Me.Adapter.DeleteCommand.Parameters(9).Value = CType(Original_LKZ,String)
+            End If
+            Dim previousConnectionState As Global.System.Data.ConnectionState = Me.Adapter.DeleteCommand.Connection.State
+            If ((Me.Adapter.DeleteCommand.Connection.State And Global.System.Data.ConnectionState.Open)  _
+                        <> Global.System.Data.ConnectionState.Open) Then
+                Me.Adapter.DeleteCommand.Connection.Open
+            End If
+            Try 
+                Dim returnValue As Integer = Me.Adapter.DeleteCommand.ExecuteNonQuery
+                Return returnValue
+            Finally
+                If (previousConnectionState = Global.System.Data.ConnectionState.Closed) Then
+                    Me.Adapter.DeleteCommand.Connection.Close
+                End If
+            End Try
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Insert, true)>  _
+        Public Overloads Overridable Function Insert(ByVal Benutzername As String, ByVal Passwort As String, ByVal unterschrift As String, ByVal Administrator As Short, ByVal Mitarbeiter As Short, ByVal Gast As Short, ByVal LKZ As String) As Integer
+            If (Benutzername Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Benutzername")
+            Else
+                Me.Adapter.InsertCommand.Parameters(0).Value = CType(Benutzername,String)
+            End If
+            If (Passwort Is Nothing) Then
+                Me.Adapter.InsertCommand.Parameters(1).Value = Global.System.DBNull.Value
+            Else
+                Me.Adapter.InsertCommand.Parameters(1).Value = CType(Passwort,String)
+            End If
+            If (unterschrift Is Nothing) Then
+                Me.Adapter.InsertCommand.Parameters(2).Value = Global.System.DBNull.Value
+            Else
+                Me.Adapter.InsertCommand.Parameters(2).Value = CType(unterschrift,String)
+            End If
+            Me.Adapter.InsertCommand.Parameters(3).Value = CType(Administrator,Short)
+            Me.Adapter.InsertCommand.Parameters(4).Value = CType(Mitarbeiter,Short)
+            Me.Adapter.InsertCommand.Parameters(5).Value = CType(Gast,Short)
+            If (LKZ Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("LKZ")
+            Else
+                Me.Adapter.InsertCommand.Parameters(6).Value = CType(LKZ,String)
+            End If
+            Dim previousConnectionState As Global.System.Data.ConnectionState = Me.Adapter.InsertCommand.Connection.State
+            If ((Me.Adapter.InsertCommand.Connection.State And Global.System.Data.ConnectionState.Open)  _
+                        <> Global.System.Data.ConnectionState.Open) Then
+                Me.Adapter.InsertCommand.Connection.Open
+            End If
+            Try 
+                Dim returnValue As Integer = Me.Adapter.InsertCommand.ExecuteNonQuery
+                Return returnValue
+            Finally
+                If (previousConnectionState = Global.System.Data.ConnectionState.Closed) Then
+                    Me.Adapter.InsertCommand.Connection.Close
+                End If
+            End Try
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Update, true)>  _
+        Public Overloads Overridable Function Update(ByVal Benutzername As String, ByVal Passwort As String, ByVal unterschrift As String, ByVal Administrator As Short, ByVal Mitarbeiter As Short, ByVal Gast As Short, ByVal LKZ As String, ByVal Original_id As Integer, ByVal Original_Benutzername As String, ByVal Original_Passwort As String, ByVal Original_unterschrift As String, ByVal Original_Administrator As Short, ByVal Original_Mitarbeiter As Short, ByVal Original_Gast As Short, ByVal Original_LKZ As String) As Integer
+            If (Benutzername Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Benutzername")
+            Else
+                Me.Adapter.UpdateCommand.Parameters(0).Value = CType(Benutzername,String)
+            End If
+            If (Passwort Is Nothing) Then
+                Me.Adapter.UpdateCommand.Parameters(1).Value = Global.System.DBNull.Value
+            Else
+                Me.Adapter.UpdateCommand.Parameters(1).Value = CType(Passwort,String)
+            End If
+            If (unterschrift Is Nothing) Then
+                Me.Adapter.UpdateCommand.Parameters(2).Value = Global.System.DBNull.Value
+            Else
+                Me.Adapter.UpdateCommand.Parameters(2).Value = CType(unterschrift,String)
+            End If
+            Me.Adapter.UpdateCommand.Parameters(3).Value = CType(Administrator,Short)
+            Me.Adapter.UpdateCommand.Parameters(4).Value = CType(Mitarbeiter,Short)
+            Me.Adapter.UpdateCommand.Parameters(5).Value = CType(Gast,Short)
+            If (LKZ Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("LKZ")
+            Else
+                Me.Adapter.UpdateCommand.Parameters(6).Value = CType(LKZ,String)
+            End If
+            Me.Adapter.UpdateCommand.Parameters(7).Value = CType(Original_id,Integer)
+            If (Original_Benutzername Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Original_Benutzername")
+            Else
+                Me.Adapter.UpdateCommand.Parameters(8).Value = CType(Original_Benutzername,String)
+            End If
+            If (Original_Passwort Is Nothing) Then
+                Me.Adapter.UpdateCommand.Parameters(9).Value = CType(1,Object)
+                Me.Adapter.UpdateCommand.Parameters(10).Value = Global.System.DBNull.Value
+            Else
+                Me.Adapter.UpdateCommand.Parameters(9).Value = CType(0,Object)
+                Me.Adapter.UpdateCommand.Parameters(10).Value = CType(Original_Passwort,String)
+            End If
+            If (Original_unterschrift Is Nothing) Then
+                Me.Adapter.UpdateCommand.Parameters(11).Value = CType(1,Object)
+                Me.Adapter.UpdateCommand.Parameters(12).Value = Global.System.DBNull.Value
+            Else
+                Me.Adapter.UpdateCommand.Parameters(11).Value = CType(0,Object)
+                Me.Adapter.UpdateCommand.Parameters(12).Value = CType(Original_unterschrift,String)
+            End If
+            Me.Adapter.UpdateCommand.Parameters(13).Value = CType(Original_Administrator,Short)
+            Me.Adapter.UpdateCommand.Parameters(14).Value = CType(Original_Mitarbeiter,Short)
+            Me.Adapter.UpdateCommand.Parameters(15).Value = CType(Original_Gast,Short)
+            If (Original_LKZ Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Original_LKZ")
+            Else
+                Me.Adapter.UpdateCommand.Parameters(16).Value = CType(Original_LKZ,String)
+            End If
+            Dim previousConnectionState As Global.System.Data.ConnectionState = Me.Adapter.UpdateCommand.Connection.State
+            If ((Me.Adapter.UpdateCommand.Connection.State And Global.System.Data.ConnectionState.Open)  _
+                        <> Global.System.Data.ConnectionState.Open) Then
+                Me.Adapter.UpdateCommand.Connection.Open
+            End If
+            Try 
+                Dim returnValue As Integer = Me.Adapter.UpdateCommand.ExecuteNonQuery
+                Return returnValue
+            Finally
+                If (previousConnectionState = Global.System.Data.ConnectionState.Closed) Then
+                    Me.Adapter.UpdateCommand.Connection.Close
+                End If
+            End Try
+        End Function
+    End Class
+    
+End Namespace

@@ -1,0 +1,514 @@
+Option Strict Off
+Option Explicit On
+
+Namespace PELDATECDataSet1TableAdapters
+    
+    '''<summary>
+    '''Represents the connection and commands used to retrieve and save data.
+    '''</summary>
+    <Global.System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     Global.System.ComponentModel.ToolboxItem(true),  _
+     Global.System.ComponentModel.DataObjectAttribute(true),  _
+     Global.System.ComponentModel.DesignerAttribute("Microsoft.VSDesigner.DataSource.Design.TableAdapterDesigner, Microsoft.VSDesigner" & _
+        ", Version=10.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a"),  _
+     Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")>  _
+    Public Class tabellenmanagerTableAdapter
+        Inherits Global.System.ComponentModel.Component
+        
+        Private WithEvents _adapter As Global.Devart.Data.MySql.MySqlDataAdapter
+        
+        Private _connection As Global.Devart.Data.MySql.MySqlConnection
+        
+        Private _transaction As Global.System.Data.Common.DbTransaction
+        
+        Private _commandCollection() As Global.Devart.Data.MySql.MySqlCommand
+        
+        Private _clearBeforeFill As Boolean
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Sub New()
+            MyBase.New
+            Me.ClearBeforeFill = true
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected Friend ReadOnly Property Adapter() As Global.Devart.Data.MySql.MySqlDataAdapter
+            Get
+                If (Me._adapter Is Nothing) Then
+                    Me.InitAdapter
+                End If
+                Return Me._adapter
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Friend Property Connection() As Global.Devart.Data.MySql.MySqlConnection
+            Get
+                If (Me._connection Is Nothing) Then
+                    Me.InitConnection
+                End If
+                Return Me._connection
+            End Get
+            Set
+                Me._connection = value
+                If (Not (Me.Adapter.InsertCommand) Is Nothing) Then
+                    Me.Adapter.InsertCommand.Connection = value
+                End If
+                If (Not (Me.Adapter.DeleteCommand) Is Nothing) Then
+                    Me.Adapter.DeleteCommand.Connection = value
+                End If
+                If (Not (Me.Adapter.UpdateCommand) Is Nothing) Then
+                    Me.Adapter.UpdateCommand.Connection = value
+                End If
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    If (Not (Me.CommandCollection(i)) Is Nothing) Then
+                        CType(Me.CommandCollection(i),Global.Devart.Data.MySql.MySqlCommand).Connection = value
+                    End If
+                    i = (i + 1)
+                Loop
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Friend Property Transaction() As Global.System.Data.Common.DbTransaction
+            Get
+                Return Me._transaction
+            End Get
+            Set
+                Me._transaction = value
+                Dim i As Integer = 0
+                Do While (i < Me.CommandCollection.Length)
+                    Me.CommandCollection(i).Transaction = Me._transaction
+                    i = (i + 1)
+                Loop
+                If ((Not (Me.Adapter) Is Nothing)  _
+                            AndAlso (Not (Me.Adapter.DeleteCommand) Is Nothing)) Then
+                    Me.Adapter.DeleteCommand.Transaction = Me._transaction
+                End If
+                If ((Not (Me.Adapter) Is Nothing)  _
+                            AndAlso (Not (Me.Adapter.InsertCommand) Is Nothing)) Then
+                    Me.Adapter.InsertCommand.Transaction = Me._transaction
+                End If
+                If ((Not (Me.Adapter) Is Nothing)  _
+                            AndAlso (Not (Me.Adapter.UpdateCommand) Is Nothing)) Then
+                    Me.Adapter.UpdateCommand.Transaction = Me._transaction
+                End If
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Protected ReadOnly Property CommandCollection() As Global.Devart.Data.MySql.MySqlCommand()
+            Get
+                If (Me._commandCollection Is Nothing) Then
+                    Me.InitCommandCollection
+                End If
+                Return Me._commandCollection
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property ClearBeforeFill() As Boolean
+            Get
+                Return Me._clearBeforeFill
+            End Get
+            Set
+                Me._clearBeforeFill = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Private Sub InitAdapter()
+            Me._adapter = New Global.Devart.Data.MySql.MySqlDataAdapter()
+            Dim tableMapping As Global.System.Data.Common.DataTableMapping = New Global.System.Data.Common.DataTableMapping()
+            tableMapping.SourceTable = "Table"
+            tableMapping.DataSetTable = "tabellenmanager"
+            tableMapping.ColumnMappings.Add("id", "id")
+            tableMapping.ColumnMappings.Add("Tabelle", "Tabelle")
+            tableMapping.ColumnMappings.Add("Spalten", "Spalten")
+            tableMapping.ColumnMappings.Add("Alias", "Alias")
+            tableMapping.ColumnMappings.Add("LKZ", "LKZ")
+            Me._adapter.TableMappings.Add(tableMapping)
+            Me._adapter.DeleteCommand = New Global.Devart.Data.MySql.MySqlCommand()
+            Me._adapter.DeleteCommand.Connection = Me.Connection
+            Me._adapter.DeleteCommand.CommandText = "DELETE FROM `peldatec`.`tabellenmanager` WHERE ((`id` = :Original_id) AND (`Tabell"& _ 
+                "e` = :Original_Tabelle) AND (`Spalten` = :Original_Spalten) AND ((:IsNull_Alias ="& _ 
+                " 1 AND `Alias` IS NULL) OR (`Alias` = :Original_Alias)) AND (`LKZ` = :Original_LK"& _ 
+                "Z))"
+            Me._adapter.DeleteCommand.CommandType = Global.System.Data.CommandType.Text
+            Dim param As Global.Devart.Data.MySql.MySqlParameter = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_id"
+            param.DbType = Global.System.Data.DbType.Int32
+            param.MySqlType = Devart.Data.MySql.MySqlType.Int
+            param.IsNullable = true
+            param.SourceColumn = "id"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Tabelle"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Tabelle"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Spalten"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Spalten"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "IsNull_Alias"
+            param.DbType = Global.System.Data.DbType.Int32
+            param.MySqlType = Devart.Data.MySql.MySqlType.Int
+            param.IsNullable = true
+            param.SourceColumn = "Alias"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            param.SourceColumnNullMapping = true
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Alias"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Alias"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_LKZ"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "LKZ"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.DeleteCommand.Parameters.Add(param)
+            Me._adapter.InsertCommand = New Global.Devart.Data.MySql.MySqlCommand()
+            Me._adapter.InsertCommand.Connection = Me.Connection
+            Me._adapter.InsertCommand.CommandText = "INSERT INTO `peldatec`.`tabellenmanager` (`Tabelle`, `Spalten`, `Alias`, `LKZ`) VAL"& _ 
+                "UES (:Tabelle, :Spalten, :Alias, :LKZ)"
+            Me._adapter.InsertCommand.CommandType = Global.System.Data.CommandType.Text
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Tabelle"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Tabelle"
+            Me._adapter.InsertCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Spalten"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Spalten"
+            Me._adapter.InsertCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Alias"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Alias"
+            Me._adapter.InsertCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "LKZ"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "LKZ"
+            Me._adapter.InsertCommand.Parameters.Add(param)
+            Me._adapter.UpdateCommand = New Global.Devart.Data.MySql.MySqlCommand()
+            Me._adapter.UpdateCommand.Connection = Me.Connection
+            Me._adapter.UpdateCommand.CommandText = "UPDATE `peldatec`.`tabellenmanager` SET `Tabelle` = :Tabelle, `Spalten` = :Spalten"& _ 
+                ", `Alias` = :Alias, `LKZ` = :LKZ WHERE ((`id` = :Original_id) AND (`Tabelle` = :"& _ 
+                "Original_Tabelle) AND (`Spalten` = :Original_Spalten) AND ((:IsNull_Alias = 1 AND"& _ 
+                " `Alias` IS NULL) OR (`Alias` = :Original_Alias)) AND (`LKZ` = :Original_LKZ))"
+            Me._adapter.UpdateCommand.CommandType = Global.System.Data.CommandType.Text
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Tabelle"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Tabelle"
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Spalten"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Spalten"
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Alias"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Alias"
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "LKZ"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "LKZ"
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_id"
+            param.DbType = Global.System.Data.DbType.Int32
+            param.MySqlType = Devart.Data.MySql.MySqlType.Int
+            param.IsNullable = true
+            param.SourceColumn = "id"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Tabelle"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Tabelle"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Spalten"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Spalten"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "IsNull_Alias"
+            param.DbType = Global.System.Data.DbType.Int32
+            param.MySqlType = Devart.Data.MySql.MySqlType.Int
+            param.IsNullable = true
+            param.SourceColumn = "Alias"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            param.SourceColumnNullMapping = true
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_Alias"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "Alias"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+            param = New Global.Devart.Data.MySql.MySqlParameter()
+            param.ParameterName = "Original_LKZ"
+            param.MySqlType = Devart.Data.MySql.MySqlType.VarChar
+            param.IsNullable = true
+            param.SourceColumn = "LKZ"
+            param.SourceVersion = Global.System.Data.DataRowVersion.Original
+            Me._adapter.UpdateCommand.Parameters.Add(param)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Private Sub InitConnection()
+            Me._connection = New Global.Devart.Data.MySql.MySqlConnection()
+            Me._connection.ConnectionString = Replace(Replace(Replace(Replace(My.MySettings.Default.PELDATECConnectionString1, "XXX", My.Forms.LoginForm1.Servername), "YYY", My.Forms.LoginForm1.DBPeldaTecName), "ZZZ", My.Forms.LoginForm1.Port), "PPP", My.Forms.LoginForm1.PWRenverelMgtuser)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Private Sub InitCommandCollection()
+            Me._commandCollection = New Global.Devart.Data.MySql.MySqlCommand(0) {}
+            Me._commandCollection(0) = New Global.Devart.Data.MySql.MySqlCommand()
+            Me._commandCollection(0).Connection = Me.Connection
+            Me._commandCollection(0).CommandText = "SELECT id, Tabelle, Spalten, Alias, LKZ FROM PELDATEC.tabellenmanager"
+            Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Fill, true)>  _
+        Public Overloads Overridable Function Fill(ByVal dataTable As PELDATECDataSet1.tabellenmanagerDataTable) As Integer
+            Me.Adapter.SelectCommand = Me.CommandCollection(0)
+            If (Me.ClearBeforeFill = true) Then
+                dataTable.Clear
+            End If
+            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
+            Return returnValue
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.[Select], true)>  _
+        Public Overloads Overridable Function GetData() As PELDATECDataSet1.tabellenmanagerDataTable
+            Me.Adapter.SelectCommand = Me.CommandCollection(0)
+            Dim dataTable As PELDATECDataSet1.tabellenmanagerDataTable = New PELDATECDataSet1.tabellenmanagerDataTable()
+            Me.Adapter.Fill(dataTable)
+            Return dataTable
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")>  _
+        Public Overloads Overridable Function Update(ByVal dataTable As PELDATECDataSet1.tabellenmanagerDataTable) As Integer
+            Return Me.Adapter.Update(dataTable)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")>  _
+        Public Overloads Overridable Function Update(ByVal dataSet As PELDATECDataSet1) As Integer
+            Return Me.Adapter.Update(dataSet, "tabellenmanager")
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")>  _
+        Public Overloads Overridable Function Update(ByVal dataRow As Global.System.Data.DataRow) As Integer
+            Return Me.Adapter.Update(New Global.System.Data.DataRow() {dataRow})
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter")>  _
+        Public Overloads Overridable Function Update(ByVal dataRows() As Global.System.Data.DataRow) As Integer
+            Return Me.Adapter.Update(dataRows)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Delete, true)>  _
+        Public Overloads Overridable Function Delete(ByVal Original_id As Integer, ByVal Original_Tabelle As String, ByVal Original_Spalten As String, ByVal Original_Alias As String, ByVal Original_LKZ As String) As Integer
+            Me.Adapter.DeleteCommand.Parameters(0).Value = CType(Original_id,Integer)
+            If (Original_Tabelle Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Original_Tabelle")
+            Else
+                Me.Adapter.DeleteCommand.Parameters(1).Value = CType(Original_Tabelle,String)
+            End If
+            If (Original_Spalten Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Original_Spalten")
+            Else
+                Me.Adapter.DeleteCommand.Parameters(2).Value = CType(Original_Spalten,String)
+            End If
+            If (Original_Alias Is Nothing) Then
+                Me.Adapter.DeleteCommand.Parameters(3).Value = CType(1,Object)
+                Me.Adapter.DeleteCommand.Parameters(4).Value = Global.System.DBNull.Value
+            Else
+                Me.Adapter.DeleteCommand.Parameters(3).Value = CType(0,Object)
+                Me.Adapter.DeleteCommand.Parameters(4).Value = CType(Original_Alias,String)
+            End If
+            If (Original_LKZ Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Original_LKZ")
+            Else
+                Me.Adapter.DeleteCommand.Parameters(5).Value = CType(Original_LKZ,String)
+            End If
+            Dim previousConnectionState As Global.System.Data.ConnectionState = Me.Adapter.DeleteCommand.Connection.State
+            If ((Me.Adapter.DeleteCommand.Connection.State And Global.System.Data.ConnectionState.Open)  _
+                        <> Global.System.Data.ConnectionState.Open) Then
+                Me.Adapter.DeleteCommand.Connection.Open
+            End If
+            Try 
+                Dim returnValue As Integer = Me.Adapter.DeleteCommand.ExecuteNonQuery
+                Return returnValue
+            Finally
+                If (previousConnectionState = Global.System.Data.ConnectionState.Closed) Then
+                    Me.Adapter.DeleteCommand.Connection.Close
+                End If
+            End Try
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Insert, true)>  _
+        Public Overloads Overridable Function Insert(ByVal Tabelle As String, ByVal Spalten As String, ByVal _Alias As String, ByVal LKZ As String) As Integer
+            If (Tabelle Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Tabelle")
+            Else
+                Me.Adapter.InsertCommand.Parameters(0).Value = CType(Tabelle,String)
+            End If
+            If (Spalten Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Spalten")
+            Else
+                Me.Adapter.InsertCommand.Parameters(1).Value = CType(Spalten,String)
+            End If
+            If (_Alias Is Nothing) Then
+                Me.Adapter.InsertCommand.Parameters(2).Value = Global.System.DBNull.Value
+            Else
+                Me.Adapter.InsertCommand.Parameters(2).Value = CType(_Alias,String)
+            End If
+            If (LKZ Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("LKZ")
+            Else
+                Me.Adapter.InsertCommand.Parameters(3).Value = CType(LKZ,String)
+            End If
+            Dim previousConnectionState As Global.System.Data.ConnectionState = Me.Adapter.InsertCommand.Connection.State
+            If ((Me.Adapter.InsertCommand.Connection.State And Global.System.Data.ConnectionState.Open)  _
+                        <> Global.System.Data.ConnectionState.Open) Then
+                Me.Adapter.InsertCommand.Connection.Open
+            End If
+            Try 
+                Dim returnValue As Integer = Me.Adapter.InsertCommand.ExecuteNonQuery
+                Return returnValue
+            Finally
+                If (previousConnectionState = Global.System.Data.ConnectionState.Closed) Then
+                    Me.Adapter.InsertCommand.Connection.Close
+                End If
+            End Try
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
+         Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.TableAdapter"),  _
+         Global.System.ComponentModel.DataObjectMethodAttribute(Global.System.ComponentModel.DataObjectMethodType.Update, true)>  _
+        Public Overloads Overridable Function Update(ByVal Tabelle As String, ByVal Spalten As String, ByVal _Alias As String, ByVal LKZ As String, ByVal Original_id As Integer, ByVal Original_Tabelle As String, ByVal Original_Spalten As String, ByVal Original_Alias As String, ByVal Original_LKZ As String) As Integer
+            If (Tabelle Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Tabelle")
+            Else
+                Me.Adapter.UpdateCommand.Parameters(0).Value = CType(Tabelle,String)
+            End If
+            If (Spalten Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Spalten")
+            Else
+                Me.Adapter.UpdateCommand.Parameters(1).Value = CType(Spalten,String)
+            End If
+            If (_Alias Is Nothing) Then
+                Me.Adapter.UpdateCommand.Parameters(2).Value = Global.System.DBNull.Value
+            Else
+                Me.Adapter.UpdateCommand.Parameters(2).Value = CType(_Alias,String)
+            End If
+            If (LKZ Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("LKZ")
+            Else
+                Me.Adapter.UpdateCommand.Parameters(3).Value = CType(LKZ,String)
+            End If
+            Me.Adapter.UpdateCommand.Parameters(4).Value = CType(Original_id,Integer)
+            If (Original_Tabelle Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Original_Tabelle")
+            Else
+                Me.Adapter.UpdateCommand.Parameters(5).Value = CType(Original_Tabelle,String)
+            End If
+            If (Original_Spalten Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Original_Spalten")
+            Else
+                Me.Adapter.UpdateCommand.Parameters(6).Value = CType(Original_Spalten,String)
+            End If
+            If (Original_Alias Is Nothing) Then
+                Me.Adapter.UpdateCommand.Parameters(7).Value = CType(1,Object)
+                Me.Adapter.UpdateCommand.Parameters(8).Value = Global.System.DBNull.Value
+            Else
+                Me.Adapter.UpdateCommand.Parameters(7).Value = CType(0,Object)
+                Me.Adapter.UpdateCommand.Parameters(8).Value = CType(Original_Alias,String)
+            End If
+            If (Original_LKZ Is Nothing) Then
+                Throw New Global.System.ArgumentNullException("Original_LKZ")
+            Else
+                Me.Adapter.UpdateCommand.Parameters(9).Value = CType(Original_LKZ,String)
+            End If
+            Dim previousConnectionState As Global.System.Data.ConnectionState = Me.Adapter.UpdateCommand.Connection.State
+            If ((Me.Adapter.UpdateCommand.Connection.State And Global.System.Data.ConnectionState.Open)  _
+                        <> Global.System.Data.ConnectionState.Open) Then
+                Me.Adapter.UpdateCommand.Connection.Open
+            End If
+            Try 
+                Dim returnValue As Integer = Me.Adapter.UpdateCommand.ExecuteNonQuery
+                Return returnValue
+            Finally
+                If (previousConnectionState = Global.System.Data.ConnectionState.Closed) Then
+                    Me.Adapter.UpdateCommand.Connection.Close
+                End If
+            End Try
+        End Function
+    End Class
+    
+End Namespace

@@ -1,0 +1,8 @@
+''' <summary>
+''' Has no FinalInvoice member, so convert to or from PreparedDocumentKind by name, not number.
+''' </summary>
+Public Enum StoredDocumentKind
+    Standard
+    Advance
+    Standing
+End Enum
