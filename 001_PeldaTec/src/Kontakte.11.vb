@@ -326,13 +326,5 @@ Partial Public Class Kontakte
 
     End Sub
 
-    ''' <summary>
-    ''' Wraps a value as a quoted MySQL string literal. Backslashes are doubled because MySQL reads
-    ''' them as escapes by default, and single quotes are doubled. For example, ab'c\d becomes
-    ''' 'ab''c\\d'. A Nothing value throws.
-    ''' </summary>
-    Private Shared Function SqlTextLiteral(value As String) As String
-        Return "'" & value.Replace("\", "\\").Replace("'", "''") & "'"
-    End Function
 
 End Class

@@ -273,14 +273,6 @@ Partial Public Class Kontakte
 
     End Sub
 
-    ''' <summary>
-    ''' Backslashes are doubled as well as quotes, since MySQL reads a backslash in a string literal
-    ''' as an escape by default; a trailing backslash would otherwise swallow the closing quote.
-    ''' Example: O'Neil\ becomes 'O''Neil\\'.
-    ''' </summary>
-    Private Shared Function SqlTextLiteral(ByVal value As String) As String
-        Return "'" & Replace(Replace(value, "\", "\\"), "'", "''") & "'"
-    End Function
 
     Private Sub Autospeichern2(ByRef er2 As String)
 

@@ -48,6 +48,117 @@ Partial Public Class PELDATECDataSet1
     
     <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
     Public Delegate Sub contentRowChangeEventHandler(ByVal sender As Object, ByVal e As contentRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub dauerspendenlisteRowChangeEventHandler(ByVal sender As Object, ByVal e As dauerspendenlisteRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub dokumenteRowChangeEventHandler(ByVal sender As Object, ByVal e As dokumenteRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub einrichtungRowChangeEventHandler(ByVal sender As Object, ByVal e As einrichtungRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub firmenspenderabfrageRowChangeEventHandler(ByVal sender As Object, ByVal e As firmenspenderabfrageRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub firmenspenderauswahlRowChangeEventHandler(ByVal sender As Object, ByVal e As firmenspenderauswahlRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub ibansucheRowChangeEventHandler(ByVal sender As Object, ByVal e As ibansucheRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub kampagnenRowChangeEventHandler(ByVal sender As Object, ByVal e As kampagnenRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub kategorieRowChangeEventHandler(ByVal sender As Object, ByVal e As kategorieRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub konfigurationRowChangeEventHandler(ByVal sender As Object, ByVal e As konfigurationRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub kontaktlisteRowChangeEventHandler(ByVal sender As Object, ByVal e As kontaktlisteRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub kontaktsucheRowChangeEventHandler(ByVal sender As Object, ByVal e As kontaktsucheRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub lagerlisteRowChangeEventHandler(ByVal sender As Object, ByVal e As lagerlisteRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub lastimportRowChangeEventHandler(ByVal sender As Object, ByVal e As lastimportRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub mitgliederlisteRowChangeEventHandler(ByVal sender As Object, ByVal e As mitgliederlisteRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub mitgliedsbeitraegeRowChangeEventHandler(ByVal sender As Object, ByVal e As mitgliedsbeitraegeRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub rechnungenRowChangeEventHandler(ByVal sender As Object, ByVal e As rechnungenRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub rechnungslisteRowChangeEventHandler(ByVal sender As Object, ByVal e As rechnungslisteRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub rechnungsliste1RowChangeEventHandler(ByVal sender As Object, ByVal e As rechnungsliste1RowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub sonstigedatenRowChangeEventHandler(ByVal sender As Object, ByVal e As sonstigedatenRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub spendenRowChangeEventHandler(ByVal sender As Object, ByVal e As spendenRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub spendenartRowChangeEventHandler(ByVal sender As Object, ByVal e As spendenartRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub spendenaufrufeRowChangeEventHandler(ByVal sender As Object, ByVal e As spendenaufrufeRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub spendenstatistikRowChangeEventHandler(ByVal sender As Object, ByVal e As spendenstatistikRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub spendenstatistikmonatlichRowChangeEventHandler(ByVal sender As Object, ByVal e As spendenstatistikmonatlichRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub spendenzweckRowChangeEventHandler(ByVal sender As Object, ByVal e As spendenzweckRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub spenderabfrageRowChangeEventHandler(ByVal sender As Object, ByVal e As spenderabfrageRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub spenderauswahlRowChangeEventHandler(ByVal sender As Object, ByVal e As spenderauswahlRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub statusRowChangeEventHandler(ByVal sender As Object, ByVal e As statusRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub tabellenmanagerRowChangeEventHandler(ByVal sender As Object, ByVal e As tabellenmanagerRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub umsatzstatistik_ausbildungRowChangeEventHandler(ByVal sender As Object, ByVal e As umsatzstatistik_ausbildungRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub veranstaltungenRowChangeEventHandler(ByVal sender As Object, ByVal e As veranstaltungenRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub veranstaltungsteilnehmerRowChangeEventHandler(ByVal sender As Object, ByVal e As veranstaltungsteilnehmerRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub veranstaltungsteilnehmerabfrageRowChangeEventHandler(ByVal sender As Object, ByVal e As veranstaltungsteilnehmerabfrageRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub verkaufsstatistikRowChangeEventHandler(ByVal sender As Object, ByVal e As verkaufsstatistikRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub verwaltungRowChangeEventHandler(ByVal sender As Object, ByVal e As verwaltungRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub zahlungsmethodeRowChangeEventHandler(ByVal sender As Object, ByVal e As zahlungsmethodeRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+    Public Delegate Sub zugriffsbeschraenkungenRowChangeEventHandler(ByVal sender As Object, ByVal e As zugriffsbeschraenkungenRowChangeEvent)
     
 
     <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _

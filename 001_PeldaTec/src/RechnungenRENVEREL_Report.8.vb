@@ -4,15 +4,10 @@ Imports System.Data.Common
 Imports System.Globalization
 Imports System.IO
 Imports Devart.Data.MySql
-Imports PeldaTec.RENVERELAppData2
 
 Partial Public Class RechnungenRENVEREL_Report
     Inherits Telerik.WinControls.UI.RadForm
 
-    Private Shared ReadOnly Property ReadTestServer As String
-    Private Shared ReadOnly Property ReadTestDatabase As String
-    Private Shared ReadOnly Property ReadTestPort As Integer
-    Private Shared ReadOnly Property ReadTestDataDirectory As String
 
     Private Sub InitializeGeneralPartialCorrectionOutput(data As RenverelInvoiceData, factory As Func(Of DbConnection), host As String, database As String, port As Integer, Optional fullCorrection As Boolean = False)
         ' Clearing earlier correction state first means an exception further down leaves no
