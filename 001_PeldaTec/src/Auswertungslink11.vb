@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.IO.File
 Imports System.Text
 Imports System.Text.Encoding
 Imports System.Configuration

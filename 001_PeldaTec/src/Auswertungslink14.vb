@@ -96,7 +96,7 @@ Public Class Auswertungslink14
     End Sub
 
 
-    Private Sub RadGridView23_ViewCellFormatting1(sender As Object, e As Telerik.WinControls.UI.CellFormattingEventArgs)
+    Private Sub RadGridView23_ViewCellFormatting1(sender As Object, e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles RadGridView23.ViewCellFormatting
         If TypeOf (e.CellElement) Is GridHeaderCellElement OrElse TypeOf (e.CellElement) Is GridGroupContentCellElement Then
             e.CellElement.BackColor = Color.LightGray
         End If

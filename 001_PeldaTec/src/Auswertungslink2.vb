@@ -225,4 +225,9 @@ Lab1:   Dim Message As String = "Bitte einen Filternamen eingeben (z. B. Weihnac
 
         End Select
     End Sub
+    ''' <summary>Every cell gets 5 pixels of padding left and right, set on each formatting pass.</summary>
+    Private Sub RadGridView11_CellFormatting(sender As Object, e As Telerik.WinControls.UI.CellFormattingEventArgs)
+        e.CellElement.Padding = New System.Windows.Forms.Padding(5, 0, 5, 0)
+    End Sub
+
 End Class

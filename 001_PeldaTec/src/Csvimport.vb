@@ -78,7 +78,7 @@ Public Class Csvimport
                         If LTrim(RTrim(dt.Rows(i)(j).ToString())) <> "" Then
                             Dim mdate As Date
                             mdate = LTrim(RTrim(dt.Rows(i)(j).ToString()))
-                            values = values & AddValueParameter(cmd, Year(mdate) & "-" & Month(mdate) & "-" & Day(mdate)) & ","
+                            values = values & AddValueParameter(cmd, Year(mdate) & "-" & Month(mdate) & "-" & DateAndTime.Day(mdate)) & ","
                         Else
                             values = values & "Null,"
                         End If

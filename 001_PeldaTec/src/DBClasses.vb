@@ -12,11 +12,54 @@ Public Class DBClasses
     Dim strSQL As String
     Dim AppIniFile As String
 
-    Private Declare Auto Function GetPrivateProfileStringW Lib "kernel32" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String,
+    ' The ini file is read and written in the format of the Windows profile functions
+    ' ([Section] lines, Key=Value lines, names without regard to case), so the same file serves
+    ' on every system.
+    Private Function GetPrivateProfileStringW(ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String,
         ByVal lpReturnedString As System.Text.StringBuilder, ByVal nSize As Int32, ByVal lpFileName As String) As Int32
+        Dim value As String = lpDefault
+        If File.Exists(lpFileName) Then
+            Dim inSection As Boolean = False
+            For Each line As String In File.ReadAllLines(lpFileName, Encoding.Default)
+                Dim t As String = line.Trim()
+                If t.StartsWith("[") AndAlso t.EndsWith("]") Then
+                    inSection = String.Equals(t.Substring(1, t.Length - 2).Trim(), lpAppName, StringComparison.OrdinalIgnoreCase)
+                ElseIf inSection AndAlso t.Contains("=") AndAlso String.Equals(t.Substring(0, t.IndexOf("=")).Trim(), lpKeyName, StringComparison.OrdinalIgnoreCase) Then
+                    value = t.Substring(t.IndexOf("=") + 1).Trim()
+                    Exit For
+                End If
+            Next
+        End If
+        If value Is Nothing Then value = ""
+        If value.Length > nSize - 1 Then value = value.Substring(0, nSize - 1)
+        lpReturnedString.Clear().Append(value)
+        Return value.Length
+    End Function
 
-    Private Declare Function WritePrivateProfileStringA Lib "kernel32.dll" (ByVal lpSection As String, ByVal lpSetting As String,
+    Private Function WritePrivateProfileStringA(ByVal lpSection As String, ByVal lpSetting As String,
     ByVal lpValue As String, ByVal lpFileName As String) As Long
+        Dim lines As New List(Of String)
+        If File.Exists(lpFileName) Then lines.AddRange(File.ReadAllLines(lpFileName, Encoding.Default))
+        Dim sectionAt As Integer = -1, endAt As Integer = lines.Count
+        For i As Integer = 0 To lines.Count - 1
+            Dim t As String = lines(i).Trim()
+            If t.StartsWith("[") AndAlso t.EndsWith("]") Then
+                If sectionAt >= 0 Then endAt = i : Exit For
+                If String.Equals(t.Substring(1, t.Length - 2).Trim(), lpSection, StringComparison.OrdinalIgnoreCase) Then sectionAt = i
+            ElseIf sectionAt >= 0 AndAlso t.Contains("=") AndAlso String.Equals(t.Substring(0, t.IndexOf("=")).Trim(), lpSetting, StringComparison.OrdinalIgnoreCase) Then
+                lines(i) = lpSetting & "=" & lpValue
+                File.WriteAllLines(lpFileName, lines, Encoding.Default)
+                Return 1
+            End If
+        Next
+        If sectionAt < 0 Then
+            lines.Add("[" & lpSection & "]")
+            endAt = lines.Count
+        End If
+        lines.Insert(endAt, lpSetting & "=" & lpValue)
+        File.WriteAllLines(lpFileName, lines, Encoding.Default)
+        Return 1
+    End Function
 
 
 

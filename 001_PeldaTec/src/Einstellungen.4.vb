@@ -172,7 +172,7 @@ Partial Public Class Einstellungen
         DBPeldaTecName.Text = oDBClasses.IniRead("Konfiguration", "DBPeldaTecName")
 
         'd) User und Passwort für PELDATEC Benutzer für Webzugriff
-        PWRenverelMgtuser.Text = oDBClasses.IniRead("Konfiguration", "PWAchivuser")
+        PWRenverelMgtuser.Text = oDBClasses.IniRead("Konfiguration", "PWRenverelMgtuser")
 
         'e) Programmversion aus Ini lesen
         Programmversion = oDBClasses.IniRead("Konfiguration", "Programmversion")

@@ -192,7 +192,7 @@ Partial Public Class Einstellungen
                     End If
                     If oDRow("ColumnName") <> Autowert_Feld Then
                         If oDRow("ColumnName") = "Haltbarkeit" And valueDefault <> "" Then
-                            valueDefault = Left(CDate(valueDefault).ToString, 10)
+                            valueDefault = Strings.Left(CDate(valueDefault).ToString, 10)
                         End If
 
                         If Not IsDBNull(foundRows(i)(oDRow("ColumnName"))) Then
@@ -247,7 +247,7 @@ Partial Public Class Einstellungen
                         strSQL_Update = oDRow("ColumnName")
                     Else
                         If oDRow("ColumnName") = "Haltbarkeit" And strHelp <> "" Then
-                            strHelp = Left(CDate(strHelp).ToString, 10)
+                            strHelp = Strings.Left(CDate(strHelp).ToString, 10)
                         End If
                         Dim strHelp2 As String
                         strHelp2 = oDBClasses.BuildSQLValue(strSchemaColumn4, strHelp, False, foundRows(i).Item(oDRow("ColumnName")).GetType.ToString)
@@ -370,6 +370,23 @@ sofort_raus:
     Partial Public Class Item
         Private m_Description As String
         Private m_Id As Integer
+
+        Public Sub New(id As Integer, description As String)
+            m_Id = id
+            m_Description = description
+        End Sub
+
+        Public ReadOnly Property Id As Integer
+            Get
+                Return m_Id
+            End Get
+        End Property
+
+        Public ReadOnly Property Description As String
+            Get
+                Return m_Description
+            End Get
+        End Property
 
     End Class
 

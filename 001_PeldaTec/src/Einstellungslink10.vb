@@ -240,7 +240,7 @@ Partial Public Class Einstellungslink10
                 Items(maxcolumns, 1) = col.HeaderText.ToString
                 maxcolumns += 1
             Next
-            retresult = MainForm1.Editform1.ShowDialog(AktID, Items, Tabellenname, response, True)
+            retresult = Editform1.ShowDialog(AktID, Items, Tabellenname, response, True)
             User_Load(-2)
         End If
     End Sub
@@ -291,7 +291,7 @@ Partial Public Class Einstellungslink10
             response = ""
             message = "Soll der Datensatz wirklich gelöscht werden?"
             Dim retresult As DialogResult
-            retresult = MainForm1.JNInputBox.ShowDialog("Löschen bestätigen", message, "", response, True)
+            retresult = JNInputBox.ShowDialog("Löschen bestätigen", message, "", response, True)
             Select Case UCase(response)
                 Case "J"
                     Dim strSQL As String
@@ -313,4 +313,9 @@ Partial Public Class Einstellungslink10
             End Select
         End If
     End Sub
+    ''' <summary>Every cell gets 5 pixels of padding left and right, set on each formatting pass.</summary>
+    Private Sub RadGridView12_CellFormatting(sender As Object, e As Telerik.WinControls.UI.CellFormattingEventArgs)
+        e.CellElement.Padding = New System.Windows.Forms.Padding(5, 0, 5, 0)
+    End Sub
+
 End Class

@@ -342,4 +342,9 @@ Public Class Einstellungslink13
 
     End Sub
 
+    ''' <summary>Every cell gets 5 pixels of padding left and right, set on each formatting pass.</summary>
+    Private Sub RadGridView15_CellFormatting(sender As Object, e As Telerik.WinControls.UI.CellFormattingEventArgs)
+        e.CellElement.Padding = New System.Windows.Forms.Padding(5, 0, 5, 0)
+    End Sub
+
 End Class

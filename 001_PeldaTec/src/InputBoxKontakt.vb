@@ -7,7 +7,7 @@ Public Class InputBoxKontakt
     Dim oDBClasses As New DBClasses
     Dim oleConn1 As Devart.Data.MySql.MySqlConnection
 
-    Public Function ShowDialog(ByVal TitleText As String, ByVal PromptText As String,
+    Public Overloads Function ShowDialog(ByVal TitleText As String, ByVal PromptText As String,
     ByVal DefaultText As String, ByRef EnteredText As String,
     ByVal BlankValid As Boolean) As DialogResult
 

@@ -23,7 +23,7 @@ Partial Public Class Kontaktsingle
     Private Sub Kontaktsingle_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DocumentOutputChoice.EnsureTableAtStartup(Me)
         Load_DataBindings2 = False
-        Me.Height = CInt(Configuration.ConfigurationManager.AppSettings("height5"))
+        Me.Height = CInt(System.Configuration.ConfigurationManager.AppSettings("height5"))
         Me.Cursor = Cursors.WaitCursor
         ' Clears the shared invoice, registration and donation numbers, so a selection made in a
         ' previously opened contact form does not carry over.
@@ -426,25 +426,25 @@ Partial Public Class Kontaktsingle
         RadButton1.ButtonElement.ToolTipText = "Anrede erzeugen und in das Feld 'Briefanrede' kopieren. Anschließend muss der Kontakt gespeichert werden!"
         ' All tab contents share this panel and are placed at (0,0) with the same size. Each one
         ' starts hidden, and only the first active link is made visible later.
-        RadPanel1.Height = CInt(Configuration.ConfigurationManager.AppSettings("height1"))
+        RadPanel1.Height = CInt(System.Configuration.ConfigurationManager.AppSettings("height1"))
         RadPanel1.Width = 1425
         RadPanel1.Location = New Point(0, 478)
         RadPanel1.Visible = True
         If MainForm1.docdigital = False Then
             ' AppSettings returns a string. VB converts it to a number before subtracting, so
             ' "400" gives 399.
-            SplitContainer1.Height = CInt(Configuration.ConfigurationManager.AppSettings("height1") - 1)
+            SplitContainer1.Height = CInt(System.Configuration.ConfigurationManager.AppSettings("height1") - 1)
             SplitContainer1.Location = New Point(0, 0)
             SplitContainer1.Visible = False
         Else
-            RadPanel9.Height = CInt(Configuration.ConfigurationManager.AppSettings("height1") - 1)
+            RadPanel9.Height = CInt(System.Configuration.ConfigurationManager.AppSettings("height1") - 1)
             RadPanel9.Location = New Point(0, 0)
             RadPanel9.Visible = False
             RadGridView2.Visible = False
             RadGridView2.Location = New Point(0, 0)
-            RadGridView2.Height = CInt(Configuration.ConfigurationManager.AppSettings("height1") - 1)
+            RadGridView2.Height = CInt(System.Configuration.ConfigurationManager.AppSettings("height1") - 1)
         End If
-        RadGridView1.Height = CInt(Configuration.ConfigurationManager.AppSettings("height1"))
+        RadGridView1.Height = CInt(System.Configuration.ConfigurationManager.AppSettings("height1"))
         RadGridView1.Width = 1425
         RadGridView1.Location = New Point(0, 0)
         RadGridView1.Visible = False
@@ -514,13 +514,13 @@ Partial Public Class Kontaktsingle
         ' The handler is attached here, after the command columns exist. Attaching it again
         ' elsewhere would run it twice per click.
         AddHandler RadGridView1.CommandCellClick, AddressOf RadGridView1_CommandCellClick
-        RadPanel2.Height = CInt(Configuration.ConfigurationManager.AppSettings("height1"))
+        RadPanel2.Height = CInt(System.Configuration.ConfigurationManager.AppSettings("height1"))
         RadPanel2.Width = 1425
         RadPanel2.Location = New Point(0, 0)
         RadPanel2.Visible = False
         RadBindingNavigator2.Visible = False
 
-        RadPanel3.Height = CInt(Configuration.ConfigurationManager.AppSettings("height1"))
+        RadPanel3.Height = CInt(System.Configuration.ConfigurationManager.AppSettings("height1"))
         RadPanel3.Width = 1425
         RadPanel3.Location = New Point(0, 0)
         RadPanel3.Visible = False
@@ -529,7 +529,7 @@ Partial Public Class Kontaktsingle
 
         CommandBarStripElement1.Visibility = ElementVisibility.Hidden
 
-        RadGridView17.Height = CInt(Configuration.ConfigurationManager.AppSettings("height1"))
+        RadGridView17.Height = CInt(System.Configuration.ConfigurationManager.AppSettings("height1"))
         RadGridView17.Width = 1425
         RadGridView17.Location = New Point(0, 0)
         RadGridView17.Visible = False
@@ -549,7 +549,7 @@ Partial Public Class Kontaktsingle
         ' defined.
         RadGridView17.MasterTemplate.Columns.Move(RadGridView17.MasterTemplate.Columns.Count - 1, 0)
 
-        RadGridView18.Height = CInt(Configuration.ConfigurationManager.AppSettings("height1"))
+        RadGridView18.Height = CInt(System.Configuration.ConfigurationManager.AppSettings("height1"))
         RadGridView18.Width = 1425
         RadGridView18.Location = New Point(0, 0)
         RadGridView18.Visible = False
@@ -567,7 +567,7 @@ Partial Public Class Kontaktsingle
         RadGridView18.MasterTemplate.Columns.Add(gridColumn29)
         RadGridView18.MasterTemplate.Columns.Move(RadGridView18.MasterTemplate.Columns.Count - 1, 0)
 
-        RadGridView19.Height = CInt(Configuration.ConfigurationManager.AppSettings("height1"))
+        RadGridView19.Height = CInt(System.Configuration.ConfigurationManager.AppSettings("height1"))
         RadGridView19.Width = 1425
         RadGridView19.Location = New Point(0, 0)
         RadGridView19.Visible = False
@@ -663,7 +663,7 @@ Partial Public Class Kontaktsingle
 
         AddHandler RadGridView19.CommandCellClick, AddressOf RadGridView19_CommandCellClick
 
-        RadGridView3.Height = CInt(Configuration.ConfigurationManager.AppSettings("height1"))
+        RadGridView3.Height = CInt(System.Configuration.ConfigurationManager.AppSettings("height1"))
         RadGridView3.Width = 1425
         RadGridView3.Location = New Point(0, 0)
         RadGridView3.Visible = False
@@ -681,7 +681,7 @@ Partial Public Class Kontaktsingle
         Me.RadGridView3.MasterTemplate.Columns.Add(gridColumn5)
         Me.RadGridView3.MasterTemplate.Columns.Move(RadGridView3.MasterTemplate.Columns.Count - 1, 0)
 
-        RadGridView4.Height = CInt(Configuration.ConfigurationManager.AppSettings("height1"))
+        RadGridView4.Height = CInt(System.Configuration.ConfigurationManager.AppSettings("height1"))
         RadGridView4.Width = 1425
         RadGridView4.Location = New Point(0, 0)
         RadGridView4.Visible = False

@@ -94,13 +94,13 @@ Partial Public Class RechnungenRENVEREL_Report
                 ' Left(Now.ToString, 10) takes the first ten characters of the current-culture
                 ' timestamp. That is the date only where the culture writes the date in ten
                 ' characters.
-                report5.Name = "Angebot_RENVEREL_A" & Trim(MainForm1.AktANr) & " vom " & Left(Now.ToString, 10)
+                report5.Name = "Angebot_RENVEREL_A" & Trim(MainForm1.AktANr) & " vom " & Strings.Left(Now.ToString, 10)
             End If
 
             If (MainForm1.RPrint = True) Or (MainForm1.RPrint_Blanko = True) Then
                 ' This comes after the quote name, so when both the quote and invoice flags are
                 ' set, the invoice name wins.
-                report5.Name = "Rechnung_RENVEREL_R" & Trim(MainForm1.AktReNr) & " vom " & Left(Now.ToString, 10)
+                report5.Name = "Rechnung_RENVEREL_R" & Trim(MainForm1.AktReNr) & " vom " & Strings.Left(Now.ToString, 10)
             End If
 
             Me.ReportViewer1.ReportSource = oDBClasses.CreateReportSource(report5)
@@ -129,17 +129,17 @@ Partial Public Class RechnungenRENVEREL_Report
             End If
 
             If ((MainForm1.LPrint = True) Or (MainForm1.LPrint_Blanko = True)) And MainForm1.Lizname = "BDPFAKT" Then
-                report6.Name = "Angebot_A" & Trim(MainForm1.AktANr) & " vom " & Left(Now.ToString, 10)
+                report6.Name = "Angebot_A" & Trim(MainForm1.AktANr) & " vom " & Strings.Left(Now.ToString, 10)
             End If
 
             ' Under PELDATEC the L flags produce a delivery note, while under BDPFAKT they produce
             ' a quote. An invoice flag below overrides both names.
             If ((MainForm1.LPrint = True) Or (MainForm1.LPrint_Blanko = True)) And MainForm1.Lizname = "PELDATEC" Then
-                report6.Name = "Lieferschein_L" & Trim(MainForm1.AktANr) & " vom " & Left(Now.ToString, 10)
+                report6.Name = "Lieferschein_L" & Trim(MainForm1.AktANr) & " vom " & Strings.Left(Now.ToString, 10)
             End If
 
             If (MainForm1.RPrint = True) Or (MainForm1.RPrint_Blanko = True) Then
-                report6.Name = "Rechnung_R" & Trim(MainForm1.AktReNr) & " vom " & Left(Now.ToString, 10)
+                report6.Name = "Rechnung_R" & Trim(MainForm1.AktReNr) & " vom " & Strings.Left(Now.ToString, 10)
             End If
 
             Me.ReportViewer1.ReportSource = oDBClasses.CreateReportSource(report6)
@@ -410,11 +410,11 @@ Partial Public Class RechnungenRENVEREL_Report
                 ' two-digit year, then "00", then the counter padded to four digits. Counter 42
                 ' gives yy & "00" & "0042". Counter 12345 keeps only its last four digits and
                 ' gives yy & "00" & "2345".
-                AktANr2 = Right(CStr(Year(Now)), 2) & "00"
+                AktANr2 = Strings.Right(CStr(Year(Now)), 2) & "00"
                 If AktANr1 <= 9 Then AktANr2 = AktANr2 & "000" & CStr(AktANr1)
                 If AktANr1 > 9 And AktANr1 <= 99 Then AktANr2 = AktANr2 & "00" & CStr(AktANr1)
                 If AktANr1 > 99 And AktANr1 <= 999 Then AktANr2 = AktANr2 & "0" & CStr(AktANr1)
-                If AktANr1 > 999 Then AktANr2 = AktANr2 & Right(CStr(AktANr1), 4)
+                If AktANr1 > 999 Then AktANr2 = AktANr2 & Strings.Right(CStr(AktANr1), 4)
                 ' The counter is stored before the invoice row is updated. If the next update
                 ' fails, the counter stays advanced and no invoice carries that number.
                 commandstring1 = "UPDATE Verwaltung SET ANR=" & AktANr1 & " WHERE ID=1 "

@@ -1,3 +1,4 @@
+Imports PeldaTec.RenverelNumberedPartialCorrectionTest
 Imports PeldaTec.RenverelInvoiceRules
 
 Public NotInheritable Class RenverelNumberedPartialCorrectionTest

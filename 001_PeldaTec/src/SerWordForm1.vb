@@ -1,4 +1,3 @@
-Imports System.IO.File
 Imports System.IO
 Imports Telerik.WinControls.UI
 Imports Telerik.WinForms.Documents.Model
@@ -102,7 +101,7 @@ Public Class SerWordForm1
                 ' The chosen template is copied to a fixed working file. Removing "peldatec.ini"
                 ' from Clientpfad leaves its folder, e.g. "C:\Prog\peldatec.ini" becomes
                 ' "C:\Prog\SerbriefFile.docx". The loop below reads only this copy.
-                My.Computer.FileSystem.CopyFile(docpath, Replace(Configuration.ConfigurationManager.AppSettings("Clientpfad"), "peldatec.ini", "") + "SerbriefFile.docx", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+                My.Computer.FileSystem.CopyFile(docpath, Replace(ConfigurationManager.AppSettings("Clientpfad"), "peldatec.ini", "") + "SerbriefFile.docx", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
             End If
             If MainForm1.docdigital = True Then
                 Dim Result1 As String = ""
@@ -121,7 +120,7 @@ Public Class SerWordForm1
                 Me.oDBClasses.LoadDocFromDb(speicherort, strErgebnis)
                 ' In docdigital mode the template is fetched from the database to a local file and
                 ' then copied to the same working file as in local mode.
-                My.Computer.FileSystem.CopyFile(speicherort, Replace(Configuration.ConfigurationManager.AppSettings("Clientpfad"), "peldatec.ini", "") + "SerbriefFile.docx", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+                My.Computer.FileSystem.CopyFile(speicherort, Replace(ConfigurationManager.AppSettings("Clientpfad"), "peldatec.ini", "") + "SerbriefFile.docx", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
 
             End If
 
@@ -148,7 +147,7 @@ Public Class SerWordForm1
 
                 ' The working copy is imported again for every contact, so each letter starts with
                 ' all placeholders present and nothing from the previous contact carries over.
-                Using temp As Stream = File.OpenRead(Replace(Configuration.ConfigurationManager.AppSettings("Clientpfad"), "peldatec.ini", "") + "SerbriefFile.docx")
+                Using temp As Stream = File.OpenRead(Replace(ConfigurationManager.AppSettings("Clientpfad"), "peldatec.ini", "") + "SerbriefFile.docx")
                     sourceDocument.Document = radPathE.Import(temp)
                 End Using
                 ReplaceAllMatches("#DATUM#", Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Now, 10))

@@ -20,7 +20,7 @@ Public Class Sql2maria
                 strsql = strsql + "`" + ColName + "`" + ","
             End If
         Next
-        strsql = Left(strsql, Len(strsql) - 1)
+        strsql = Strings.Left(strsql, Len(strsql) - 1)
         strsql = strsql + ") "
         'Alle Zeilen nach MariaDB kopieren
         Dim Result As String = ""
@@ -113,7 +113,7 @@ Public Class Sql2maria
                         End If
                     End If
                 Next
-                values = Left(values, Len(values) - 1)
+                values = Strings.Left(values, Len(values) - 1)
                 values = values + ") "
                 Dim myexeclsql As String = strsql + values
 

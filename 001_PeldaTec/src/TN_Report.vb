@@ -50,7 +50,7 @@ Public Class TN_Report
         Else
             Button1.Visible = False
         End If
-        If MainForm1.RPrint = True Then
+        If MainForm1.VA_TNPrint = True Then
             ' This name becomes the attachment and file name. Now.ToString adds spaces, dots and
             ' colons, which pdfsave strips.
             report1.Name = "Teilnahmebestätigung_vom " & Now.ToString()

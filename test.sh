@@ -1,0 +1,35 @@
+#!/usr/bin/env bash
+# Builds everything, starts the private MariaDB and the stand-in servers, runs every test under
+# Mono inside a virtual X display, and ends with the line "N passed, N failed".
+set -uo pipefail
+top=$(cd "$(dirname "$0")" && pwd); cd "$top"
+run=$top/.run; mkdir -p "$run"
+export MONO_IOMAP=all LANG=de_DE.UTF-8 WELLARIA_TELEMETRY=0
+export PELDATEC_RUN="$run" PELDATEC_DB_PORT=3307
+
+projects=(002_WellaRia/WellaRia.Tests/WellaRia.Tests.csproj 001_PeldaTec/PeldaTec.Tests/PeldaTec.Tests.vbproj)
+for p in "${projects[@]}"; do
+  [ -f "$p" ] || continue
+  dotnet build "$p" -nologo -v:q -c Debug || { echo "build failed: $p"; echo "0 passed, 1 failed"; exit 1; }
+done
+
+scripts/mariadb.sh start "$run" "$PELDATEC_DB_PORT" >/dev/null
+[ -x stubs/servers/start-servers.sh ] && stubs/servers/start-servers.sh "$run" >/dev/null
+
+runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472 2>/dev/null)
+passed=0; failed=0
+for p in "${projects[@]}"; do
+  [ -f "$p" ] || continue
+  name=$(basename "$p"); name=${name%.*}
+  dll=$(dirname "$p")/bin/Debug/net48/$name.dll
+  xml=$run/$name.xml; rm -f "$xml"
+  xvfb-run -a -s "-screen 0 1920x1080x24" mono "$runner/xunit.console.exe" "$dll" -noshadow -parallel none -xml "$xml"
+  if [ -f "$xml" ]; then
+    read -r p f < <(python3 -c "import sys,xml.etree.ElementTree as E; a=E.parse(sys.argv[1]).getroot().find('assembly'); print(int(a.get('passed')), int(a.get('failed'))+int(a.get('errors',0)))" "$xml")
+    passed=$((passed + p)); failed=$((failed + f))
+  else
+    failed=$((failed + 1))
+  fi
+done
+echo "$passed passed, $failed failed"
+[ "$failed" -eq 0 ]
