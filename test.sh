@@ -14,7 +14,8 @@ for p in "${projects[@]}"; do
 done
 
 scripts/mariadb.sh start "$run" "$PELDATEC_DB_PORT" >/dev/null
-[ -x stubs/servers/start-servers.sh ] && stubs/servers/start-servers.sh "$run" >/dev/null
+stubs/servers/start-servers.sh "$run" >/dev/null
+stubs/Mustang/install.sh 001_PeldaTec/PeldaTec.Tests/bin/Debug/net48
 
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472 2>/dev/null)
 passed=0; failed=0

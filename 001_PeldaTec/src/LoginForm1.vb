@@ -161,7 +161,7 @@ Public Class LoginForm1
 
         Dim myProcess As Process
 
-        Dim fullPath As String = "https://vendor.example/downloads/PeldaTec_Hilfe.pdf"
+        Dim fullPath As String = System.Configuration.ConfigurationManager.AppSettings("Hilfelink")
 
         If My.Computer.FileSystem.FileExists("C:\Program Files (x86)\Google\Chrome\Application\chrome.exe") Then
             myProcess = New Process()

@@ -424,7 +424,7 @@ Public Class Shopifyexport
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Call Process.Start("http://10.178.134.3:8080/Admin/ProductSyncRun.aspx")
+        Call Process.Start(System.Configuration.ConfigurationManager.AppSettings("ShopifySyncUrl"))
     End Sub
 
     Private Sub ImporttoMaria(fname As String)

@@ -50,7 +50,7 @@ Public Class Wortmannimport
 
         Dim FileListWort As List(Of String) = New List(Of String)
         Dim m_ExceptionInfo As System.Exception = Nothing
-        FileListWort = ListRemoteFiles("ftp://ftp.wortmann.de/Preisliste/", "<FTP_USER>", "<FTP_PASSWORD>", m_ExceptionInfo)
+        FileListWort = ListRemoteFiles(ConfigurationManager.AppSettings("WortmannFtp"), "<FTP_USER>", "<FTP_PASSWORD>", m_ExceptionInfo)
 
 
         If FileListWort.Count = 0 Then
@@ -129,7 +129,7 @@ Public Class Wortmannimport
 
             For i = 0 To FileListWort.Count - 1
 
-                request = System.Net.WebRequest.Create("ftp://ftp.wortmann.de/Preisliste/" & FileListWort.Item(i))
+                request = System.Net.WebRequest.Create(ConfigurationManager.AppSettings("WortmannFtp") & FileListWort.Item(i))
 
                 request.Method = System.Net.WebRequestMethods.Ftp.DownloadFile
                 request.Credentials = New System.Net.NetworkCredential("<FTP_USER>", "<FTP_PASSWORD>")
