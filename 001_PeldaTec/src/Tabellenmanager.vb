@@ -1,5 +1,4 @@
 Imports System.Data
-Imports System.IO.FileInfo
 Imports System.Configuration
 Imports Devart.Data.MySql
 Imports Telerik.WinControls
