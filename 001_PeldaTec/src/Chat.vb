@@ -87,7 +87,7 @@ Public Class Chat
 
         ' Leaving here also skips creating the client and attaching SendMessage below.
         If String.IsNullOrWhiteSpace(AiServiceUrl) Then
-            RadMessageBox.Show("Die URL des renverel KI-Service ist nicht konfiguriert.", "renverel KI-Assistent")
+            Telerik.WinControls.RadMessageBox.Show("Die URL des renverel KI-Service ist nicht konfiguriert.", "renverel KI-Assistent")
             Exit Sub
         End If
 

@@ -78,7 +78,7 @@ Public Class Editform2
         ' A non-empty return string is an error. The dialog then stays open with the edits intact.
         Dim errormessage As String = oDBClasses.Update_EditformDatensatzMySQL(Me.Controls, Tablename, Datafields, Textbox(1).Text, Textbox(1).Name, False, Field_Tablebindings)
         If errormessage <> "" Then
-            RadMessageBox.Show(errormessage, "Information")
+            Telerik.WinControls.RadMessageBox.Show(errormessage, "Information")
             Me.Cursor = Cursors.Default : Exit Sub
         End If
         DialogResult = DialogResult.OK

@@ -270,7 +270,7 @@ Partial Public Class Einstellungslink10
             strSQL = "INSERT Benutzerfilter (Filtername,Filter,Status) VALUES('',Null,'aktiv')"
             ErrorF1 = oDBClasses.ExecSQLSQLMySql(strSQL)
             If ErrorF1 <> "" Then
-                RadMessageBox.Show(ErrorF1, "Information")
+                Telerik.WinControls.RadMessageBox.Show(ErrorF1, "Information")
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
@@ -301,7 +301,7 @@ Partial Public Class Einstellungslink10
                     ErrorF = oDBClasses.ExecSQLSQLMySql(strSQL)
 
                     If ErrorF <> "" Then
-                        RadMessageBox.Show(ErrorF, "Information")
+                        Telerik.WinControls.RadMessageBox.Show(ErrorF, "Information")
                         e.Cancel = True
                         Exit Sub
                     Else
