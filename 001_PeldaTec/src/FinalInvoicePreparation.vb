@@ -117,7 +117,7 @@ Public NotInheritable Class FinalInvoicePreparation
         ' The offer must be unnumbered (invoice number 0) and have rows, and its context must be
         ' an unnumbered offer.
         If offer Is Nothing OrElse offer.InvoiceNumber <> 0L OrElse offer.Rows Is Nothing OrElse
-           offer.Rows.Rows.Count = 0 OrElse offerContext Is Nothing OrElse offerContext.Kind <> StoredDocumentKind.Offer OrElse
+           offer.Rows.Rows.Count = 0 OrElse offerContext Is Nothing OrElse offerContext.Kind <> StoredDocumentKind.Standard OrElse
            offerContext.IsNumbered Then
             Throw New InvalidOperationException("Unnummeriertes Standardangebot für die vollständige Leistung erforderlich.")
         End If
@@ -153,7 +153,7 @@ Public NotInheritable Class FinalInvoicePreparation
                                              sources As IList(Of RenverelInvoiceData), contexts As IList(Of StoredDocumentContext)) As FinalInvoicePreparation
         ' The snapshot number must be "R" plus the invoice number, e.g. 42 gives "R42".
         If data Is Nothing OrElse context Is Nothing OrElse full Is Nothing OrElse
-           Not context.IsNumbered OrElse context.Kind <> StoredDocumentKind.Offer OrElse data.InvoiceNumber <= 0L OrElse
+           Not context.IsNumbered OrElse context.Kind <> StoredDocumentKind.Standard OrElse data.InvoiceNumber <= 0L OrElse
            full.Number <> "R" & data.InvoiceNumber.ToString(CultureInfo.InvariantCulture) Then
             Throw New InvalidOperationException("Nummerierte Schlussrechnung erforderlich.")
         End If

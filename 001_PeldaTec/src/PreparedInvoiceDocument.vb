@@ -10,6 +10,6 @@ End Interface
 Public Enum PreparedDocumentKind
     Standard
     Advance
-    FinalInvoice
+    FinalWithDownPayments
     Standing
 End Enum

@@ -56,6 +56,16 @@ Partial Public Class RechnungenRENVEREL_Report
         Return documentFactory()
     End Function
 
+    Private Function RenderPdfDocumentWithReportSource(source As InstanceReportSource) As Byte()
+        ' Report5 renders with its euro fallback for the PDF fonts, the other reports as they are.
+        Dim invoiceReport = TryCast(source.ReportDocument, Report5)
+        Using If(invoiceReport Is Nothing, Nothing, invoiceReport.BeginPdfEuroFallback())
+            Dim result = New Telerik.Reporting.Processing.ReportProcessor().RenderReport("PDF", source, Nothing)
+            If result.HasErrors Then Throw New InvalidOperationException("Der Beleg konnte nicht vollständig als PDF erzeugt werden.")
+            Return result.DocumentBytes
+        End Using
+    End Function
+
     Public Sub New()
         InitializeComponent()
         ' The German texts are applied after InitializeComponent, because the viewer exists only

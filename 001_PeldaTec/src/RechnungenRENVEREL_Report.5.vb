@@ -161,6 +161,43 @@ Partial Public Class RechnungenRENVEREL_Report
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The deferred save queued by QueueRegularReport5ViewerExport. The context is checked again
+    ''' when the call runs, after the dialog and after rendering; the pending flag is cleared on
+    ''' every path.
+    ''' </summary>
+    Private Sub SaveRegularReport5ViewerPdf(ByVal expectedReport As Report5, ByVal frozenName As String)
+        Try
+            ' The form can be closed between queuing and running.
+            If IsDisposed OrElse Disposing Then Return
+            RequireRegularReport5PdfContext(expectedReport, frozenName)
+            Using savePdf As New SaveFileDialog()
+                savePdf.Title = "Report5: PDF speichern"
+                savePdf.Filter = "PDF (*.pdf)|*.pdf"
+                savePdf.DefaultExt = "pdf"
+                savePdf.AddExtension = True
+                savePdf.RestoreDirectory = True
+                ' The report name may carry a date with separators that a file name cannot hold.
+                savePdf.FileName = String.Join("_", frozenName.Split(Path.GetInvalidFileNameChars())) & ".pdf"
+                If savePdf.ShowDialog(Me) <> DialogResult.OK Then Return
+                Dim selectedPath = Path.GetFullPath(savePdf.FileName)
+                RequireRegularReport5PdfContext(expectedReport, frozenName)
+                Cursor = Cursors.WaitCursor
+                Dim pdf = RenderPdfDocument(expectedReport)
+                RequireRegularReport5PdfContext(expectedReport, frozenName)
+                InvoiceFileSystemStorage.SaveChosenPdf(selectedPath, pdf)
+                Cursor = Cursors.Default
+                MessageBox.Show(Me, "Die PDF wurde gespeichert." & Environment.NewLine & selectedPath, "Report5")
+            End Using
+        Catch exception As Exception
+            MessageBox.Show(Me, "PDF-Ausgabe angehalten (" & exception.GetType().Name & "). Bitte den Beleg erneut oeffnen.",
+                            "Report5")
+        Finally
+            [Cursor] = Cursors.Default
+            Interlocked.Exchange(invoiceViewerExportPending, 0)
+        End Try
+    End Sub
+
     Private Function RequireOfferDisketteTestContext(ByVal expectedReport As Report5,
                                                      Optional ByVal expectedNumber As Long = 0) As Long
         Dim testFile = Path.Combine(ReadTestDataDirectory, "normal-output-test.enabled")

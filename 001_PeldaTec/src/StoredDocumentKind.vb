@@ -1,5 +1,5 @@
 ''' <summary>
-''' Has no FinalInvoice member, so convert to or from PreparedDocumentKind by name, not number.
+''' Has no FinalWithDownPayments member, so convert to or from PreparedDocumentKind by name, not number.
 ''' </summary>
 Public Enum StoredDocumentKind
     Standard
