@@ -20,7 +20,7 @@ Namespace GermanLocalizations
                 Case "SaveMenuItem"
                     Return "Speichern"
                 Case "RemoveMenuItem"
-                    Return "Entfernen"
+                    Return "Löschen"
                 Case "EditMenuItem"
                     Return "Bild bearbeiten"
                 ' Also the proposed file name when an image is saved.
