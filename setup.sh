@@ -2,7 +2,7 @@
 # Installs what this machine lacks to build, test and run PeldaTec (Debian packages). Idempotent.
 set -euo pipefail
 pkgs=(mono-complete libgdiplus xvfb xauth x11-utils imagemagick fonts-dejavu-core
-      mariadb-server mariadb-client python3-aiosmtpd python3-pyftpdlib openssl ca-certificates)
+      mariadb-server mariadb-client xdg-utils python3-aiosmtpd python3-pyftpdlib openssl ca-certificates)
 missing=()
 for p in "${pkgs[@]}"; do
   dpkg-query -W -f='${Status}' "$p" 2>/dev/null | grep -q "install ok installed" || missing+=("$p")

@@ -157,7 +157,7 @@ Public Class Bankimport
 
 
                         sAMount = Replace(Replace(Trim(s.Lines(i).Amount.ToString), ".", ""), ",", ".") 'Spendensumme 
-                        sTag_Der_Zuwendung = Strings.Left(s.Lines(i).ValueDate.ToString, 10)
+                        sTag_Der_Zuwendung = s.Lines(i).ValueDate.ToString("yyyy-MM-dd")
                         If LFZ_Statement_cr_lfd_Datensatz = 0 Then
                             If Strings.Left(oDBClasses.feldreadMySQL("Lastimport", "Konto", "'" & Konto_Import & "'", "Last_Import"), 10) <> "" Then
                                 If Not CDate(sTag_Der_Zuwendung) > CDate(Strings.Left(oDBClasses.feldreadMySQL("Lastimport", "Konto", "'" & Konto_Import & "'", "Last_Import"), 10)) Then
