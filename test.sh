@@ -4,8 +4,11 @@
 set -uo pipefail
 top=$(cd "$(dirname "$0")" && pwd); cd "$top"
 run=$top/.run; mkdir -p "$run"
-export MONO_IOMAP=all LANG=de_DE.UTF-8 WELLARIA_TELEMETRY=0
-export PELDATEC_RUN="$run" PELDATEC_DB_PORT=3307
+# the program's ini file, trial data and trusted certificates of a test run stay in the run folder
+export XDG_DATA_HOME=$run/home/data XDG_CONFIG_HOME=$run/home/config
+mkdir -p "$XDG_DATA_HOME" "$XDG_CONFIG_HOME"
+export MONO_IOMAP=all WELLARIA_TELEMETRY=0
+export PELDATEC_RUN="$run" PELDATEC_DB_PORT=${PELDATEC_DB_PORT:-3307} PELDATEC_MAILBOX=${PELDATEC_MAILBOX:-$run/mail.mbox}
 
 projects=(002_WellaRia/WellaRia.Tests/WellaRia.Tests.csproj 001_PeldaTec/PeldaTec.Tests/PeldaTec.Tests.vbproj)
 for p in "${projects[@]}"; do
@@ -24,7 +27,9 @@ for p in "${projects[@]}"; do
   name=$(basename "$p"); name=${name%.*}
   dll=$(dirname "$p")/bin/Debug/net48/$name.dll
   xml=$run/$name.xml; rm -f "$xml"
-  xvfb-run -a -s "-screen 0 1920x1080x24" mono "$runner/xunit.console.exe" "$dll" -noshadow -parallel none -xml "$xml"
+  # the runner sits beside the tests, so the program finds its images and files in its own folder
+  cp -u "$runner"/* "$(dirname "$dll")/"
+  (cd "$(dirname "$dll")" && LANG=de_DE.UTF-8 xvfb-run -a -s "-screen 0 1920x1080x24" mono xunit.console.exe "$name.dll" -noshadow -parallel none -xml "$xml")
   if [ -f "$xml" ]; then
     read -r p f < <(python3 -c "import sys,xml.etree.ElementTree as E; a=E.parse(sys.argv[1]).getroot().find('assembly'); print(int(a.get('passed')), int(a.get('failed'))+int(a.get('errors',0)))" "$xml")
     passed=$((passed + p)); failed=$((failed + f))

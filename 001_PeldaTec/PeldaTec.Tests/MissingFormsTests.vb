@@ -16,7 +16,7 @@ Public Class MissingFormsTests
     End Sub
 
     Private Shared Function Connection() As Devart.Data.MySql.MySqlConnection
-        Dim login = Ui.DefaultForm("LoginForm1")
+        Dim login = DatabaseTestUi.DefaultForm("LoginForm1")
         Dim text As String = System.Configuration.ConfigurationManager.ConnectionStrings("PeldaTec.My.MySettings.PELDATECConnectionString1").ConnectionString
         text = Replace(Replace(Replace(Replace(text, "XXX", login.Servername), "YYY", login.DBPeldaTecName), "ZZZ", login.Port), "PPP", login.PWRenverelMgtuser)
         Dim con As New Devart.Data.MySql.MySqlConnection(text)
@@ -48,17 +48,17 @@ Public Class MissingFormsTests
                 Dim box = Application.OpenForms.OfType(Of PeldaTec.InputBoxFilter)().FirstOrDefault(Function(f) f.Visible)
                 If box Is Nothing Then Return
                 timer.Stop()
-                Dim list = DirectCast(Ui.Part(box, "RadDropDownList1"), ComboBox)
+                Dim list = DirectCast(DatabaseTestUi.Part(box, "RadDropDownList1"), ComboBox)
                 For i = 0 To list.Items.Count - 1
                     seen.Add(list.GetItemText(list.Items(i)))
                 Next
                 list.SelectedIndex = list.FindStringExact(pick)
-                DirectCast(Ui.Part(box, "But_OK"), Button).PerformClick()
+                DirectCast(DatabaseTestUi.Part(box, "But_OK"), Button).PerformClick()
             End Sub
         timer.Start()
         Dim entered As String = ""
         Try
-            Ui.DefaultForm("InputBoxFilter").ShowDialog(title, "Bitte wählen Sie einen Filternamen aus:", defaultText, entered, True)
+            DatabaseTestUi.DefaultForm("InputBoxFilter").ShowDialog(title, "Bitte wählen Sie einen Filternamen aus:", defaultText, entered, True)
         Finally
             timer.Dispose()
         End Try
@@ -113,7 +113,7 @@ Public Class MissingFormsTests
 
     Private Shared Function PdfText(report As Report) As String
         Dim result As RenderingResult = Nothing
-        Dim shown = Ui.WithDialogsClosed(Sub() result = New ReportProcessor().RenderReport("PDF", New InstanceReportSource With {.ReportDocument = report}, Nothing))
+        Dim shown = DatabaseTestUi.WithDialogsClosed(Sub() result = New ReportProcessor().RenderReport("PDF", New InstanceReportSource With {.ReportDocument = report}, Nothing))
         Assert.Empty(shown)
         Using document = PdfDocument.Open(result.DocumentBytes)
             Return String.Join(" ", document.GetPages().Select(Function(p) String.Join(" ", p.GetWords().Select(Function(w) w.Text))))
@@ -122,7 +122,7 @@ Public Class MissingFormsTests
 
     Private Shared Function NewReport(Of T As Report)(create As Func(Of T)) As T
         Dim report As T = Nothing
-        Dim shown = Ui.WithDialogsClosed(Sub() report = create())
+        Dim shown = DatabaseTestUi.WithDialogsClosed(Sub() report = create())
         ' No letterhead file may be missing.
         Assert.Empty(shown)
         Return report
@@ -131,7 +131,7 @@ Public Class MissingFormsTests
     <Fact>
     Public Sub The_participation_certificate_names_the_participant_and_the_course()
         Dim kontaktId As String = Nothing
-        Dim main = Ui.DefaultForm("MainForm1")
+        Dim main = DatabaseTestUi.DefaultForm("MainForm1")
         main.AktANr = Registration(kontaktId)
         main.KontaktNr = kontaktId
         main.VA_TNPrint = True
@@ -151,7 +151,7 @@ Public Class MissingFormsTests
     <Fact>
     Public Sub The_registration_letter_greets_the_participant_and_names_the_course()
         Dim kontaktId As String = Nothing
-        Dim main = Ui.DefaultForm("MainForm1")
+        Dim main = DatabaseTestUi.DefaultForm("MainForm1")
         main.AktANr = Registration(kontaktId)
         main.KontaktNr = kontaktId
         main.VA_AnPrint = True
@@ -174,15 +174,15 @@ Public Class MissingFormsTests
         Dim password = "Test$" & Guid.NewGuid().ToString("N").Substring(0, 8) & "#"
         Try
             Dim written As New PeldaTec.Einstellungen()
-            Ui.Part(written, "MariaDBServer").Text = "127.0.0.1"
-            Ui.Part(written, "MariaPort").Text = Ui.DefaultForm("LoginForm1").Port
-            Ui.Part(written, "DBPeldaTecName").Text = "PELDATEC"
-            Ui.Part(written, "PWRenverelMgtuser").Text = password
-            Ui.WithDialogsClosed(Sub() Ui.Invoke(written, "RadButton2_Click", Nothing, EventArgs.Empty))
+            DatabaseTestUi.Part(written, "MariaDBServer").Text = "127.0.0.1"
+            DatabaseTestUi.Part(written, "MariaPort").Text = DatabaseTestUi.DefaultForm("LoginForm1").Port
+            DatabaseTestUi.Part(written, "DBPeldaTecName").Text = "PELDATEC"
+            DatabaseTestUi.Part(written, "PWRenverelMgtuser").Text = password
+            DatabaseTestUi.WithDialogsClosed(Sub() DatabaseTestUi.Invoke(written, "RadButton2_Click", Nothing, EventArgs.Empty))
 
             Dim shown As New PeldaTec.Einstellungen()
-            Ui.WithDialogsClosed(Sub() Ui.Invoke(shown, "Einstellungen_Load", Nothing, EventArgs.Empty))
-            Assert.Equal(password, Ui.Part(shown, "PWRenverelMgtuser").Text)
+            DatabaseTestUi.WithDialogsClosed(Sub() DatabaseTestUi.Invoke(shown, "Einstellungen_Load", Nothing, EventArgs.Empty))
+            Assert.Equal(password, DatabaseTestUi.Part(shown, "PWRenverelMgtuser").Text)
         Finally
             For Each k In keys
                 _db.IniWrite("Konfiguration", k, before(k))

@@ -20,7 +20,7 @@ Public Class RenverelWorkflowTests
 
     Public Sub New(fixture As PeldaTecDatabaseFixture)
         ' The workflow and its storage belong to the RENVEREL licence.
-        _main = Ui.DefaultForm("MainForm1")
+        _main = DatabaseTestUi.DefaultForm("MainForm1")
         _licence = _main.Lizname
         _main.Lizname = "RENVEREL"
         _work = Path.Combine(Path.GetTempPath(), "renverel-" & Guid.NewGuid().ToString("N"))
@@ -37,7 +37,7 @@ Public Class RenverelWorkflowTests
     End Sub
 
     Private Shared Function Connection() As MySqlConnection
-        Dim login = Ui.DefaultForm("LoginForm1")
+        Dim login = DatabaseTestUi.DefaultForm("LoginForm1")
         Dim text As String = PeldaTec.My.MySettings.Default.PELDATECConnectionString1
         text = Replace(Replace(Replace(Replace(text, "XXX", login.Servername), "YYY", login.DBPeldaTecName), "ZZZ", login.Port), "PPP", login.PWRenverelMgtuser)
         Dim con As New MySqlConnection(text)
@@ -51,7 +51,7 @@ Public Class RenverelWorkflowTests
     End Function
 
     Private Shared Function Database() As String
-        Return Ui.DefaultForm("LoginForm1").DBPeldaTecName
+        Return DatabaseTestUi.DefaultForm("LoginForm1").DBPeldaTecName
     End Function
 
     Private Shared Function Execute(con As MySqlConnection, sql As String, ParamArray values() As Object) As Object

@@ -75,11 +75,16 @@ Namespace Telerik.Windows.Documents
                 If _fontsSet Then Return
                 _fontsSet = True
                 If Environment.OSVersion.Platform = PlatformID.Win32NT Then Return
-                If GlobalFontSettings.FontResolver Is Nothing Then
-                    GlobalFontSettings.FontResolver = New FileFontResolver()
-                ElseIf GlobalFontSettings.FallbackFontResolver Is Nothing Then
-                    GlobalFontSettings.FallbackFontResolver = New FileFontResolver()
-                End If
+                ' Another part may have set its resolver and used it already; PDFsharp then
+                ' refuses a second one, and the first serves every family too.
+                Try
+                    If GlobalFontSettings.FontResolver Is Nothing Then
+                        GlobalFontSettings.FontResolver = New FileFontResolver()
+                    ElseIf GlobalFontSettings.FallbackFontResolver Is Nothing Then
+                        GlobalFontSettings.FallbackFontResolver = New FileFontResolver()
+                    End If
+                Catch ex As InvalidOperationException
+                End Try
             End SyncLock
         End Sub
 
