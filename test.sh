@@ -37,5 +37,7 @@ for p in "${projects[@]}"; do
     failed=$((failed + 1))
   fi
 done
+stubs/servers/stop-servers.sh "$run" >/dev/null
+scripts/mariadb.sh stop "$run"
 echo "$passed passed, $failed failed"
 [ "$failed" -eq 0 ]
