@@ -244,7 +244,7 @@ ThumbsDBSkip:
             commandColumn.UseDefaultText = True
             commandColumn.DefaultText = ""
 
-            commandColumn.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\document_orientation_portrait.png")
+            commandColumn.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/document_orientation_portrait.png")
             commandColumn.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
             commandColumn.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
             ' Binding to "Dateiname" makes e.Value in CommandCellClick the file path.

@@ -212,7 +212,7 @@ Public Class Rechnungserfassung
                 gcc.UseDefaultText = True
                 gcc.DefaultText = ""
                 gcc.ImageAlignment = ContentAlignment.MiddleCenter
-                gcc.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+                gcc.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
                 gcc.TextAlignment = ContentAlignment.MiddleCenter
                 gcc.ImageAlignment = ContentAlignment.MiddleCenter
                 gcc.ImageLayout = ImageLayout.Center
@@ -225,7 +225,7 @@ Public Class Rechnungserfassung
                 gcc2.UseDefaultText = True
                 gcc2.DefaultText = ""
                 gcc2.ImageAlignment = ContentAlignment.MiddleCenter
-                gcc2.Image = Image.FromFile(Application.StartupPath & "\images\clipboard_paste.png")
+                gcc2.Image = Image.FromFile(Application.StartupPath & "/images/clipboard_paste.png")
                 gcc2.TextAlignment = ContentAlignment.MiddleCenter
                 gcc2.ImageAlignment = ContentAlignment.MiddleCenter
                 gcc2.ImageLayout = ImageLayout.Center

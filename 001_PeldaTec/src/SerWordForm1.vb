@@ -101,7 +101,7 @@ Public Class SerWordForm1
                 ' The chosen template is copied to a fixed working file. Removing "peldatec.ini"
                 ' from Clientpfad leaves its folder, e.g. "C:\Prog\peldatec.ini" becomes
                 ' "C:\Prog\SerbriefFile.docx". The loop below reads only this copy.
-                My.Computer.FileSystem.CopyFile(docpath, Replace(ConfigurationManager.AppSettings("Clientpfad"), "peldatec.ini", "") + "SerbriefFile.docx", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+                My.Computer.FileSystem.CopyFile(docpath, Replace(ConfigurationManager.AppSettings("Clientpfad"), "peldatec.ini", "") + "SerbriefFile.docx", True)
             End If
             If MainForm1.docdigital = True Then
                 Dim Result1 As String = ""
@@ -120,7 +120,7 @@ Public Class SerWordForm1
                 Me.oDBClasses.LoadDocFromDb(speicherort, strErgebnis)
                 ' In docdigital mode the template is fetched from the database to a local file and
                 ' then copied to the same working file as in local mode.
-                My.Computer.FileSystem.CopyFile(speicherort, Replace(ConfigurationManager.AppSettings("Clientpfad"), "peldatec.ini", "") + "SerbriefFile.docx", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+                My.Computer.FileSystem.CopyFile(speicherort, Replace(ConfigurationManager.AppSettings("Clientpfad"), "peldatec.ini", "") + "SerbriefFile.docx", True)
 
             End If
 

@@ -14,6 +14,10 @@ Public Class VA_Erfassung
     Private dataTable1 As DataTable = New DataTable
     Private cbldr1 As New MySqlCommandBuilder
     Dim defaultdata(50, 2) As String
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     Private Sub VA_Erfassung_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         Dim TextFont As New Font("Segoe UI Semibold", 11.25)
