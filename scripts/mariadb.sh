@@ -1,6 +1,8 @@
 #!/usr/bin/env bash
 # The private MariaDB of PeldaTec's runs and tests: its own data folder under <run>/mariadb,
-# bound to 127.0.0.1 only, lower_case_table_names=1 (the program spells table names in mixed case).
+# bound to 127.0.0.1 only, lower_case_table_names=1 (the program spells table names in mixed case),
+# without strict mode (the program's generic editors send every field as a quoted text, '' for an
+# empty number too, and rely on the server's conversion).
 # Usage: scripts/mariadb.sh start|stop <run-folder> [port]
 # The administrator account for "Einstellungen -> Datenbank initialisieren" is root / peldatec.
 set -euo pipefail
@@ -18,7 +20,7 @@ start)
   fi
   mariadbd --no-defaults --user=root --datadir="$dir/data" --socket="$sock" --port="$port" \
     --bind-address=127.0.0.1 --lower-case-table-names=1 --pid-file="$dir/mariadb.pid" \
-    --max-allowed-packet=64M --log-error="$dir/error.log" >/dev/null 2>&1 &
+    --max-allowed-packet=64M --sql-mode=NO_ENGINE_SUBSTITUTION --log-error="$dir/error.log" >/dev/null 2>&1 &
   for _ in $(seq 1 60); do [ -S "$sock" ] && break; sleep 0.5; done
   if [ $fresh = 1 ]; then
     mariadb -uroot --socket="$sock" <<SQL
