@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Installs what this machine lacks to build, test and run PeldaTec (Debian packages). Idempotent.
 set -euo pipefail
-pkgs=(mono-complete libgdiplus xvfb xauth x11-utils imagemagick fonts-dejavu-core
+pkgs=(mono-complete libgdiplus xvfb xauth x11-utils imagemagick fonts-dejavu-core fonts-liberation2
       mariadb-server mariadb-client xdg-utils python3-aiosmtpd python3-pyftpdlib openssl ca-certificates)
 missing=()
 for p in "${pkgs[@]}"; do
