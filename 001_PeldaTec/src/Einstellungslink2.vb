@@ -77,7 +77,7 @@ Public Class Einstellungslink2
             Comandcolumn.Name = "CommandColumn1"
             Comandcolumn.UseDefaultText = True
             Comandcolumn.DefaultText = ""
-            Comandcolumn.Image = System.Drawing.Image.FromFile(System.Windows.Forms.Application.StartupPath & "\images\edit.png")
+            Comandcolumn.Image = System.Drawing.Image.FromFile(System.Windows.Forms.Application.StartupPath & "/images/edit.png")
             Comandcolumn.TextAlignment = ContentAlignment.MiddleCenter
             Comandcolumn.ImageAlignment = ContentAlignment.MiddleCenter
             ' Binding to "id" makes e.Value in CommandCellClick the campaign id.
@@ -97,6 +97,10 @@ Public Class Einstellungslink2
         If TypeOf e.CellElement Is GridHeaderCellElement OrElse TypeOf e.CellElement Is GridGroupContentCellElement Then
             e.CellElement.BackColor = Color.LightGray
         End If
+    End Sub
+
+    Private Sub RadGridView3_CellFormatting(sender As Object, e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles RadGridView3.CellFormatting
+        e.CellElement.Padding = New System.Windows.Forms.Padding(5, 0, 5, 0)
     End Sub
 
     Private Sub RadMenuItem2_Click(sender As Object, e As EventArgs) Handles RadMenuItem2.Click

@@ -532,7 +532,7 @@ Partial Public Class Kontakte
         btcolumn17_0.DefaultText = ""
         ' Image.FromFile throws if the file is missing from the images folder beside the
         ' executable, and keeps the file locked while the image is in use.
-        btcolumn17_0.Image = Drawing.Image.FromFile(Application.StartupPath & "\images\edit.png")
+        btcolumn17_0.Image = Drawing.Image.FromFile(Application.StartupPath & "/images/edit.png")
         btcolumn17_0.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn17_0.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         ' FieldName binds each button cell to the row's id. The buttons on RadGridView19 bind to
@@ -545,7 +545,7 @@ Partial Public Class Kontakte
         btcolumn17_1.Name = "CommandColumn1_2"
         btcolumn17_1.UseDefaultText = True
         btcolumn17_1.DefaultText = ""
-        btcolumn17_1.Image = Drawing.Image.FromFile(Application.StartupPath & "\images\invoice_euro.png")
+        btcolumn17_1.Image = Drawing.Image.FromFile(Application.StartupPath & "/images/invoice_euro.png")
         btcolumn17_1.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn17_1.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn17_1.FieldName = "id"
@@ -556,7 +556,7 @@ Partial Public Class Kontakte
         btcolumn17_2.Name = "CommandColumn1_1"
         btcolumn17_2.UseDefaultText = True
         btcolumn17_2.DefaultText = ""
-        btcolumn17_2.Image = Drawing.Image.FromFile(Application.StartupPath & "\images\users_meeting.png")
+        btcolumn17_2.Image = Drawing.Image.FromFile(Application.StartupPath & "/images/users_meeting.png")
         btcolumn17_2.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn17_2.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn17_2.FieldName = "id"
@@ -567,7 +567,7 @@ Partial Public Class Kontakte
         btcolumn17_3.Name = "CommandColumn1_0"
         btcolumn17_3.UseDefaultText = True
         btcolumn17_3.DefaultText = ""
-        btcolumn17_3.Image = Drawing.Image.FromFile(Application.StartupPath & "\images\graduation_hat2.png")
+        btcolumn17_3.Image = Drawing.Image.FromFile(Application.StartupPath & "/images/graduation_hat2.png")
         btcolumn17_3.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn17_3.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn17_3.FieldName = "id"
@@ -604,7 +604,7 @@ Partial Public Class Kontakte
         btcolumn171.Name = "CommandColumn17_1"
         btcolumn171.UseDefaultText = True
         btcolumn171.DefaultText = ""
-        btcolumn171.Image = Drawing.Image.FromFile(Application.StartupPath & "\images\edit.png")
+        btcolumn171.Image = Drawing.Image.FromFile(Application.StartupPath & "/images/edit.png")
         btcolumn171.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn171.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn171.FieldName = "id"
@@ -623,7 +623,7 @@ Partial Public Class Kontakte
         btcolumn181.Name = "CommandColumn18_1"
         btcolumn181.UseDefaultText = True
         btcolumn181.DefaultText = ""
-        btcolumn181.Image = Drawing.Image.FromFile(Application.StartupPath & "\images\edit.png")
+        btcolumn181.Image = Drawing.Image.FromFile(Application.StartupPath & "/images/edit.png")
         btcolumn181.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn181.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn181.FieldName = "id"
@@ -640,7 +640,7 @@ Partial Public Class Kontakte
         btcolumn19_0.Name = "CommandColumn19_0"
         btcolumn19_0.UseDefaultText = True
         btcolumn19_0.DefaultText = ""
-        btcolumn19_0.Image = Drawing.Image.FromFile(Application.StartupPath & "\images\delivery_note.png")
+        btcolumn19_0.Image = Drawing.Image.FromFile(Application.StartupPath & "/images/delivery_note.png")
         btcolumn19_0.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn19_0.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn19_0.FieldName = "RENR"
@@ -691,7 +691,7 @@ Partial Public Class Kontakte
         btcolumn19_1.Name = "CommandColumn19_1"
         btcolumn19_1.UseDefaultText = True
         btcolumn19_1.DefaultText = ""
-        btcolumn19_1.Image = Drawing.Image.FromFile(Application.StartupPath & "\images\invoice_euro.png")
+        btcolumn19_1.Image = Drawing.Image.FromFile(Application.StartupPath & "/images/invoice_euro.png")
         btcolumn19_1.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn19_1.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn19_1.FieldName = "RENR"
@@ -704,7 +704,7 @@ Partial Public Class Kontakte
         btcolumn19_2.Name = "CommandColumn19_2"
         btcolumn19_2.UseDefaultText = True
         btcolumn19_2.DefaultText = ""
-        btcolumn19_2.Image = Drawing.Image.FromFile(Application.StartupPath & "\images\edit.png")
+        btcolumn19_2.Image = Drawing.Image.FromFile(Application.StartupPath & "/images/edit.png")
         btcolumn19_2.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn19_2.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn19_2.FieldName = "RENR"
@@ -715,7 +715,7 @@ Partial Public Class Kontakte
         btcolumn19_3.Name = "CommandColumn19_3"
         btcolumn19_3.UseDefaultText = True
         btcolumn19_3.DefaultText = ""
-        btcolumn19_3.Image = Drawing.Image.FromFile(Application.StartupPath & "\images\data_copy.png")
+        btcolumn19_3.Image = Drawing.Image.FromFile(Application.StartupPath & "/images/data_copy.png")
         btcolumn19_3.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn19_3.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn19_3.FieldName = "RENR"
@@ -741,7 +741,7 @@ Partial Public Class Kontakte
         btcolumn3_1.Name = "CommandColumn3_1"
         btcolumn3_1.UseDefaultText = True
         btcolumn3_1.DefaultText = ""
-        btcolumn3_1.Image = Drawing.Image.FromFile(Application.StartupPath & "\images\edit.png")
+        btcolumn3_1.Image = Drawing.Image.FromFile(Application.StartupPath & "/images/edit.png")
         btcolumn3_1.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn3_1.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn3_1.FieldName = "id"
@@ -759,7 +759,7 @@ Partial Public Class Kontakte
         btcolumn4_1.Name = "CommandColumn4_1"
         btcolumn4_1.UseDefaultText = True
         btcolumn4_1.DefaultText = ""
-        btcolumn4_1.Image = Drawing.Image.FromFile(Application.StartupPath & "\images\edit.png")
+        btcolumn4_1.Image = Drawing.Image.FromFile(Application.StartupPath & "/images/edit.png")
         btcolumn4_1.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn4_1.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         btcolumn4_1.FieldName = "id"

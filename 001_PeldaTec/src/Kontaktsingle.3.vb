@@ -457,7 +457,7 @@ Partial Public Class Kontaktsingle
         gridColumn1.DefaultText = ""
         ' Image.FromFile throws if the file under \images is missing, which stops the form from
         ' loading. The file stays open while the image is in use.
-        gridColumn1.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+        gridColumn1.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
         gridColumn1.TextAlignment = ContentAlignment.MiddleCenter
         gridColumn1.ImageAlignment = ContentAlignment.MiddleCenter
         gridColumn1.FieldName = "id"
@@ -470,7 +470,7 @@ Partial Public Class Kontaktsingle
         gridColumn2.Name = "CommandColumn1_2"
         gridColumn2.UseDefaultText = True
         gridColumn2.DefaultText = ""
-        gridColumn2.Image = Image.FromFile(Application.StartupPath & "\images\invoice_euro.png")
+        gridColumn2.Image = Image.FromFile(Application.StartupPath & "/images/invoice_euro.png")
         gridColumn2.TextAlignment = ContentAlignment.MiddleCenter
         gridColumn2.ImageAlignment = ContentAlignment.MiddleCenter
         gridColumn2.FieldName = "id"
@@ -483,7 +483,7 @@ Partial Public Class Kontaktsingle
         gridColumn3.Name = "CommandColumn1_1"
         gridColumn3.UseDefaultText = True
         gridColumn3.DefaultText = ""
-        gridColumn3.Image = Image.FromFile(Application.StartupPath & "\images\users_meeting.png")
+        gridColumn3.Image = Image.FromFile(Application.StartupPath & "/images/users_meeting.png")
         gridColumn3.TextAlignment = ContentAlignment.MiddleCenter
         gridColumn3.ImageAlignment = ContentAlignment.MiddleCenter
         gridColumn3.FieldName = "id"
@@ -496,7 +496,7 @@ Partial Public Class Kontaktsingle
         gridColumn4.Name = "CommandColumn1_0"
         gridColumn4.UseDefaultText = True
         gridColumn4.DefaultText = ""
-        gridColumn4.Image = Image.FromFile(Application.StartupPath & "\images\graduation_hat2.png")
+        gridColumn4.Image = Image.FromFile(Application.StartupPath & "/images/graduation_hat2.png")
         gridColumn4.TextAlignment = ContentAlignment.MiddleCenter
         gridColumn4.ImageAlignment = ContentAlignment.MiddleCenter
         gridColumn4.FieldName = "id"
@@ -537,7 +537,7 @@ Partial Public Class Kontaktsingle
         gridColumn28.Name = "CommandColumn17_1"
         gridColumn28.UseDefaultText = True
         gridColumn28.DefaultText = ""
-        gridColumn28.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+        gridColumn28.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
         gridColumn28.TextAlignment = ContentAlignment.MiddleCenter
         gridColumn28.ImageAlignment = ContentAlignment.MiddleCenter
         gridColumn28.FieldName = "id"
@@ -557,7 +557,7 @@ Partial Public Class Kontaktsingle
         gridColumn29.Name = "CommandColumn18_1"
         gridColumn29.UseDefaultText = True
         gridColumn29.DefaultText = ""
-        gridColumn29.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+        gridColumn29.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
         gridColumn29.TextAlignment = ContentAlignment.MiddleCenter
         gridColumn29.ImageAlignment = ContentAlignment.MiddleCenter
         gridColumn29.FieldName = "id"
@@ -575,7 +575,7 @@ Partial Public Class Kontaktsingle
         gridColumn44.Name = "CommandColumn19_0"
         gridColumn44.UseDefaultText = True
         gridColumn44.DefaultText = ""
-        gridColumn44.Image = Image.FromFile(Application.StartupPath & "\images\delivery_note.png")
+        gridColumn44.Image = Image.FromFile(Application.StartupPath & "/images/delivery_note.png")
         gridColumn44.TextAlignment = ContentAlignment.MiddleCenter
         gridColumn44.ImageAlignment = ContentAlignment.MiddleCenter
         ' Invoice command columns are bound to RENR instead of id, so a click can address the
@@ -621,7 +621,7 @@ Partial Public Class Kontaktsingle
         gridColumn45.Name = "CommandColumn19_1"
         gridColumn45.UseDefaultText = True
         gridColumn45.DefaultText = ""
-        gridColumn45.Image = Image.FromFile(Application.StartupPath & "\images\invoice_euro.png")
+        gridColumn45.Image = Image.FromFile(Application.StartupPath & "/images/invoice_euro.png")
         gridColumn45.TextAlignment = ContentAlignment.MiddleCenter
         gridColumn45.ImageAlignment = ContentAlignment.MiddleCenter
         gridColumn45.FieldName = "RENR"
@@ -633,7 +633,7 @@ Partial Public Class Kontaktsingle
         gridColumn47.Name = "CommandColumn19_2"
         gridColumn47.UseDefaultText = True
         gridColumn47.DefaultText = ""
-        gridColumn47.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+        gridColumn47.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
         gridColumn47.TextAlignment = ContentAlignment.MiddleCenter
         gridColumn47.ImageAlignment = ContentAlignment.MiddleCenter
         gridColumn47.FieldName = "RENR"
@@ -645,7 +645,7 @@ Partial Public Class Kontaktsingle
         gridColumn46.Name = "CommandColumn19_3"
         gridColumn46.UseDefaultText = True
         gridColumn46.DefaultText = ""
-        gridColumn46.Image = Image.FromFile(Application.StartupPath & "\images\data_copy.png")
+        gridColumn46.Image = Image.FromFile(Application.StartupPath & "/images/data_copy.png")
         gridColumn46.TextAlignment = ContentAlignment.MiddleCenter
         gridColumn46.ImageAlignment = ContentAlignment.MiddleCenter
         gridColumn46.FieldName = "RENR"
@@ -671,7 +671,7 @@ Partial Public Class Kontaktsingle
         gridColumn5.Name = "CommandColumn3_1"
         gridColumn5.UseDefaultText = True
         gridColumn5.DefaultText = ""
-        gridColumn5.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+        gridColumn5.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
         gridColumn5.TextAlignment = ContentAlignment.MiddleCenter
         gridColumn5.ImageAlignment = ContentAlignment.MiddleCenter
         gridColumn5.FieldName = "id"
@@ -689,7 +689,7 @@ Partial Public Class Kontaktsingle
         gridColumn6.Name = "CommandColumn4_1"
         gridColumn6.UseDefaultText = True
         gridColumn6.DefaultText = ""
-        gridColumn6.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+        gridColumn6.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
         gridColumn6.TextAlignment = ContentAlignment.MiddleCenter
         gridColumn6.ImageAlignment = ContentAlignment.MiddleCenter
         gridColumn6.FieldName = "id"
