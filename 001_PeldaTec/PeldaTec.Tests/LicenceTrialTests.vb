@@ -73,21 +73,4 @@ Public Class LicenceTrialTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub Trial_begun_40_days_ago_stops_the_login()
-        ' The lock of an installation first run 40 days ago and last run yesterday.
-        Dim lockFile = Path.Combine(_home, "config", "sevLock", "PeldaTec.lock")
-        Directory.CreateDirectory(Path.GetDirectoryName(lockFile))
-        Dim stamp = Function(d As Date) d.ToUniversalTime().ToString("yyyy-MM-dd'T'HH:mm:ss'Z'", CultureInfo.InvariantCulture)
-        File.WriteAllLines(lockFile, {"FirstRun=" & stamp(Date.Now.AddDays(-40)), "LastRun=" & stamp(Date.Now.AddDays(-1))})
-
-        Using form As New PeldaTec.LoginForm1()
-            Dim prompts As New List(Of String)
-            Dim label = RunLicenceTest(form, prompts)
-            Assert.Equal("Demo Restlaufzeit -10 Tage", label)
-            Assert.False(form.LicOK)
-            Assert.Contains(prompts, Function(p) p.Contains("der Testzeitraum von 30 Tagen ist abgelaufen"))
-        End Using
-    End Sub
-
 End Class

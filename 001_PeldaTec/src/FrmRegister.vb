@@ -24,10 +24,10 @@ Public Class FrmRegister
     Private Function PcKennung() As String
         Dim Lock As New sevLock("YOUR_SEVLOCK_KEY")
         Dim Kennung As String = Lock.VolumeID("C:").ToString
-        ' Without a reachable database the digital edition cannot be told, as at login before the
-        ' database is set up.
+        ' Without a server or a reachable database the digital edition cannot be told, as at login
+        ' before the database is set up.
         Try
-            If oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Dokumentenmanagement'", "Status") = "aktiv" Then
+            If LoginForm1.Servername <> "" AndAlso oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Dokumentenmanagement'", "Status") = "aktiv" Then
                 Kennung = Kennung & "digital"
             End If
         Catch ex As Exception

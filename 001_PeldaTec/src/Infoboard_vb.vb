@@ -297,7 +297,7 @@ Public Class Infoboard_vb
                 _Commandcolumn.Name = "CommandColumn2_1"
                 _Commandcolumn.UseDefaultText = True
                 _Commandcolumn.DefaultText = ""
-                _Commandcolumn.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\edit.png")
+                _Commandcolumn.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/edit.png")
                 _Commandcolumn.TextAlignment = ContentAlignment.MiddleCenter
                 _Commandcolumn.ImageAlignment = ContentAlignment.MiddleCenter
                 ' The edit click hands over the KontaktID of the invoice row.
@@ -364,7 +364,7 @@ Public Class Infoboard_vb
                 _Commandcolumn.Name = "CommandColumn2_1"
                 _Commandcolumn.UseDefaultText = True
                 _Commandcolumn.DefaultText = ""
-                _Commandcolumn.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\edit.png")
+                _Commandcolumn.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/edit.png")
                 _Commandcolumn.TextAlignment = ContentAlignment.MiddleCenter
                 _Commandcolumn.ImageAlignment = ContentAlignment.MiddleCenter
                 _Commandcolumn.FieldName = "KontaktID"
@@ -425,7 +425,7 @@ Public Class Infoboard_vb
                 _Commandcolumn.Name = "CommandColumn2_1"
                 _Commandcolumn.UseDefaultText = True
                 _Commandcolumn.DefaultText = ""
-                _Commandcolumn.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\edit.png")
+                _Commandcolumn.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/edit.png")
                 _Commandcolumn.TextAlignment = ContentAlignment.MiddleCenter
                 _Commandcolumn.ImageAlignment = ContentAlignment.MiddleCenter
                 _Commandcolumn.FieldName = "KontaktNr"

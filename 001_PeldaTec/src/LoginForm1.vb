@@ -169,6 +169,8 @@ Public Class LoginForm1
             myProcess.StartInfo.Arguments = "--app=" & """" & fullPath & """"
 
             myProcess.Start()
+        ElseIf Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", fullPath)
         Else
             Process.Start(fullPath)
         End If
@@ -306,11 +308,11 @@ Public Class LoginForm1
 
             But_OK.Enabled = True
             Try
-                PictureBox1.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & feldread("Konfiguration", "Name", "'AppLogo'", "Alias_Inhalt"))
+                PictureBox1.BackgroundImage = Image.FromFile(Replace(My.Application.Info.DirectoryPath & feldread("Konfiguration", "Name", "'AppLogo'", "Alias_Inhalt"), "\", "/"))
                 PictureBox1.Refresh()
                 ApplicationTitle.Text = feldread("Konfiguration", "Name", "'AppName'", "Alias_Inhalt") & "Management"
             Catch
-                PictureBox1.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\images\renverel_logo.png")
+                PictureBox1.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/images/renverel_logo.png")
                 PictureBox1.Refresh()
                 ApplicationTitle.Text = "Kontakt-Management"
             End Try
@@ -635,12 +637,9 @@ Teil:
             Dim Txt As String = "Hinweis!" & vbCrLf & "Diese Anwendung läuft als Demoversion, der Lizenzkey ist ungültig oder der Testzeitraum von 30 Tagen ist abgelaufen." & vbCrLf & vbCrLf & "Möchten Sie die Version jetzt registrieren oder lizensieren?"
             Dim Ergebnis As DialogResult = JNInputBox.ShowDialog("Möchten Sie die Version jetzt registrieren oder lizensieren?", Txt, "", Ans, True)
             Dim result As String = Ans
-            If UCase(result) = "N" Then
+            If UCase(result) = "N" OrElse FrmRegister.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
                 Me.Close()
                 End
-            Else
-                FrmRegister.ShowDialog()
-                Exit Sub
             End If
 
         End With
