@@ -440,7 +440,7 @@ Ende:
         Dim ds_MT As DataSet
 
         Feldread_KontaktID = ""
-        feldreadstrSearch = "SELECT ID FROM  dbo.[Kontaktliste] WHERE (Status='aktiv' or Status='gesperrt') AND [Anr_Titel]='" & keyvalue1 & "' AND [Vorname]='" & keyvalue2 & "' AND [Name]='" & keyvalue3 & "' "
+        feldreadstrSearch = "SELECT ID FROM  Kontaktliste WHERE (Status='aktiv' or Status='gesperrt') AND Anr_Titel='" & keyvalue1 & "' AND Vorname='" & keyvalue2 & "' AND Name='" & keyvalue3 & "' "
 
 
         ds_MT = New DataSet

@@ -188,7 +188,7 @@ Public Class Webimport
                 If UCase(Spendenbescheinigung) <> "JA" Then
                     ' Min_Datum carries its own quotes because it is placed unquoted into the
                     ' Spendenbesch_am value. "Null" becomes SQL NULL when a receipt was requested.
-                    Min_Datum = "'01.01.1900'"
+                    Min_Datum = "'1900-01-01'"
                 Else
                     Min_Datum = "Null"
                 End If
@@ -878,7 +878,7 @@ Public Class Webimport
             ' Same rule as the web import: row 0's Buchungstag becomes the stored Last_Import,
             ' while each donation gets its date from the Wert column. An empty preview makes
             ' Rows(0) throw into the Catch.
-            LastimportDatum = Strings.Left(LTrim(RTrim(dt.Rows(0)("Buchungstag").ToString)), 10)
+            LastimportDatum = Format(CDate(LTrim(RTrim(dt.Rows(0)("Buchungstag").ToString))), "yyyy-MM-dd")
             If Strings.Left(oDBClasses.feldreadMySQL("Lastimport", "Konto", "'" & Konto & "'", "Last_Import"), 10) <> "" Then
                 ' This reads (first Buchungstag > stored date) = False, so the whole file is
                 ' rejected when its first booking day is not later than the last import.
@@ -943,7 +943,7 @@ Public Class Webimport
 
 
                 Spendenzweck = ""
-                Datum = LTrim(RTrim(dt.Rows(index)("Wert").ToString))
+                Datum = Format(CDate(LTrim(RTrim(dt.Rows(index)("Wert").ToString))), "yyyy-MM-dd")
                 ' German amounts lose the dot and get a decimal point: "1.234,56" becomes
                 ' "1234.56".
                 Betrag = Replace(Replace(LTrim(RTrim(dt.Rows(index)("Haben").ToString)), ".", ""), ",", ".")

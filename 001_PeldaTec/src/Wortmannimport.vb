@@ -281,7 +281,7 @@ Public Class Wortmannimport
 
         Dim z, iRs As Integer
 
-        Dim SQL, result, SQLContent, resultContent As String
+        Dim SQL, SQLArtikel, result, SQLContent, resultContent As String
         Dim VKWort, VK3, EKWort As Double
         Dim i1, field(30) As String
         Dim i2 As Object
@@ -466,12 +466,12 @@ Public Class Wortmannimport
 
                     End If
 
-                    SQL = "INSERT INTO Artikelimport (TECH_DATEN, ARTBEZ, ARTNR, VK1, VK2, EKPREIS, VK3, VK4, VK5, WARENGR, GRUPPE1, HERSTELLER, GRUPPE2, GRUPPE3, LAGER, EAN, BILD, IMAGES, ZUBEHOERNR) VALUES(" _
+                    SQLArtikel = "INSERT INTO Artikelimport (TECH_DATEN, ARTBEZ, ARTNR, VK1, VK2, EKPREIS, VK3, VK4, VK5, WARENGR, GRUPPE1, HERSTELLER, GRUPPE2, GRUPPE3, LAGER, EAN, BILD, IMAGES, ZUBEHOERNR) VALUES(" _
                             & "(Select TECH_DATEN from content where ARTNR='" & SqlText(Strings.Left(field(3), 15)) & "')," _
                             & "'" & SqlText(Replace(Strings.Left(field(2), 200), "'", "")) & "','" & SqlText(Strings.Left(field(3), 15)) & "',0,0," & SqlNumber(Replace(field(6), ",", ".")) & "," & Replace(RTrim(LTrim(VKWort.ToString())), ",", ".") & "," & Replace(RTrim(LTrim(VK3.ToString())), ",", ".") & "," & Replace(RTrim(LTrim(EKWort.ToString())), ",", ".") & ",'" & SqlText(field(10)) & "','" & SqlText(field(11)) & "','" & SqlText(field(12)) & "','" & SqlText(CStr(i2(0))) & "','" & SqlText(CStr(i2(1))) & "'," & SqlNumber(li(13).ToString()) & "," & SqlNumber(strGroups) & ",'" & SqlText(Image1) & "','" & SqlText(Image2) & "','" & SqlText(li(27).ToString()) & "')"
 
 
-                    result = oDBClasses.ExecSQLSQLMySql(SQL)
+                    result = oDBClasses.ExecSQLSQLMySql(SQLArtikel)
                     If result <> "" Then
                         Cursor = Cursors.Default
                         VTextBox1.Text = VTextBox1.Text & result & vbNewLine
