@@ -150,13 +150,53 @@ Namespace Telerik.WinControls.UI
                 Case "ImageAlignment" : MyBase.ImageAlign = _element.ImageAlignment
                 Case "TextAlignment" : MyBase.TextAlign = _element.TextAlignment
                 Case "Enabled" : Enabled = _element.Enabled
+                Case "DisplayStyle" : Invalidate()
             End Select
         End Sub
 
         Public Property ThemeName As String = ""
         Public Property AutoScroll As Boolean
-        Public Property DisplayStyle As DisplayStyle = DisplayStyle.ImageAndText
         Public Property TextWrap As Boolean
+
+        Public Property DisplayStyle As DisplayStyle
+            Get
+                Return _element.DisplayStyle
+            End Get
+            Set(value As DisplayStyle)
+                _element.DisplayStyle = value
+            End Set
+        End Property
+
+        Private _hideText As Boolean
+
+        ''' <summary>With DisplayStyle Image the button shows its image only: its Text stays (tool tip,
+        ''' accessibility) but is neither drawn nor measured for AutoSize.</summary>
+        Public Overrides Property Text As String
+            Get
+                Return If(_hideText, "", MyBase.Text)
+            End Get
+            Set(value As String)
+                MyBase.Text = value
+            End Set
+        End Property
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            _hideText = (DisplayStyle = DisplayStyle.Image)
+            Try
+                MyBase.OnPaint(e)
+            Finally
+                _hideText = False
+            End Try
+        End Sub
+
+        Public Overrides Function GetPreferredSize(proposedSize As Size) As Size
+            _hideText = (DisplayStyle = DisplayStyle.Image)
+            Try
+                Return MyBase.GetPreferredSize(proposedSize)
+            Finally
+                _hideText = False
+            End Try
+        End Function
 
         Public ReadOnly Property RootElement As RootRadElement
             Get
@@ -483,13 +523,6 @@ Namespace Telerik.WinControls.UI
             End Set
         End Property
 
-        ''' <summary>An empty label keeps a width of one pixel: a window of width 0 would stay on screen
-        ''' at its old size under Mono's X11 driver, unpainted.</summary>
-        Public Overrides Function GetPreferredSize(proposedSize As Size) As Size
-            Dim s = MyBase.GetPreferredSize(proposedSize)
-            Return New Size(Math.Max(1, s.Width), Math.Max(1, s.Height))
-        End Function
-
         ''' <summary>A fixed-size label with room for one line only shows its text on that line, cut at the
         ''' edge; WinForms would break it onto a second line the label has no room for.</summary>
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
@@ -675,7 +708,9 @@ Namespace Telerik.WinControls.UI
         End Sub
     End Class
 
-    ''' <summary>Telerik's panel: a WinForms Panel with a thin border the element tree can hide.</summary>
+    ''' <summary>Telerik's panel: a WinForms Panel with a thin border the element tree can hide. The border is
+    ''' drawn, not the WinForms BorderStyle: changing that once the panel is shown leaves the places its
+    ''' children later leave unpainted (black) under Mono's X11 driver.</summary>
     Public Class RadPanel
         Inherits Panel
         Implements ISupportInitialize
@@ -686,17 +721,10 @@ Namespace Telerik.WinControls.UI
         Public Sub New()
             _element = New RadPanelElement(Me)
             _root = MakeRoot(Me, _element)
-            BorderStyle = BorderStyle.FixedSingle
+            SetStyle(ControlStyles.ResizeRedraw, True)
             FollowFill(Me, _element.PanelFill)
-            AddHandler _element.PanelBorder.VisibilityChanged, Sub(s, e) ShowBorder()
-            AddHandler _root.PropertyChanged, Sub(s, e) ShowBorder()
-        End Sub
-
-        ''' <summary>The thin border shows unless the element tree hides it; a panel cut to a shape has none,
-        ''' as a square border would stick out of the rounded outline.</summary>
-        Private Sub ShowBorder()
-            Dim shaped = _root.ApplyShapeToControl AndAlso _root.Shape IsNot Nothing
-            BorderStyle = If(_element.PanelBorder.Visibility = ElementVisibility.Visible AndAlso Not shaped, BorderStyle.FixedSingle, BorderStyle.None)
+            AddHandler _element.PanelBorder.VisibilityChanged, Sub(s, e) Invalidate()
+            AddHandler _root.PropertyChanged, Sub(s, e) Invalidate()
         End Sub
 
         Public Property ThemeName As String = ""
@@ -729,9 +757,13 @@ Namespace Telerik.WinControls.UI
             Return _root.GetChildAt(index)
         End Function
 
-        ''' <summary>Telerik panels show their text; it is drawn as a label would be.</summary>
+        ''' <summary>Telerik panels show their text; it is drawn as a label would be. The thin border shows
+        ''' unless the element tree hides it; a panel cut to a shape has none, as a square border would
+        ''' stick out of the rounded outline.</summary>
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
+            Dim shaped = _root.ApplyShapeToControl AndAlso _root.Shape IsNot Nothing
+            If _element.PanelBorder.Visibility = ElementVisibility.Visible AndAlso Not shaped Then ControlPaint.DrawBorder(e.Graphics, ClientRectangle, SystemColors.WindowFrame, ButtonBorderStyle.Solid)
             If String.IsNullOrEmpty(Text) Then Return
             Dim flags = TextFormatFlags.WordBreak
             Select Case TextAlignment

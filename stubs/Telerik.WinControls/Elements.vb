@@ -524,37 +524,15 @@ Namespace Telerik.WinControls
             If _owner IsNot Nothing Then _owner.Visible = (Visibility = ElementVisibility.Visible)
         End Sub
 
-        Private _watching As Boolean
-
         Private Sub ApplyShape()
             If _owner Is Nothing Then Return
             If ApplyShapeToControl AndAlso Shape IsNot Nothing AndAlso _owner.Width > 0 AndAlso _owner.Height > 0 Then
                 Using path = Shape.CreatePath(New Rectangle(0, 0, _owner.Width, _owner.Height))
                     _owner.Region = New Region(path)
                 End Using
-                WatchChildren()
-                _owner.Invalidate(True)
             ElseIf _owner.Region IsNot Nothing AndAlso Not ApplyShapeToControl Then
                 _owner.Region = Nothing
             End If
-        End Sub
-
-        ''' <summary>A control cut to a shape repaints itself when a child moves, shrinks or hides; the
-        ''' X11 driver does not do it for shaped windows, and the place the child left would stay unpainted.</summary>
-        Private Sub WatchChildren()
-            If _watching Then Return
-            _watching = True
-            Dim repaint As EventHandler = Sub(s, e) _owner.Invalidate(True)
-            Dim watch As Action(Of Control) =
-                Sub(c)
-                    AddHandler c.VisibleChanged, repaint
-                    AddHandler c.SizeChanged, repaint
-                    AddHandler c.LocationChanged, repaint
-                End Sub
-            For Each c As Control In _owner.Controls
-                watch(c)
-            Next
-            AddHandler _owner.ControlAdded, Sub(s, e) watch(e.Control)
         End Sub
     End Class
 

@@ -342,7 +342,7 @@ Namespace Telerik.WinControls.UI
         End Sub
 
         Private Sub PrintDocument()
-            If _document Is Nothing Then Return
+            If _document Is Nothing OrElse PrinterMissing() Then Return
             Using dlg As New PrintDialog() With {.Document = _document, .UseEXDialog = True}
                 If dlg.ShowDialog(Me) = DialogResult.OK Then _document.Print()
             End Using
@@ -353,13 +353,21 @@ Namespace Telerik.WinControls.UI
             Dim f = If(_document.AssociatedObject Is Nothing, Nothing, _document.AssociatedObject.GetSettingsDialog(_document))
             If f IsNot Nothing Then
                 f.ShowDialog(Me)
-            Else
+            ElseIf Not PrinterMissing() Then
                 Using dlg As New PageSetupDialog() With {.Document = _document}
                     dlg.ShowDialog(Me)
                 End Using
             End If
             RenderPages()
         End Sub
+
+        ''' <summary>Without a usable printer there is nothing to print on or to set up; the preview says so
+        ''' in a message box (the pages stay shown).</summary>
+        Private Function PrinterMissing() As Boolean
+            If _document.PrinterSettings.IsValid Then Return False
+            RadMessageBox.Show(Me, New InvalidPrinterException(_document.PrinterSettings).Message, Text, MessageBoxButtons.OK, RadMessageIcon.Exclamation)
+            Return True
+        End Function
     End Class
 
 End Namespace
