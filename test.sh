@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Builds everything, starts the private MariaDB and the stand-in servers, runs every test under
-# Mono inside a virtual X display, and ends with the line "N passed, N failed".
+# Mono inside a virtual X display (at most 50 minutes), and ends with the line "N passed, N failed".
 set -uo pipefail
 top=$(cd "$(dirname "$0")" && pwd); cd "$top"
 run=$top/.run; mkdir -p "$run"
@@ -29,7 +29,7 @@ for p in "${projects[@]}"; do
   xml=$run/$name.xml; rm -f "$xml"
   # the runner sits beside the tests, so the program finds its images and files in its own folder
   cp -u "$runner"/* "$(dirname "$dll")/"
-  (cd "$(dirname "$dll")" && LANG=de_DE.UTF-8 xvfb-run -a -s "-screen 0 1920x1080x24" mono xunit.console.exe "$name.dll" -noshadow -parallel none -xml "$xml")
+  (cd "$(dirname "$dll")" && HOME=$run/home LANG=de_DE.UTF-8 xvfb-run -a -s "-screen 0 1920x1080x24" timeout -k 20 3000 mono xunit.console.exe "$name.dll" -noshadow -parallel none -xml "$xml")
   if [ -f "$xml" ]; then
     read -r p f < <(python3 -c "import sys,xml.etree.ElementTree as E; a=E.parse(sys.argv[1]).getroot().find('assembly'); print(int(a.get('passed')), int(a.get('failed'))+int(a.get('errors',0)))" "$xml")
     passed=$((passed + p)); failed=$((failed + f))

@@ -108,6 +108,9 @@ Public MustInherit Class ImportExportTestBase
                 If dialog Is Nothing Then Return
                 Dim name = FileNameBox(dialog)
                 If name IsNot Nothing Then
+                    ' Mono rewrites its list of recently used files without truncating it, so an
+                    ' earlier run's list can leave it unreadable and the dialog's Open fails.
+                    IO.File.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".recently-used"))
                     name.Text = file
                     DirectCast(dialog.AcceptButton, Button).PerformClick()
                 Else
