@@ -60,7 +60,7 @@ Public Class Auswertungslink1
         grp.Name = "CommandColumn10_1"
         grp.UseDefaultText = True
         grp.DefaultText = ""
-        grp.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+        grp.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
         grp.TextAlignment = ContentAlignment.MiddleCenter
         grp.ImageAlignment = ContentAlignment.MiddleCenter
         grp.FieldName = "KontaktNr"

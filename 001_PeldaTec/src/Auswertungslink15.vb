@@ -77,7 +77,7 @@ Partial Public Class Auswertungslink15
             .UseDefaultText = True
             .DefaultText = ""
             ' Image.FromFile throws if edit.png is missing under the startup folder.
-            .Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+            .Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
             .TextAlignment = ContentAlignment.MiddleCenter
             .ImageAlignment = ContentAlignment.MiddleCenter
             ' Binding to KontaktID makes e.Value in CommandCellClick the contact id.

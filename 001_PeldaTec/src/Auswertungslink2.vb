@@ -46,7 +46,7 @@ Public Class Auswertungslink2
         commandColumn1.Name = "CommandColumn11_1"
         commandColumn1.UseDefaultText = True
         commandColumn1.DefaultText = ""
-        commandColumn1.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+        commandColumn1.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
         commandColumn1.TextAlignment = ContentAlignment.MiddleCenter
         commandColumn1.ImageAlignment = ContentAlignment.MiddleCenter
         commandColumn1.FieldName = "KontaktNr"

@@ -55,7 +55,7 @@ Public Class Auswertungslink3
         commandColumn12_1.Name = "CommandColumn12_1"
         commandColumn12_1.UseDefaultText = True
         commandColumn12_1.DefaultText = ""
-        commandColumn12_1.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+        commandColumn12_1.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
         commandColumn12_1.TextAlignment = ContentAlignment.MiddleCenter
         commandColumn12_1.ImageAlignment = ContentAlignment.MiddleCenter
         ' With this binding the click handler receives the contact ID as e.Value.

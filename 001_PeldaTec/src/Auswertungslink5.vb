@@ -79,8 +79,8 @@ Public Class Auswertungslink5
         gcc.Name = "CommandColumn14_1"
         gcc.UseDefaultText = True
         gcc.DefaultText = ""
-        ' Image.FromFile throws if images\edit.png is absent below the startup path.
-        gcc.Image = Image.FromFile(Application.StartupPath + "\images\edit.png")
+        ' Image.FromFile throws if images/edit.png is absent below the startup path.
+        gcc.Image = Image.FromFile(Application.StartupPath + "/images/edit.png")
         gcc.TextAlignment = ContentAlignment.MiddleCenter
         gcc.ImageAlignment = ContentAlignment.MiddleCenter
         gcc.FieldName = "KontaktID"

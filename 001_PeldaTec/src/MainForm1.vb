@@ -825,6 +825,8 @@ Partial Public Class MainForm1
                 newprocess.StartInfo.Arguments = "--app=" & Chr(34) & browser_value & Chr(34)
                 newprocess.Start()
 
+            ElseIf Environment.OSVersion.Platform = PlatformID.Unix Then
+                System.Diagnostics.Process.Start("xdg-open", browser_value)
             Else
                 System.Diagnostics.Process.Start(browser_value)
             End If

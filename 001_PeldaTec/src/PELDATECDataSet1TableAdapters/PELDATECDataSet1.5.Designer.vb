@@ -149,8 +149,8 @@ Namespace PELDATECDataSet1TableAdapters
             Me._commandCollection = New Devart.Data.MySql.MySqlCommand(0) {}
             Me._commandCollection(0) = New Devart.Data.MySql.MySqlCommand()
             Me._commandCollection(0).Connection = Me.Connection
-            Me._commandCollection(0).CommandText = "SELECT ArtNr, Artikelname, Produktgruppe, Lager, `EK-Preis`, `EK-Gesamt` FROM BDPM"& _ 
-                "GT.lagerliste"
+            Me._commandCollection(0).CommandText = "SELECT ArtNr, Artikelname, Produktgruppe, Lager, `EK-Preis`, `EK-Gesamt` FROM "& _ 
+                "lagerliste"
             Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
         End Sub
         

@@ -337,8 +337,8 @@ Namespace PELDATECDataSet1TableAdapters
             Me._commandCollection(0) = New Devart.Data.MySql.MySqlCommand()
             Me._commandCollection(0).Connection = Me.Connection
             Me._commandCollection(0).CommandText = "SELECT Anmeldedatum, Teilnahmebesch_am, Bemerkungen, KontaktID, Veranstaltung, Kur"& _ 
-                "sNr, VeranstaltungsID, Beginn, Ende, Anr_Titel, Vorname, Name, RENR, ID FROM RENVEREL"& _ 
-                "MGT.veranstaltungsteilnehmerabfrage"
+                "sNr, VeranstaltungsID, Beginn, Ende, Anr_Titel, Vorname, Name, RENR, ID FROM "& _ 
+                "veranstaltungsteilnehmerabfrage"
             Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
         End Sub
         

@@ -751,8 +751,8 @@ Namespace PELDATECDataSet1TableAdapters
             Me._commandCollection(0) = New Devart.Data.MySql.MySqlCommand()
             Me._commandCollection(0).Connection = Me.Connection
             Me._commandCollection(0).CommandText = "SELECT id, Veranstaltung, KontaktID, Beschreibung, Ort, Teilnehmer_max, Beginn, "& _ 
-                "Ende, Weitere_Termine, KursNr, MWST, Nettobetrag, Bruttobetrag, Status FROM BDPMG"& _ 
-                "T.veranstaltungen"
+                "Ende, Weitere_Termine, KursNr, MWST, Nettobetrag, Bruttobetrag, Status FROM "& _ 
+                "veranstaltungen"
             Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
         End Sub
         
