@@ -322,6 +322,7 @@ Namespace Telerik.ReportViewer.WinForms
         Private ReadOnly _preview As New ToolStripButton() With {.CheckOnClick = True}
         Private ReadOnly _export As New ToolStripDropDownButton()
         Private ReadOnly _zoom As New ToolStripComboBox() With {.DropDownStyle = ComboBoxStyle.DropDownList, .Width = 110}
+        Private ReadOnly _search As New ToolStripButton() With {.Name = "toggleSearch", .CheckOnClick = True}
         Private ReadOnly _area As New Panel() With {.Dock = DockStyle.Fill, .AutoScroll = True, .BackColor = SystemColors.AppWorkspace}
         Private ReadOnly _canvas As New PageCanvas()
 
@@ -341,7 +342,7 @@ Namespace Telerik.ReportViewer.WinForms
             _export.DropDownItems.Add("PDF", Nothing, Sub(s, e) ExportPdf())
             _tools.Items.AddRange(New ToolStripItem() {_first, _previous, _pageBox, _ofLabel, _next, _last,
                 New ToolStripSeparator(), _refresh, New ToolStripSeparator(), _print, _preview,
-                New ToolStripSeparator(), _export, New ToolStripSeparator(), _zoom})
+                New ToolStripSeparator(), _export, New ToolStripSeparator(), _zoom, _search})
             AddHandler _first.Click, Sub(s, e) ShowPage(0)
             AddHandler _previous.Click, Sub(s, e) ShowPage(_pageIndex - 1)
             AddHandler _next.Click, Sub(s, e) ShowPage(_pageIndex + 1)
@@ -466,6 +467,8 @@ Namespace Telerik.ReportViewer.WinForms
             _export.Text = _resources.ExportToolTip
             _export.ToolTipText = _resources.ExportToolTip
             _zoom.ToolTipText = _resources.ZoomToolTip
+            _search.Text = _resources.SearchToolTip
+            _search.ToolTipText = _resources.SearchToolTip
             Dim selected = _zoom.SelectedIndex
             _zoom.Items.Clear()
             For Each percent In ZoomPercents
