@@ -939,6 +939,8 @@ Partial Public Class MainForm1
                 ' set the URL as an argument for the command-line
                 newprocess.StartInfo.Arguments = "--app=" & Chr(34) & browser_url & Chr(34)
                 newprocess.Start()
+            ElseIf Environment.OSVersion.Platform = PlatformID.Unix Then
+                System.Diagnostics.Process.Start("xdg-open", Chr(34) & browser_url & Chr(34))
             Else
                 System.Diagnostics.Process.Start(browser_url)
             End If

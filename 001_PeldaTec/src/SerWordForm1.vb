@@ -250,7 +250,7 @@ Public Class SerWordForm1
                 ReplaceAllMatches("#PLZ#", dataTable2.Rows(i)("PLZ").ToString())
                 ReplaceAllMatches("#ANREDE_TITEL_NAME#", Me.oDBClasses.feldreadMySQL("Kontaktliste", "id", dataTable2.Rows(i)("id").ToString(), "Anr_Titel") + " " + py_v)
                 ReplaceAllMatches("#ANREDE_TITEL_NACHNAME#", Me.oDBClasses.feldreadMySQL("Kontaktliste", "id", dataTable2.Rows(i)("id").ToString(), "Anr_Titel") + " " + Me.oDBClasses.feldreadMySQL("Kontaktliste", "id", dataTable2.Rows(i)("id").ToString(), "Name"))
-                Dim betrg As String = Me.oDBClasses.feldreadMySQL("Spenden", "id", dataTable2.Rows(i)("id").ToString(), "Betrag")
+                Dim betrg As String = Me.oDBClasses.feldreadMySQL("Spenden", "KontaktID", dataTable2.Rows(i)("id").ToString(), "Betrag")
                 ' A contact without a donation row gets 0.00, so CDbl always receives a number.
                 If betrg = "" Then
                     betrg = "0.00"
@@ -258,8 +258,8 @@ Public Class SerWordForm1
                 ' Formatted with grouping and two decimals in the current culture, e.g. 1234.5
                 ' becomes 1.234,50 under German settings.
                 ReplaceAllMatches("#SPENDE#", Format(CDbl(betrg), "##,##0.00") + " Euro")
-                ReplaceAllMatches("#TAGZUWENDUNG#", Microsoft.VisualBasic.Left(Me.oDBClasses.feldreadMySQL("Spenden", "id", dataTable2.Rows(i)("id").ToString(), "Tag_der_Zuwendung"), 10))
-                ReplaceAllMatches("#SPENDEINWORTEN#", Me.oDBClasses.feldreadMySQL("Spenden", "id", dataTable2.Rows(i)("id").ToString(), "Betrag_in_Worten"))
+                ReplaceAllMatches("#TAGZUWENDUNG#", Microsoft.VisualBasic.Left(Me.oDBClasses.feldreadMySQL("Spenden", "KontaktID", dataTable2.Rows(i)("id").ToString(), "Tag_der_Zuwendung"), 10))
+                ReplaceAllMatches("#SPENDEINWORTEN#", Me.oDBClasses.feldreadMySQL("Spenden", "KontaktID", dataTable2.Rows(i)("id").ToString(), "Betrag_in_Worten"))
                 Dim bis As String = Me.oDBClasses.feldreadMySQL("Veranstaltungsteilnehmerabfrage", "KontaktID", dataTable2.Rows(i)("id").ToString(), "Ende")
                 ' With an end date the event shows as "Beginn - Ende", otherwise only the start.
                 If bis <> "" Then
@@ -409,7 +409,7 @@ Public Class SerWordForm1
         Dim Dateiname2 As String = ""
         If Dateiname1 <> "" Then
             Dateiname1 = Dateiname1 & "\"
-            Dim length As Object = Dateiname1.Split(New Char() {"\"})
+            Dim length As Object = Dateiname1.Split(New Char() {"\"c, "/"c})
             ' The save name is the last segment of MainForm1.docpath without its Word extension,
             ' plus "_" and the current time with spaces turned to "_" and dots and colons removed.
             ' ".docx" is removed before ".doc"; the other order would leave a trailing "x".

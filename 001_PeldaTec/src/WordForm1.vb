@@ -363,7 +363,7 @@ Public Class WordForm1
         ' becomes "Brief.docx".
         If linkdat <> "" Then 'dann Dateipfad splitten
             linkdat = linkdat & "\"
-            MySplit = linkdat.Split("\")
+            MySplit = linkdat.Split("\"c, "/"c)
             MyPathOnly = Replace(Replace(Replace(Replace(MySplit(MySplit.length - 2), ".DOCX", ""), ".docx", ""), ".doc", ""), ".DOC", "") & ".docx"
         End If
         Uhrzeit = ""
@@ -447,7 +447,7 @@ Public Class WordForm1
                 importFormat.Export(document__1, output)
             End Using
             linkdat = fileName
-            MySplit = linkdat.Split("\")
+            MySplit = linkdat.Split("\"c, "/"c)
             MyPathOnly = MySplit(MySplit.length - 1)
             ' Both the Word file and the PDF are added to the archive under the contact number. An
             ' empty number is passed through as "".
@@ -473,7 +473,7 @@ Public Class WordForm1
                 document.SaveToFile(fileName, Spire.Doc.FileFormat.PDF)
             End If
             linkdat = fileName
-            MySplit = linkdat.Split("\")
+            MySplit = linkdat.Split("\"c, "/"c)
             MyPathOnly = MySplit(MySplit.length - 1)
             oDBClasses.AddDoc2ArchivSave(Trim(Uhrzeit), MyPathOnly, fileName, True)
             RadMessageBox.Show("Dokument beim Kontakt " & Uhrzeit & " unter 'Anlagen' gespeichert", "Information")
