@@ -582,6 +582,8 @@ Namespace Telerik.WinControls.UI
 
         Friend Sub ExitGridEvent()
             _gridEventDepth -= 1
+            ' What changed meanwhile is shown once the step is over (it may have held a modal window).
+            If _gridEventDepth = 0 AndAlso (_columnsDirty OrElse _displayDirty) Then PostRefresh()
         End Sub
 
         Friend Sub InvalidateData()
@@ -750,10 +752,7 @@ Namespace Telerik.WinControls.UI
         ''' <summary>Brings the inner grid up to date: columns, then the rows it shows.</summary>
         Friend Sub EnsureDisplay()
             If _initCount > 0 OrElse _rebuilding > 0 Then Return
-            If _gridEventDepth > 0 Then
-                If _columnsDirty OrElse _displayDirty Then PostRefresh()
-                Return
-            End If
+            If _gridEventDepth > 0 Then Return
             If _columnsDirty Then RebuildColumns()
             If Not _displayDirty Then Return
             _rebuilding += 1
