@@ -73,7 +73,7 @@ Partial Public Class RechnungenRENVEREL_Report
         saveDialog.FileName = pdfFilePath
 
         ' Kalendermonat immer zweistellig übergeben.
-        saveDialog.InitialDirectory = "B:\Buchhaltung_GbR\SCAN\Ausgangsrechnungen\" & Year(Now) & "_" & Tag
+        saveDialog.InitialDirectory = System.Configuration.ConfigurationManager.AppSettings("FiBupfad") & Year(Now) & "_" & Tag
         Dim saveFileDia As DialogResult = saveDialog.ShowDialog()
         If saveFileDia = Windows.Forms.DialogResult.OK Then
             ' The output check is repeated after the modal dialog, so the file is written only if

@@ -37,17 +37,17 @@ Public Class Report6
                 ' application folder, so it must begin with a path separator. All three images
                 ' share one Try, so the first failing file skips the rest and only shows a
                 ' message; the report is still built.
-                PictureBox1.Value = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Briefkopf_oben'", "docpath"))
+                PictureBox1.Value = System.Drawing.Image.FromFile(Replace(My.Application.Info.DirectoryPath & oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Briefkopf_oben'", "docpath"), "\", "/"))
             Else
                 PictureBox1.Value = System.Drawing.Image.FromFile(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Briefkopf_oben'", "docpath"))
             End If
             If InStr(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brief_oben_rechts'", "docpath"), ":\") = 0 Then
-                PictureBox3.Value = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brief_oben_rechts'", "docpath"))
+                PictureBox3.Value = System.Drawing.Image.FromFile(Replace(My.Application.Info.DirectoryPath & oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brief_oben_rechts'", "docpath"), "\", "/"))
             Else
                 PictureBox3.Value = System.Drawing.Image.FromFile(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brief_oben_rechts'", "docpath"))
             End If
             If InStr(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brieffuss_unten'", "docpath"), ":\") = 0 Then
-                PictureBox2.Value = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brieffuss_unten'", "docpath"))
+                PictureBox2.Value = System.Drawing.Image.FromFile(Replace(My.Application.Info.DirectoryPath & oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brieffuss_unten'", "docpath"), "\", "/"))
             Else
                 PictureBox2.Value = System.Drawing.Image.FromFile(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brieffuss_unten'", "docpath"))
             End If

@@ -39,19 +39,19 @@ Public Class Report6a
             ' folder, with no separator added. The configured value must therefore begin with a
             ' backslash.
             If InStr(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Briefkopf_oben'", "docpath"), ":\") = 0 Then
-                PictureBox1.Value = Image.FromFile(My.Application.Info.DirectoryPath & oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Briefkopf_oben'", "docpath"))
+                PictureBox1.Value = Image.FromFile(Replace(My.Application.Info.DirectoryPath & oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Briefkopf_oben'", "docpath"), "\", "/"))
             Else
                 PictureBox1.Value = Image.FromFile(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Briefkopf_oben'", "docpath"))
             End If
 
             If InStr(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brief_oben_rechts'", "docpath"), ":\") = 0 Then
-                PictureBox3.Value = Image.FromFile(My.Application.Info.DirectoryPath & oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brief_oben_rechts'", "docpath"))
+                PictureBox3.Value = Image.FromFile(Replace(My.Application.Info.DirectoryPath & oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brief_oben_rechts'", "docpath"), "\", "/"))
             Else
                 PictureBox3.Value = Image.FromFile(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brief_oben_rechts'", "docpath"))
             End If
 
             If InStr(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brieffuss_unten'", "docpath"), ":\") = 0 Then
-                PictureBox2.Value = Image.FromFile(My.Application.Info.DirectoryPath & oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brieffuss_unten'", "docpath"))
+                PictureBox2.Value = Image.FromFile(Replace(My.Application.Info.DirectoryPath & oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brieffuss_unten'", "docpath"), "\", "/"))
             Else
                 PictureBox2.Value = Image.FromFile(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Brieffuss_unten'", "docpath"))
             End If

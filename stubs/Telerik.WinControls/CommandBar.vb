@@ -124,6 +124,8 @@ Namespace Telerik.WinControls.UI
 
         Protected Overrides Function CreateHostItem() As ToolStripItem
             Dim tb As New ToolStripTextBox()
+            ' A rebuild of the bar drops its text boxes without disposing them; Mono's finalizer would lay them out with a font that is gone.
+            GC.SuppressFinalize(tb)
             tb.TextBox.MinimumSize = New Size(50, 0)
             AddHandler tb.TextChanged, Sub(s, e) Text = tb.Text
             AddHandler tb.KeyDown, Sub(s, e) RaiseEvent KeyDown(Me, e)
