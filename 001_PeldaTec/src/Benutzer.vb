@@ -59,9 +59,9 @@ Public Class Benutzer
         dateColumn24.Name = "CommandColumn1"
         dateColumn24.UseDefaultText = True
         dateColumn24.DefaultText = ""
-        ' A missing images\edit.png under the startup folder makes Image.FromFile throw, and Load
+        ' A missing images/edit.png under the startup folder makes Image.FromFile throw, and Load
         ' stops.
-        dateColumn24.Image = Image.FromFile(Application.StartupPath + "\images\edit.png")
+        dateColumn24.Image = Image.FromFile(Application.StartupPath + "/images/edit.png")
         dateColumn24.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
         dateColumn24.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         ' The command cell is bound to "id", so its value is the record id used by

@@ -98,8 +98,8 @@ Public Class Einstellungslink1
             Befehl.Name = "CommandColumn1"
             Befehl.UseDefaultText = True
             Befehl.DefaultText = ""
-            ' images\edit.png must exist under the startup path, or Image.FromFile throws.
-            Befehl.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+            ' images/edit.png must exist under the startup path, or Image.FromFile throws.
+            Befehl.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
             Befehl.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
             Befehl.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
             Befehl.FieldName = "id"

@@ -87,7 +87,7 @@ Partial Public Class Einstellungslink10
             CommandColumn1.Name = "CommandColumn1"
             CommandColumn1.UseDefaultText = True
             CommandColumn1.DefaultText = ""
-            CommandColumn1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\edit.png")
+            CommandColumn1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/edit.png")
             CommandColumn1.TextAlignment = Drawing.ContentAlignment.MiddleCenter
             CommandColumn1.ImageAlignment = Drawing.ContentAlignment.MiddleCenter
             ' Binding to "id" makes e.Value in CommandCellClick the record id.

@@ -107,7 +107,7 @@ Public Class Einstellungslink12
             commandColumn.Name = "CommandColumn1"
             commandColumn.UseDefaultText = True
             commandColumn.DefaultText = ""
-            commandColumn.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\edit.png")
+            commandColumn.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/edit.png")
             commandColumn.TextAlignment = ContentAlignment.MiddleCenter
             commandColumn.ImageAlignment = ContentAlignment.MiddleCenter
 

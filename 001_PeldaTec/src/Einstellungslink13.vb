@@ -106,7 +106,7 @@ Public Class Einstellungslink13
             cmdcol.Name = "CommandColumn1"
             cmdcol.UseDefaultText = True
             cmdcol.DefaultText = ""
-            cmdcol.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+            cmdcol.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
             cmdcol.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
             cmdcol.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
             ' Bound to "id", so a click on the button passes the record id in e.Value.

@@ -99,7 +99,7 @@ Public Class Einstellungslink14
             '
             ' get image for button 1 and set properties.
             ' 
-            commandColumn1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\images\edit.png")
+            commandColumn1.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/images/edit.png")
             commandColumn1.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
             commandColumn1.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
             ' Binding the button column to "id" makes e.Value in CommandCellClick the record id of
@@ -294,7 +294,7 @@ Public Class Einstellungslink14
                         ' is at length-2. For example, "C:\a\Plan.docx\" gives "Plan.docx".
                         strPfad = strPfad + "\"
                         Dim arrfilen As Object
-                        arrfilen = strPfad.Split("\")
+                        arrfilen = strPfad.Split("\"c, "/"c)
                         strDateiname = arrfilen(arrfilen.length - 2)
                     End If
                     strDateipfad = strPfad
@@ -311,7 +311,7 @@ Public Class Einstellungslink14
                     ' The leading "\" guarantees at least two parts, so the last part is always
                     ' the bare file name stored as Dokumentname.
                     Dim oarbkonvert As String = "\" & strPfad2
-                    Dim strSpl As Object = Split(oarbkonvert, "\")
+                    Dim strSpl As Object = oarbkonvert.Split("\"c, "/"c)
                     Dim oFilebo2 As Byte() = oDBClasses.getFileBytes(strPfad2)
                     ' A non-empty return string is an error text. It stops the loop before the
                     ' grid is reloaded.

@@ -84,7 +84,7 @@ Public Class Einstellungslink3
             col.Name = "CommandColumn1"
             col.UseDefaultText = True
             col.DefaultText = ""
-            col.Image = Image.FromFile(Application.StartupPath() + "\images\edit.png")
+            col.Image = Image.FromFile(Application.StartupPath() + "/images/edit.png")
             col.TextAlignment = ContentAlignment.MiddleCenter
             col.ImageAlignment = ContentAlignment.MiddleCenter
 

@@ -79,7 +79,7 @@ Public Class Einstellungslink4
             versionColumn.UseDefaultText = True
             ' The text to be displayed for this GridViewCommandColumn can be set with the DefaultText property. 
             versionColumn.DefaultText = ""
-            versionColumn.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+            versionColumn.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
             versionColumn.TextAlignment = System.Drawing.ContentAlignment.MiddleCenter
             versionColumn.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
 

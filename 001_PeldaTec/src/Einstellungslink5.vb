@@ -94,7 +94,7 @@ Public Class Einstellungslink5
 
 
             CommandColumn1.DefaultText = ""
-            CommandColumn1.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+            CommandColumn1.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
 
             CommandColumn1.TextAlignment = ContentAlignment.MiddleCenter
             CommandColumn1.ImageAlignment = ContentAlignment.MiddleCenter

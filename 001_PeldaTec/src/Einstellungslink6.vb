@@ -73,7 +73,7 @@ Public Class Einstellungslink6
             commandColumn.Name = "CommandColumn1"
             commandColumn.UseDefaultText = True
             commandColumn.DefaultText = ""
-            commandColumn.Image = Image.FromFile(Application.StartupPath + "\images\edit.png")
+            commandColumn.Image = Image.FromFile(Application.StartupPath + "/images/edit.png")
             commandColumn.TextAlignment = ContentAlignment.MiddleCenter
             commandColumn.ImageAlignment = ContentAlignment.MiddleCenter
             ' Binding the command column to "id" makes e.Value in CommandCellClick the row's id,

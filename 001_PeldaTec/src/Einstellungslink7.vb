@@ -89,7 +89,7 @@ Public Class Einstellungslink7
             commandColumn.Name = "CommandColumn1"
             commandColumn.UseDefaultText = True
             commandColumn.DefaultText = ""
-            commandColumn.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+            commandColumn.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
             commandColumn.TextAlignment = ContentAlignment.MiddleCenter
             commandColumn.ImageAlignment = ContentAlignment.MiddleCenter
             ' Bound to id so that CommandCellClick receives the record id as the cell value.

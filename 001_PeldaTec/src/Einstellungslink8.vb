@@ -76,7 +76,7 @@ Public Class Einstellungslink8
             columnChange.Name = "CommandColumn1"
             columnChange.UseDefaultText = True
             columnChange.DefaultText = ""
-            columnChange.Image = Image.FromFile(Application.StartupPath & "\images\edit.png")
+            columnChange.Image = Image.FromFile(Application.StartupPath & "/images/edit.png")
             columnChange.TextAlignment = ContentAlignment.MiddleCenter          'Zentriert
             columnChange.ImageAlignment = ContentAlignment.MiddleCenter         'Zentriert
             columnChange.FieldName = "id"                                       'Feldname für Value

@@ -65,7 +65,7 @@ Public Class Einstellungslink9
             imgCol.Name = "CommandColumn1"
             imgCol.UseDefaultText = True
             imgCol.DefaultText = ""
-            imgCol.Image = Image.FromFile(Application.StartupPath + "\images\edit.png")
+            imgCol.Image = Image.FromFile(Application.StartupPath + "/images/edit.png")
             imgCol.TextAlignment = ContentAlignment.MiddleCenter
             imgCol.ImageAlignment = ContentAlignment.MiddleCenter
             ' Binding the command column to "id" makes the clicked cell's value the record id that

@@ -961,7 +961,7 @@ Namespace Telerik.WinControls.UI
             Dim groupedAway = Not _template.ShowGroupedColumns AndAlso _template.GroupDescriptors.SelectMany(Function(g) g.GroupNames).Any(Function(s) String.Equals(s.PropertyName, c.FieldName, StringComparison.OrdinalIgnoreCase))
             dgc.Visible = c.IsVisible AndAlso Not groupedAway
             dgc.MinimumWidth = Math.Max(2, Math.Min(c.MinWidth, c.Width))
-            dgc.Width = c.Width
+            dgc.Width = Math.Max(dgc.MinimumWidth, c.Width)
             dgc.FillWeight = Math.Max(1, c.Width)
             dgc.ReadOnly = c.ReadOnly
             dgc.Resizable = If(c.AllowResize, DataGridViewTriState.True, DataGridViewTriState.False)
