@@ -186,11 +186,11 @@ Public Class FilterBox
         ' The five blocks below are mutually exclusive on whether an institution is chosen and
         ' which dates are filled. A 'bis' date is used only together with a 'von' date.
         If Not RadDropDownList2.SelectedValue Is Nothing And Trim(RadTextBox1.Text) <> "" And Trim(RadTextBox2.Text) <> "" Then
-            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.EinrichtungID=" & RadDropDownList2.SelectedValue.ToString & " AND Spenden.Tag_der_Zuwendung BETWEEN '" & SqlText(Trim(RadTextBox1.Text)) & "' AND '" & SqlText(Trim(RadTextBox2.Text)) & "' " & SF3 & ")) "
+            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.EinrichtungID=" & RadDropDownList2.SelectedValue.ToString & " AND Spenden.Tag_der_Zuwendung BETWEEN '" & SqlText(oDBClasses.Datum_english(Trim(RadTextBox1.Text))) & "' AND '" & SqlText(oDBClasses.Datum_english(Trim(RadTextBox2.Text))) & "' " & SF3 & ")) "
             SF2 = SF2 & " AND Einrichtung like '" & FilterValue(RadDropDownList2.SelectedItem.Text) & "' AND (Tag_der_Zuwendung BETWEEN '" & FilterValue(Trim(RadTextBox1.Text)) & "' AND '" & FilterValue(Trim(RadTextBox2.Text)) & "')) "
         End If
         If Not RadDropDownList2.SelectedValue Is Nothing And Trim(RadTextBox1.Text) <> "" And Trim(RadTextBox2.Text) = "" Then
-            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.EinrichtungID=" & RadDropDownList2.SelectedValue.ToString & " AND Spenden.Tag_der_Zuwendung >= '" & SqlText(Trim(RadTextBox1.Text)) & "' " & SF3 & ")) "
+            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.EinrichtungID=" & RadDropDownList2.SelectedValue.ToString & " AND Spenden.Tag_der_Zuwendung >= '" & SqlText(oDBClasses.Datum_english(Trim(RadTextBox1.Text))) & "' " & SF3 & ")) "
             SF2 = SF2 & "  AND Einrichtung like '" & FilterValue(RadDropDownList2.SelectedItem.Text) & "' AND Tag_der_Zuwendung >= '" & FilterValue(Trim(RadTextBox1.Text)) & "') "
         End If
         If Not RadDropDownList2.SelectedValue Is Nothing And Trim(RadTextBox1.Text) = "" And Trim(RadTextBox2.Text) = "" Then
@@ -198,11 +198,11 @@ Public Class FilterBox
             SF2 = SF2 & " AND Einrichtung like '" & FilterValue(RadDropDownList2.SelectedItem.Text) & "') "
         End If
         If RadDropDownList2.SelectedValue Is Nothing And Trim(RadTextBox1.Text) <> "" And Trim(RadTextBox2.Text) <> "" Then
-            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.Tag_der_Zuwendung BETWEEN '" & SqlText(Trim(RadTextBox1.Text)) & "' AND '" & SqlText(Trim(RadTextBox2.Text)) & "' " & SF3 & ")) "
+            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.Tag_der_Zuwendung BETWEEN '" & SqlText(oDBClasses.Datum_english(Trim(RadTextBox1.Text))) & "' AND '" & SqlText(oDBClasses.Datum_english(Trim(RadTextBox2.Text))) & "' " & SF3 & ")) "
             SF2 = SF2 & " AND (Tag_der_Zuwendung BETWEEN '" & FilterValue(Trim(RadTextBox1.Text)) & "' AND '" & FilterValue(Trim(RadTextBox2.Text)) & "')) "
         End If
         If RadDropDownList2.SelectedValue Is Nothing And Trim(RadTextBox1.Text) <> "" And Trim(RadTextBox2.Text) = "" Then
-            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.Tag_der_Zuwendung >= '" & SqlText(Trim(RadTextBox1.Text)) & "' " & SF3 & ")) "
+            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.Tag_der_Zuwendung >= '" & SqlText(oDBClasses.Datum_english(Trim(RadTextBox1.Text))) & "' " & SF3 & ")) "
             SF2 = SF2 & " AND Tag_der_Zuwendung >= '" & FilterValue(Trim(RadTextBox1.Text)) & "') "
         End If
         ' These four blocks apply only when lists 1 to 4 are all empty. They overwrite Filtertext
@@ -213,16 +213,16 @@ Public Class FilterBox
             SF2 = " AND Bemerkungen like '%" & FilterValue(RadTextBox3.Text) & "%') "
         End If
         If RadDropDownList1.SelectedValue Is Nothing And RadDropDownList2.SelectedValue Is Nothing And RadDropDownList3.SelectedValue Is Nothing And RadDropDownList4.SelectedValue Is Nothing And Trim(RadTextBox1.Text) <> "" And Trim(RadTextBox2.Text) = "" And Trim(RadTextBox3.Text) <> "" Then
-            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.Tag_der_Zuwendung >= '" & SqlText(Trim(RadTextBox1.Text)) & "' AND UPPER(Spenden.Bemerkungen) like '%" & SqlText(UCase(RadTextBox3.Text)) & "%')) "
+            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.Tag_der_Zuwendung >= '" & SqlText(oDBClasses.Datum_english(Trim(RadTextBox1.Text))) & "' AND UPPER(Spenden.Bemerkungen) like '%" & SqlText(UCase(RadTextBox3.Text)) & "%')) "
             SF2 = " AND Tag_der_Zuwendung >= '" & FilterValue(Trim(RadTextBox1.Text)) & "' AND Bemerkungen like '%" & FilterValue(RadTextBox3.Text) & "%') "
         End If
         If RadDropDownList1.SelectedValue Is Nothing And RadDropDownList2.SelectedValue Is Nothing And RadDropDownList3.SelectedValue Is Nothing And RadDropDownList4.SelectedValue Is Nothing And Trim(RadTextBox1.Text) <> "" And Trim(RadTextBox2.Text) <> "" And Trim(RadTextBox3.Text) <> "" Then
-            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.Tag_der_Zuwendung BETWEEN '" & SqlText(Trim(RadTextBox1.Text)) & "' AND '" & SqlText(Trim(RadTextBox2.Text)) & "'    AND UPPER(Spenden.Bemerkungen) like '%" & SqlText(UCase(RadTextBox3.Text)) & "%')) "
+            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.Tag_der_Zuwendung BETWEEN '" & SqlText(oDBClasses.Datum_english(Trim(RadTextBox1.Text))) & "' AND '" & SqlText(oDBClasses.Datum_english(Trim(RadTextBox2.Text))) & "'    AND UPPER(Spenden.Bemerkungen) like '%" & SqlText(UCase(RadTextBox3.Text)) & "%')) "
             SF2 = " AND Tag_der_Zuwendung >= '" & FilterValue(Trim(RadTextBox1.Text)) & "' AND Tag_der_Zuwendung <= '" & FilterValue(Trim(RadTextBox2.Text)) & "' AND Bemerkungen like '%" & FilterValue(RadTextBox3.Text) & "%') "
         End If
 
         If RadDropDownList1.SelectedValue Is Nothing And RadDropDownList2.SelectedValue Is Nothing And RadDropDownList3.SelectedValue Is Nothing And RadDropDownList4.SelectedValue Is Nothing And Trim(RadTextBox1.Text) <> "" And Trim(RadTextBox2.Text) <> "" And Trim(RadTextBox3.Text) = "" Then
-            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.Tag_der_Zuwendung BETWEEN '" & SqlText(Trim(RadTextBox1.Text)) & "' AND '" & SqlText(Trim(RadTextBox2.Text)) & "')) "
+            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.Tag_der_Zuwendung BETWEEN '" & SqlText(oDBClasses.Datum_english(Trim(RadTextBox1.Text))) & "' AND '" & SqlText(oDBClasses.Datum_english(Trim(RadTextBox2.Text))) & "')) "
             SF2 = " AND Tag_der_Zuwendung >= '" & FilterValue(Trim(RadTextBox1.Text)) & "' AND Tag_der_Zuwendung <= '" & FilterValue(Trim(RadTextBox2.Text)) & "') "
         End If
 

@@ -248,7 +248,7 @@ Partial Public Class Kontakte
         Dim FirmaName As String = ""
         If aFilePath <> "" Then
             aFilePath = aFilePath & "\"
-            Dim Splits() = aFilePath.Split("\")
+            Dim Splits() = Replace(aFilePath, "/", "\").Split("\")
             FirmaName = Splits(Splits.length - 2)
         End If
         Dim Ziel As String = nodeDirInfo.FullName

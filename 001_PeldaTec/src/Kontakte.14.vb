@@ -358,7 +358,7 @@ Partial Public Class Kontakte
 
                 myText = UCase(Replace(Replace(Replace(myText, Chr(9), " "), Chr(10), " "), Chr(12), " "))
                 fnt = "Allgemein"
-                fnname = "\" & docname
+                fnname = "\" & Replace(docname, "/", "\")
                 test = Split(fnname, "\")
 
                 sSQL = "INSERT Archiv (Datum, Ordnerdatum, Docgruppe, Dateiname, docid, KontaktID, Inhalt) VALUES('" & oDBClasses.Datum_english(Strings.Left(Now, 10)) & Strings.Right(Now, 9) & "','" & qryDate & "','" & fnt & "','" & Trim(Replace(test(test.length - 1), "'", "''")) & "'," & Docid & "," & RadTextBox22.Text & ",'" & UCase(Replace(myText, "'", " ")) & "')"

@@ -164,7 +164,9 @@ Partial Public Class Kontakte
 
         AktFeld = RadTextBox22.Text
 
-        ' EndEdit commits the pending edit to the row before the panel values are written.
+        ' The field with the focus hands its value to the row first, then EndEdit commits the
+        ' pending edit to the row before the panel values are written.
+        Me.ValidateChildren()
         KontaktlisteBindingSource1.EndEdit()
 
         Me.Cursor = Cursors.WaitCursor

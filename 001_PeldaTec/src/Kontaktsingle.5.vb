@@ -144,8 +144,9 @@ Partial Public Class Kontaktsingle
             Dim fehler As String
             Dim speicherstatus2 As String
             datensatzID = MainForm1.Kontaktbearbeitung
-            ' Commits pending edits in the binding source before the controls are written to the
-            ' database.
+            ' The field with the focus hands its value to the row first, then EndEdit commits the
+            ' pending edits in the binding source before the controls are written to the database.
+            Me.ValidateChildren()
             Me.KontaktlisteBindingSource2.EndEdit()
             Me.Cursor = Cursors.WaitCursor
             fehler = oDBClasses.Update_DatensatzMySQL(RadPanel4.Controls, "Kontaktliste", Datafields, RadTextBox22.Text, "id", False, Field_Tablebindings)
