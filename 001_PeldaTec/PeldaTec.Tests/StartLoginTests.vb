@@ -73,7 +73,8 @@ Public Class StartLoginTests
         Dim table As DataTable = Nothing, connection As Devart.Data.MySql.MySqlConnection = Nothing, count As String = ""
         _db.Load_TabledataMySql("SELECT LOWER(TABLE_NAME) AS n, TABLE_TYPE AS t FROM information_schema.TABLES WHERE TABLE_SCHEMA='PELDATEC'", table, connection, count)
         Dim tables = table.Select("t='BASE TABLE'").Select(Function(r) r("n").ToString()).ToList()
-        Dim views = table.Select("t='VIEW'").Select(Function(r) r("n").ToString()).ToList()
+        ' The RENVEREL invoice views are made later, by the first RENVEREL invoice output.
+        Dim views = table.Select("t='VIEW'").Select(Function(r) r("n").ToString()).Where(Function(n) Not n.StartsWith("renverel_")).ToList()
         For Each name In {"archiv", "dokumente", "bereiche", "zugriffsbeschraenkungen", "benutzerverwaltung", "konfiguration", "kontaktliste", "sonstigedaten", "spenden", "rechnungen", "artikel", "veranstaltungen", "vorlagen"}
             Assert.Contains(name, tables)
         Next
@@ -81,7 +82,7 @@ Public Class StartLoginTests
         For Each name In {"veranstaltungsteilnehmerabfrage", "spenderabfrage", "mitgliederliste", "rechnungsliste1", "rechnungsliste", "allespenderabfrage", "gesamtauswahl", "artikelgruppen"}
             Assert.Contains(name, views)
         Next
-        Assert.Equal(27, views.Count)
+        Assert.Equal(25, views.Count)
         ' The program itself works as BDPMGTUSER, with the seeded administrator, area and licence row.
         _db.Load_TabledataMySql("SELECT CURRENT_USER() AS u", table, connection, count)
         Assert.StartsWith("BDPMGTUSER@", table.Rows(0)("u").ToString())
