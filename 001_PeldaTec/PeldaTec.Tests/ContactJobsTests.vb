@@ -512,6 +512,57 @@ Public Class ContactJobsTests
         End Try
     End Sub
 
+    ' ---------------- J18: participation invoice output ----------------
+
+    <Fact>
+    Public Sub RE_of_a_registration_saves_the_participation_invoice_as_PDF_and_mails_it()
+        Dim settings = {"smtphost", "smtpfrom", "smtpkopie", "smtpuser", "smtppass"}
+        Dim before = settings.Select(Function(n) Setting("Alias_Inhalt", n)).ToArray()
+        Dim folder = Path.Combine(Path.GetTempPath(), "va-rechnung-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Dim contactFolder = Setting("docpath", "Kontaktlink8")
+        _invoiceNumber = Execute("SELECT RNR FROM Verwaltung WHERE ID=1")
+        Try
+            SetSetting("docpath", "Kontaktlink8", folder & "/")
+            For Each pair In {("smtphost", "localhost"), ("smtpfrom", "kurse@peldatec.example"), ("smtpkopie", "kopie@peldatec.example"), ("smtpuser", "kurse"), ("smtppass", "geheim")}
+                SetSetting("Alias_Inhalt", pair.Item1, pair.Item2)
+            Next
+            Dim mailbox = Environment.GetEnvironmentVariable("PELDATEC_MAILBOX")
+            Dim mailsBefore = If(mailbox IsNot Nothing AndAlso File.Exists(mailbox), File.ReadAllText(mailbox).Length, 0)
+            Dim id = "", kursNr = ""
+            Dim kontakte = Registered(id, kursNr)
+            Dim grid = DirectCast(DatabaseTestUi.Part(kontakte, "RadGridView1"), RadGridView)
+            ' The participation invoice is made first (J17); RE then shows it.
+            Answering(Sub() ClickCell(grid, grid.Rows(0), "Ändern"))
+            Dim saved = Path.Combine(folder, "Veranstaltungsrechnung.pdf")
+            Dim steps As New Dictionary(Of String, Action(Of Form)) From {
+                {"RechnungenVA_Report", Sub(f)
+                                            DirectCast(DatabaseTestUi.Part(f, "RadButton1"), Button).PerformClick()
+                                            DirectCast(DatabaseTestUi.Part(f, "Button1"), Button).PerformClick()
+                                            f.Close()
+                                        End Sub},
+                {"Mailabfrage", Sub(f) DirectCast(DatabaseTestUi.Part(f, "OK_Button"), Button).PerformClick()}}
+            Dim shown = Answering(Sub() ClickCell(grid, grid.Rows(0), "RE"), steps:=steps, files:=New Queue(Of String)({saved}))
+            Assert.Contains(shown, Function(t) t.Contains("Soll die Rechnung mit Briefbogen gedruckt/anzeigt werden?"))
+            Assert.Empty(steps)
+            Assert.True(File.Exists(saved), String.Join(" | ", shown))
+            Using pdf = UglyToad.PdfPig.PdfDocument.Open(saved)
+                Dim text = String.Join(" ", pdf.GetPages().Select(Function(pg) pg.Text))
+                Assert.Contains("Töpferkurs", text)
+                Assert.Contains("47,60", text)
+            End Using
+            Dim mails = File.ReadAllText(mailbox).Substring(mailsBefore)
+            Assert.Contains("To: berta@example.org", mails)
+            Assert.Contains("Veranstaltungsrechnung VA-", mails)
+            Assert.Contains("JVBERi0", mails)
+        Finally
+            For i = 0 To settings.Length - 1
+                SetSetting("Alias_Inhalt", settings(i), before(i))
+            Next
+            SetSetting("docpath", "Kontaktlink8", contactFolder)
+            If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     ' ---------------- J27: attachments in folders ----------------
 
     <Fact>
