@@ -364,7 +364,7 @@ Public Class AdministrationTests
     ' ---------------- J86: users ----------------
 
     <Fact>
-    Public Sub Benutzer_adds_a_user_changes_name_and_password_exports_and_deletes_it()
+    Public Sub Benutzer_adds_a_user_changes_name_password_and_rights_exports_and_deletes_it()
         Dim folder = Path.Combine(Path.GetTempPath(), "benutzer-" & _tag) & "/"
         Dim exportpfad = Setting("docpath", "Exportpfad")
         Dim window = Open("Benutzer")
@@ -383,14 +383,15 @@ Public Class AdministrationTests
                                      If TypeOf dialog IsNot PeldaTec.Editform1 Then Return False
                                      EditField(dialog, "Benutzername").Text = name
                                      EditField(dialog, "Passwort").Text = "Geheim'1"
+                                     DirectCast(EditField(dialog, "Mitarbeiter"), Telerik.WinControls.UI.RadCheckBox).Checked = True
                                      DirectCast(DatabaseTestUi.Part(dialog, "But_OK"), Button).PerformClick()
                                      Return True
                                  End Function))
             Dim stored = Rows("SELECT Benutzername, Passwort, Mitarbeiter, Administrator FROM Benutzerverwaltung WHERE id=@p0", id).Rows(0)
             Assert.Equal(name, stored("Benutzername"))
             Assert.Equal("Geheim'1", stored("Passwort"))
-            ' The rights (TINYINT columns) are shown as labels only; a new user has none.
-            Assert.Equal(0, Convert.ToInt32(stored("Mitarbeiter")))
+            ' The rights are check boxes: the user became a staff member, not an administrator.
+            Assert.Equal(1, Convert.ToInt32(stored("Mitarbeiter")))
             Assert.Equal(0, Convert.ToInt32(stored("Administrator")))
             Assert.Equal(name, Convert.ToString(RowOf(g, id).Cells("Benutzername").Value))
 

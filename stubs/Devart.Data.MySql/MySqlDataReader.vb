@@ -39,6 +39,8 @@ Namespace Devart.Data.MySql
 
         Private Function Patch(ordinal As Integer, value As Object) As Object
             If BitAsBoolean(ordinal) AndAlso Not TypeOf value Is DBNull AndAlso value IsNot Nothing Then Return Convert.ToUInt64(value) <> 0UL
+            ' Devart reads TINYINT as Int16.
+            If TypeOf value Is SByte Then Return CShort(DirectCast(value, SByte))
             Return value
         End Function
 
@@ -118,10 +120,11 @@ Namespace Devart.Data.MySql
 
         Public Overrides Function GetSchemaTable() As DataTable
             Dim schema = _inner.GetSchemaTable()
-            If schema Is Nothing OrElse Not BitAsBoolean.Contains(True) Then Return schema
+            If schema Is Nothing Then Return schema
             schema = schema.Copy()
             For Each row As DataRow In schema.Rows
                 If BitAsBoolean(Convert.ToInt32(row("ColumnOrdinal"))) Then row("DataType") = GetType(Boolean)
+                If row("DataType") Is GetType(SByte) Then row("DataType") = GetType(Short)
             Next
             Return schema
         End Function
@@ -140,6 +143,7 @@ Namespace Devart.Data.MySql
 
         Public Overrides Function GetFieldType(ordinal As Integer) As Type
             If BitAsBoolean(ordinal) Then Return GetType(Boolean)
+            If _inner.GetFieldType(ordinal) Is GetType(SByte) Then Return GetType(Short)
             Return _inner.GetFieldType(ordinal)
         End Function
 
