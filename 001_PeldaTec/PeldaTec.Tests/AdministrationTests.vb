@@ -93,7 +93,7 @@ Public Class AdministrationTests
     End Function
 
     Private Shared Function Grid(window As Form) As RadGridView
-        Return AllControls(window).OfType(Of RadGridView)().First()
+        Return DatabaseTestUi.AllControls(window).OfType(Of RadGridView)().First()
     End Function
 
     Private Shared Sub Settle()
@@ -153,8 +153,8 @@ Public Class AdministrationTests
                             ' A failed answer still closes its dialog, so the test goes on to report it.
                             failure = ex
                         End Try
-                        texts.Add(dialog.Text & ": " & String.Join(" ", AllControls(dialog).Select(Function(c) c.Text)))
-                        Dim ok = AllControls(dialog).OfType(Of Button)().FirstOrDefault(Function(b) b.Name = If(failure Is Nothing, "But_OK", "But_Cancel"))
+                        texts.Add(dialog.Text & ": " & String.Join(" ", DatabaseTestUi.AllControls(dialog).Select(Function(c) c.Text)))
+                        Dim ok = DatabaseTestUi.AllControls(dialog).OfType(Of Button)().FirstOrDefault(Function(b) b.Name = If(failure Is Nothing, "But_OK", "But_Cancel"))
                         If ok IsNot Nothing Then ok.PerformClick() Else dialog.DialogResult = DialogResult.OK
                         If Not dialog.IsDisposed AndAlso dialog.Visible Then dialog.Close()
                     Finally
@@ -171,10 +171,6 @@ Public Class AdministrationTests
         End Try
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
         Return texts
-    End Function
-
-    Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
     ''' <summary>Answers the delete question („Löschen bestätigen") with J or N.</summary>
@@ -213,7 +209,7 @@ Public Class AdministrationTests
                    If Not dialog.GetType().FullName.StartsWith("System.Windows.Forms.CommonDialog", StringComparison.Ordinal) OrElse dialog.AcceptButton Is Nothing Then Return False
                    ' Answered once; it closes when its click has run.
                    If Not picked.Add(dialog) Then Return True
-                   Dim name = AllControls(dialog).OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+                   Dim name = DatabaseTestUi.AllControls(dialog).OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
                    ' Mono rewrites its list of recently used files without truncating it.
                    IO.File.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".recently-used"))
                    name.Text = file

@@ -31,7 +31,7 @@ Public Class ContactJobsTests
         _main.docdigital = False
         _main.Personal = False
         _main.DFilter = ""
-        _shown = ShowMainWindow(DirectCast(_main, Form))
+        _shown = DatabaseTestUi.ShowMainWindow(DirectCast(_main, Form))
         ' The tree's first node, which the main window selects after a deletion.
         _tree = DirectCast(DatabaseTestUi.Part(_main, "RadTreeView1"), RadTreeView)
         If _tree.Nodes.Count = 0 Then
@@ -62,20 +62,6 @@ Public Class ContactJobsTests
         Next
         If _shown Then DirectCast(_main, Form).Close()
     End Sub
-
-    ''' <summary>
-    ''' Shows MainForm1 as the MDI window the contact window opens in, as after the login; its Load
-    ''' (the login with its licence check) is not run. Returns whether it was shown here.
-    ''' </summary>
-    Private Shared Function ShowMainWindow(main As Form) As Boolean
-        If main.Visible Then Return False
-        Dim key = GetType(Form).GetField("LoadEvent", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-        Dim events = DirectCast(GetType(System.ComponentModel.Component).GetProperty("Events", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(main), System.ComponentModel.EventHandlerList)
-        events.RemoveHandler(key, events(key))
-        main.Show()
-        Application.DoEvents()
-        Return True
-    End Function
 
     ' ---------------- data ----------------
 
@@ -202,7 +188,7 @@ Public Class ContactJobsTests
                     End If
                     If Not dialog.Modal Then Continue For
                     handled.Add(dialog)
-                    Dim parts = AllControls(dialog).ToList()
+                    Dim parts = DatabaseTestUi.AllControls(dialog).ToList()
                     texts.Add(dialog.Text & ": " & If(TypeOf dialog Is Telerik.WinControls.RadMessageBoxForm, DirectCast(dialog, Telerik.WinControls.RadMessageBoxForm).MessageText, String.Join(" ", parts.Select(Function(c) c.Text))))
                     If name = "InputBox" AndAlso inputs IsNot Nothing AndAlso inputs.Count > 0 Then DatabaseTestUi.Part(dialog, "VTextBox1").Text = inputs.Dequeue()
                     If TypeOf dialog Is PeldaTec.InputBoxFilter Then
@@ -246,10 +232,6 @@ Public Class ContactJobsTests
         End Try
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
         Return texts
-    End Function
-
-    Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
     ''' <summary>
@@ -684,8 +666,8 @@ Public Class ContactJobsTests
         ' „Ändern" opens the record's fields; OK saves them.
         Dim steps As New Dictionary(Of String, Action(Of Form)) From {
             {"Editform1", Sub(f)
-                              AllControls(f).First(Function(c) c.Name = field).Text = value
-                              DirectCast(AllControls(f).First(Function(c) c.Name = "But_OK"), Button).PerformClick()
+                              DatabaseTestUi.AllControls(f).First(Function(c) c.Name = field).Text = value
+                              DirectCast(DatabaseTestUi.AllControls(f).First(Function(c) c.Name = "But_OK"), Button).PerformClick()
                           End Sub}}
         shown = Answering(Sub() ClickCell(grid, grid.Rows(0), "Ändern"), steps:=steps)
         Assert.Empty(steps)

@@ -90,8 +90,23 @@ Friend Module DatabaseTestUi
         Return texts
     End Function
 
-    Private Function AllControls(parent As Control) As IEnumerable(Of Control)
+    ''' <summary>Every control of a window, nested ones too.</summary>
+    Function AllControls(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    ''' <summary>
+    ''' Shows MainForm1 as the MDI window the program's other windows open in, as after the login;
+    ''' its Load (the login with its licence check) is not run. Returns whether it was shown here.
+    ''' </summary>
+    Function ShowMainWindow(main As Form) As Boolean
+        If main.Visible Then Return False
+        Dim key = GetType(Form).GetField("LoadEvent", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        Dim events = DirectCast(GetType(System.ComponentModel.Component).GetProperty("Events", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(main), System.ComponentModel.EventHandlerList)
+        events.RemoveHandler(key, events(key))
+        main.Show()
+        Application.DoEvents()
+        Return True
     End Function
 End Module
 

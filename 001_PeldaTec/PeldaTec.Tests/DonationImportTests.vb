@@ -132,11 +132,7 @@ Public MustInherit Class ImportExportTestBase
     ''' <summary>The file name box of an open/save dialog, or Nothing for any other dialog.</summary>
     Private Shared Function FileNameBox(dialog As Form) As ComboBox
         If Not dialog.GetType().FullName.StartsWith("System.Windows.Forms.CommonDialog", StringComparison.Ordinal) OrElse dialog.AcceptButton Is Nothing Then Return Nothing
-        Return AllControls(dialog).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
-    End Function
-
-    Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+        Return DatabaseTestUi.AllControls(dialog).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
     End Function
 
     ''' <summary>Picks the entry with the given text in a drop-down list.</summary>

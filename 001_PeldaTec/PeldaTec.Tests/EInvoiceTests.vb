@@ -349,7 +349,7 @@ Public Class EInvoiceTests
 
     Private Shared Function CorrectionButton(window As Form) As ToolStripItem
         Dim viewer = DatabaseTestUi.Part(window, "ReportViewer1")
-        Return AllControls(viewer).OfType(Of ToolStrip)().SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)()).
+        Return DatabaseTestUi.AllControls(viewer).OfType(Of ToolStrip)().SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)()).
             First(Function(i) i.AccessibleName = "Korrektur auswählen")
     End Function
 
@@ -417,10 +417,6 @@ Public Class EInvoiceTests
     End Function
 
     Private Shared Function AllTexts(parent As Control) As IEnumerable(Of String)
-        Return AllControls(parent).Select(Function(c) c.Text)
-    End Function
-
-    Private Shared Function AllControls(parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+        Return DatabaseTestUi.AllControls(parent).Select(Function(c) c.Text)
     End Function
 End Class

@@ -160,8 +160,8 @@ Public Class EvaluationsTests
                 busy = True
                 For Each dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible).ToList()
                     If answer IsNot Nothing AndAlso answer(dialog) Then Continue For
-                    texts.Add(dialog.Text & ": " & String.Join(" ", Controls(dialog).Select(Function(c) c.Text)))
-                    Dim ok = Controls(dialog).OfType(Of Button)().FirstOrDefault(Function(b) b.Name = "But_OK")
+                    texts.Add(dialog.Text & ": " & String.Join(" ", DatabaseTestUi.AllControls(dialog).Select(Function(c) c.Text)))
+                    Dim ok = DatabaseTestUi.AllControls(dialog).OfType(Of Button)().FirstOrDefault(Function(b) b.Name = "But_OK")
                     If ok IsNot Nothing Then ok.PerformClick() Else dialog.DialogResult = DialogResult.OK
                     If dialog.Visible Then dialog.Close()
                 Next
@@ -175,10 +175,6 @@ Public Class EvaluationsTests
             timer.Dispose()
         End Try
         Return texts
-    End Function
-
-    Private Shared Function Controls(parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Controls(c)))
     End Function
 
     ''' <summary>Answers the name prompt („Filtername") with the next of the given names.</summary>

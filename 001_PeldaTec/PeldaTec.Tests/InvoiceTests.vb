@@ -605,8 +605,8 @@ Friend Class InvoiceScript
                 DirectCast(DatabaseTestUi.Part(f, "But_OK"), Button).PerformClick()
             ElseIf f.Modal Then
                 _handled.Add(f)
-                Dim nameBox = Controls(f).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
-                Dim accept = Controls(f).OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Open" OrElse b.Text = "Save" OrElse b.Text = "OK")
+                Dim nameBox = DatabaseTestUi.AllControls(f).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+                Dim accept = DatabaseTestUi.AllControls(f).OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Open" OrElse b.Text = "Save" OrElse b.Text = "OK")
                 If nameBox IsNot Nothing AndAlso Files.Count > 0 Then
                     ' Mono rewrites its list of recently used files without truncating it; a stale list breaks the dialog.
                     IO.File.Delete(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".recently-used"))
@@ -617,7 +617,7 @@ Friend Class InvoiceScript
                 Else
                     ' A message box of Windows Forms paints its text: it is read from the form's own fields.
                     Dim painted = f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))
-                    Shown.Add(f.Text & ": " & String.Join(" ", Controls(f).Select(Function(c) c.Text).Concat(painted)))
+                    Shown.Add(f.Text & ": " & String.Join(" ", DatabaseTestUi.AllControls(f).Select(Function(c) c.Text).Concat(painted)))
                     If accept IsNot Nothing Then accept.PerformClick() Else f.Close()
                 End If
             End If
@@ -640,8 +640,4 @@ Friend Class InvoiceScript
                               End Sub
         once.Start()
     End Sub
-
-    Private Shared Function Controls(parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Controls(c)))
-    End Function
 End Class

@@ -25,7 +25,7 @@ Public Class KiAssistantTests
     Public Sub New(fixture As PeldaTecDatabaseFixture)
         _db = fixture.Db
         _main = DatabaseTestUi.DefaultForm("MainForm1")
-        _shown = ShowMainWindow(_main)
+        _shown = DatabaseTestUi.ShowMainWindow(_main)
         _url = _db.feldreadMySQL("Konfiguration", "Name", "'RENVEREL_AI_SERVICE_URL'", "docpath")
         _formName = _db.feldreadMySQL("Konfiguration", "Name", "'FormName'", "Alias_Inhalt")
         _licence = _main.Lizname
@@ -42,20 +42,6 @@ Public Class KiAssistantTests
         If _shown Then DirectCast(_main, Form).Close()
         Directory.Delete(_work, True)
     End Sub
-
-    ''' <summary>
-    ''' Shows MainForm1 as the MDI window the chat opens in, as after the login; its Load (the login
-    ''' with its licence check) is not part of these jobs and is not run. Returns whether it was shown here.
-    ''' </summary>
-    Private Shared Function ShowMainWindow(main As Form) As Boolean
-        If main.Visible Then Return False
-        Dim key = GetType(Form).GetField("LoadEvent", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-        Dim events = DirectCast(GetType(System.ComponentModel.Component).GetProperty("Events", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(main), System.ComponentModel.EventHandlerList)
-        events.RemoveHandler(key, events(key))
-        main.Show()
-        Application.DoEvents()
-        Return True
-    End Function
 
     ''' <summary>Sets a Konfiguration field; an empty value is stored as NULL, as seeded.</summary>
     Private Shared Sub SetKonfiguration(column As String, name As String, value As String)
@@ -83,10 +69,6 @@ Public Class KiAssistantTests
         Return DirectCast(GetType(RadChat).GetProperty("Messages", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(view), List(Of ChatMessage))
     End Function
 
-    Private Shared Function Parts(parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Parts(c)))
-    End Function
-
     ''' <summary>
     ''' Types the text into the chat's input box and clicks its send button; returns the answer
     ''' bubble, or Nothing when none came within the wait.
@@ -94,8 +76,8 @@ Public Class KiAssistantTests
     Private Shared Function Send(chat As Object, text As String, Optional seconds As Integer = 30) As ChatTextMessage
         Dim view As RadChat = DatabaseTestUi.Part(chat, "RadChat1")
         Dim before = Messages(chat).Count
-        Parts(view).OfType(Of TextBox)().First().Text = text
-        Dim button = Parts(view).First(Function(c) c.GetType().Name = "SendButton")
+        DatabaseTestUi.AllControls(view).OfType(Of TextBox)().First().Text = text
+        Dim button = DatabaseTestUi.AllControls(view).First(Function(c) c.GetType().Name = "SendButton")
         GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(button, {EventArgs.Empty})
         Dim until = DateTime.Now.AddSeconds(seconds)
         While Messages(chat).Count < before + 2 AndAlso DateTime.Now < until

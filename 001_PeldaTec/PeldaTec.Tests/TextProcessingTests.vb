@@ -136,13 +136,7 @@ Public Class TextProcessingTests
     ''' login with its licence check) is not part of these jobs and is not run.
     ''' </summary>
     Private Sub ShowMainWindow()
-        If DirectCast(_main, Form).Visible Then Return
-        Dim key = GetType(Form).GetField("LoadEvent", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-        Dim events = DirectCast(GetType(System.ComponentModel.Component).GetProperty("Events", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(_main), System.ComponentModel.EventHandlerList)
-        events.RemoveHandler(key, events(key))
-        DirectCast(_main, Form).Show()
-        Application.DoEvents()
-        _mainShown = True
+        If DatabaseTestUi.ShowMainWindow(DirectCast(_main, Form)) Then _mainShown = True
     End Sub
 
     ''' <summary>Opens a recipient selection from node 6 or 7 and filters its grid to this test's contacts, as the user filters the Notiz column.</summary>
@@ -592,8 +586,8 @@ Friend Class LetterScript
                 DirectCast(DatabaseTestUi.Part(f, If(choice = "J", "But_OK", If(choice = "N", "But_Cancel", "RadButton1"))), Button).PerformClick()
             ElseIf f.Modal Then
                 _handled(f) = Now.AddSeconds(3)
-                Dim nameBox = Controls(f).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
-                Dim accept = Controls(f).OfType(Of Button)().FirstOrDefault(Function(b) {"Open", "Save", "OK", "Yes"}.Contains(b.Text))
+                Dim nameBox = DatabaseTestUi.AllControls(f).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+                Dim accept = DatabaseTestUi.AllControls(f).OfType(Of Button)().FirstOrDefault(Function(b) {"Open", "Save", "OK", "Yes"}.Contains(b.Text))
                 If nameBox IsNot Nothing AndAlso Files.Count > 0 Then
                     ' Mono rewrites its list of recently used files without truncating it, so an
                     ' earlier run's list can leave it unreadable and the dialog's Open fails.
@@ -605,7 +599,7 @@ Friend Class LetterScript
                     ' is then answered too.
                     Later(Sub() accept.PerformClick())
                 Else
-                    Shown.Add(f.Text & ": " & String.Join(" ", Controls(f).Select(Function(c) c.Text)))
+                    Shown.Add(f.Text & ": " & String.Join(" ", DatabaseTestUi.AllControls(f).Select(Function(c) c.Text)))
                     If accept IsNot Nothing Then Later(Sub() accept.PerformClick()) Else f.Close()
                 End If
             End If
@@ -628,8 +622,4 @@ Friend Class LetterScript
                               End Sub
         once.Start()
     End Sub
-
-    Private Shared Function Controls(parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Controls(c)))
-    End Function
 End Class
