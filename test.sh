@@ -23,14 +23,14 @@ stubs/Mustang/install.sh 001_PeldaTec/PeldaTec.Tests/bin/Debug/net48
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472 2>/dev/null)
 passed=0; failed=0
 # run <test dll> <xml> [xunit options]: one test process in a virtual display; a process that dies
-# before it writes its results is run once more.
+# before it writes its results, or whose tests could not open the virtual display, is run once more.
 run_tests() {
   local dll=$1 xml=$2; shift 2
   for attempt in 1 2; do
     rm -f "$xml"
     (cd "$(dirname "$dll")" && HOME=$run/home LANG=de_DE.UTF-8 xvfb-run -a -s "-screen 0 1920x1080x24" \
       timeout -k 20 1200 mono xunit.console.exe "$(basename "$dll")" -noshadow -parallel none -xml "$xml" "$@")
-    [ -f "$xml" ] && break
+    [ -f "$xml" ] && ! grep -q "Could not open display" "$xml" && break
   done
   if [ -f "$xml" ]; then
     read -r p f < <(python3 -c "import sys,xml.etree.ElementTree as E; a=E.parse(sys.argv[1]).getroot().find('assembly'); print(int(a.get('passed')), int(a.get('failed'))+int(a.get('errors',0)))" "$xml")

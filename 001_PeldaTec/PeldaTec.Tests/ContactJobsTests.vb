@@ -587,7 +587,7 @@ Public Class ContactJobsTests
     ' ---------------- J28: attachments in the database archive ----------------
 
     <Fact>
-    Public Sub Archived_documents_are_listed_found_by_their_text_and_deleted()
+    Public Sub Archived_documents_are_listed_opened_found_by_their_text_and_deleted()
         Dim folder = Path.Combine(Path.GetTempPath(), "archiv-" & Guid.NewGuid().ToString("N").Substring(0, 8))
         Directory.CreateDirectory(folder)
         Dim file = Path.Combine(folder, "Protokoll.txt")
@@ -613,6 +613,8 @@ Public Class ContactJobsTests
             Assert.Contains("GARTENFEST", archived.Rows(0)("Inhalt").ToString())
             Assert.Equal(IO.File.ReadAllBytes(file), DirectCast(Execute("SELECT Docbinary FROM Dokumente WHERE id=@p0", docid), Byte()))
             Assert.Equal(1, list.RowCount)
+            ' „Anzeige" opens the document out of the archive with the desktop's opener.
+            Assert.Equal(IO.File.ReadAllBytes(file), IO.File.ReadAllBytes(DatabaseTestUi.Opened(Sub() ClickCell(list, list.Rows(0), "Anzeige"))))
 
             ' The full-text search finds it by a word of its text, in any case, and not by another.
             Dim search = Sub(words As String) Answering(Sub() DirectCast(DatabaseTestUi.Part(kontakte, "RadButton9"), Button).PerformClick(), inputs:=New Queue(Of String)({words}))
@@ -636,6 +638,36 @@ Public Class ContactJobsTests
             Next
             Execute("DELETE FROM Archiv WHERE KontaktID=@p0", id)
             SetSetting("docpath", "Scanpfad", scans)
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Adding_an_archived_document_again_asks_first()
+        Dim folder = Path.Combine(Path.GetTempPath(), "archiv-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(folder)
+        Dim file = Path.Combine(folder, "Protokoll.txt")
+        IO.File.WriteAllText(file, "Protokoll vom Gartenfest")
+        Dim id = Contact("Herr", "Arno", Unique("Archiv"))
+        Dim count = Function() Convert.ToInt64(Execute("SELECT COUNT(*) FROM Archiv WHERE KontaktID=@p0", id))
+        Try
+            _main.docdigital = True
+            Dim kontakte = OpenContact(id)
+            Click(kontakte, "RadMenuItem3")
+            Dim add = Function(answer As String) Answering(Sub() DirectCast(DatabaseTestUi.Part(kontakte, "RadButton14"), Button).PerformClick(), files:=New Queue(Of String)({file}),
+                steps:=New Dictionary(Of String, Action(Of Form)) From {{"JNInputBox", Sub(f) DirectCast(DatabaseTestUi.Part(f, answer), Button).PerformClick()}})
+            add("But_OK")
+            Assert.Equal(1L, count())
+            ' The same file again: the question comes first; „Nein" stores nothing, „Ja" the second copy.
+            add("But_Cancel")
+            Assert.Equal(1L, count())
+            add("But_OK")
+            Assert.Equal(2L, count())
+        Finally
+            For Each docid In Rows("SELECT Docid FROM Archiv WHERE KontaktID=@p0", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0))
+                Execute("DELETE FROM Dokumente WHERE id=@p0", docid)
+            Next
+            Execute("DELETE FROM Archiv WHERE KontaktID=@p0", id)
             Directory.Delete(folder, True)
         End Try
     End Sub

@@ -96,6 +96,31 @@ Friend Module DatabaseTestUi
     End Function
 
     ''' <summary>
+    ''' Runs the action with an opener of the test's own first on the path in place of „xdg-open";
+    ''' returns the file or address it was given.
+    ''' </summary>
+    Function Opened(action As Action) As String
+        Dim bin = IO.Path.Combine(IO.Path.GetTempPath(), "opener-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(bin)
+        Dim noted = IO.Path.Combine(bin, "opened.txt")
+        IO.File.WriteAllText(IO.Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > '" & noted & "'" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & IO.Path.Combine(bin, "xdg-open")).WaitForExit()
+        Dim searchPath = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & searchPath)
+        Try
+            action()
+            For i = 1 To 100
+                If IO.File.Exists(noted) AndAlso New IO.FileInfo(noted).Length > 0 Then Exit For
+                Threading.Thread.Sleep(50)
+            Next
+            Return If(IO.File.Exists(noted), IO.File.ReadAllText(noted), "")
+        Finally
+            Environment.SetEnvironmentVariable("PATH", searchPath)
+            IO.Directory.Delete(bin, True)
+        End Try
+    End Function
+
+    ''' <summary>
     ''' Shows MainForm1 as the MDI window the program's other windows open in, as after the login;
     ''' its Load (the login with its licence check) is not run. Returns whether it was shown here.
     ''' </summary>

@@ -476,28 +476,16 @@ Public Class EvaluationsTests
 
     <Fact>
     Public Sub PLZ_Suche_hands_the_configured_address_to_the_desktops_opener()
-        Dim folder = Path.Combine(Path.GetTempPath(), "opener-" & _tag)
-        Directory.CreateDirectory(folder)
-        Dim opened = Path.Combine(folder, "opened.txt")
-        File.WriteAllText(Path.Combine(folder, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > """ & opened & """" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(folder, "xdg-open") & """").WaitForExit()
         Dim address = Setting("docpath", "Auswertungslink20")
-        Dim path_ = Environment.GetEnvironmentVariable("PATH")
         Try
             SetSetting("docpath", "Auswertungslink20", "https://plz.example/suche?ort=" & _tag)
-            Environment.SetEnvironmentVariable("PATH", folder & ":" & path_)
-            Assert.Empty(Dialogs(Sub() ClickNode("Auswertungslink20")))
-            For i = 1 To 100
-                If File.Exists(opened) AndAlso New FileInfo(opened).Length > 0 Then Exit For
-                Threading.Thread.Sleep(50)
-            Next
-            Assert.Equal("https://plz.example/suche?ort=" & _tag, File.ReadAllText(opened))
+            Dim shown As List(Of String) = Nothing
+            Assert.Equal("https://plz.example/suche?ort=" & _tag, DatabaseTestUi.Opened(Sub() shown = Dialogs(Sub() ClickNode("Auswertungslink20"))))
+            Assert.Empty(shown)
             ' No window of its own.
             Assert.False(_main.Auswertung(20))
         Finally
-            Environment.SetEnvironmentVariable("PATH", path_)
             SetSetting("docpath", "Auswertungslink20", address)
-            Directory.Delete(folder, True)
         End Try
     End Sub
 

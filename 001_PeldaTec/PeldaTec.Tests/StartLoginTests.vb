@@ -263,27 +263,13 @@ Public Class StartLoginTests
 
     <Fact>
     Public Sub Help_opens_the_configured_help_address_with_the_desktop_opener()
-        Dim bin = Path.Combine(Path.GetTempPath(), "peldatec-opener-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(bin)
-        Dim opened = Path.Combine(bin, "opened.txt")
-        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > '" & opened & "'" & vbLf)
-        Process.Start("chmod", "+x " & Path.Combine(bin, "xdg-open")).WaitForExit()
-        Dim searchPath = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", bin & ":" & searchPath)
-        Try
-            Using login As New PeldaTec.LoginForm1()
-                DatabaseTestUi.Invoke(login, "RadButton3_Click", Nothing, EventArgs.Empty)
-            End Using
-            Dim waited = 0
-            Do Until File.Exists(opened) AndAlso New FileInfo(opened).Length > 0 OrElse waited > 100
-                Threading.Thread.Sleep(100)
-                waited += 1
-            Loop
-            Assert.Equal(System.Configuration.ConfigurationManager.AppSettings("Hilfelink"), File.ReadAllText(opened))
-        Finally
-            Environment.SetEnvironmentVariable("PATH", searchPath)
-            Directory.Delete(bin, True)
-        End Try
+        Dim opened = DatabaseTestUi.Opened(
+            Sub()
+                Using login As New PeldaTec.LoginForm1()
+                    DatabaseTestUi.Invoke(login, "RadButton3_Click", Nothing, EventArgs.Empty)
+                End Using
+            End Sub)
+        Assert.Equal(System.Configuration.ConfigurationManager.AppSettings("Hilfelink"), opened)
     End Sub
 
     <Fact>

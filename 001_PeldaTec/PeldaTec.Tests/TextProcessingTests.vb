@@ -402,23 +402,8 @@ Public Class TextProcessingTests
 
     <Fact>
     Public Sub Word_hands_the_configured_document_to_the_desktops_opener()
-        ' An opener of the test's own, first on the path, notes what it was given.
-        Dim opened = Path.Combine(_folder, "opened.txt")
-        File.WriteAllText(Path.Combine(_folder, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > """ & opened & """" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(_folder, "xdg-open") & """").WaitForExit()
         Config("Textverarbeitungslink11", _template)
-        Dim path_ = Environment.GetEnvironmentVariable("PATH")
-        Try
-            Environment.SetEnvironmentVariable("PATH", _folder & ":" & path_)
-            ClickNode("Textverarbeitungslink11")
-            For i = 1 To 100
-                If File.Exists(opened) AndAlso New FileInfo(opened).Length > 0 Then Exit For
-                Threading.Thread.Sleep(50)
-            Next
-            Assert.Equal(_template, File.ReadAllText(opened))
-        Finally
-            Environment.SetEnvironmentVariable("PATH", path_)
-        End Try
+        Assert.Equal(_template, DatabaseTestUi.Opened(Sub() ClickNode("Textverarbeitungslink11")))
     End Sub
 
     Private Shared Function SheetTexts(xlsx As String) As List(Of String)

@@ -1418,7 +1418,7 @@ checkende:
         lookfilename = Replace(UCase(lookfilename), ".TXT", "")
         lookfilename = Replace(UCase(lookfilename), ".XML", "")
 
-        Dim words As String() = Split(lookfilename, "\")
+        Dim words As String() = Split(Replace(lookfilename, "/", "\"), "\")
         strSQL = "SELECT id,Dateiname FROM Archiv WHERE Upper(Dateiname) like '" & Replace(UCase(Trim(words(words.length - 1))), "'", "''") & "%' and Ordnerdatum='" & odat & "' and KontaktID=" & KontaktID & " order by id DESC LIMIT 1 "
         dtCmd_1 = New DataSet
         Call Load_DatasetMySQL(strSQL, dtCmd_1)
@@ -1447,6 +1447,8 @@ checkende:
                 If InStr(UCase(filepath), ".XML") > 0 And Not LoginForm1.XRechnung = "" Then
                     Process.Start(LoginForm1.XRechnung, filepath)
 
+                ElseIf Environment.OSVersion.Platform = PlatformID.Unix Then
+                    Process.Start("xdg-open", Chr(34) & Replace(filepath, "\", "/") & Chr(34))
                 Else
 
                     System.Diagnostics.Process.Start(filepath)

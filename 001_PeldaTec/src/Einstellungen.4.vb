@@ -390,11 +390,19 @@ Partial Public Class Einstellungen
         DataGridView3.Focus()
     End Sub
     Private Sub LinkLabel2_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-        System.Diagnostics.Process.Start("https://mariadb.org/mariadb/all-releases/")
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", "https://mariadb.org/mariadb/all-releases/")
+        Else
+            System.Diagnostics.Process.Start("https://mariadb.org/mariadb/all-releases/")
+        End If
     End Sub
 
     Private Sub LinkLabel3_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        System.Diagnostics.Process.Start("https://dev.mysql.com/downloads/installer/")
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", "https://dev.mysql.com/downloads/installer/")
+        Else
+            System.Diagnostics.Process.Start("https://dev.mysql.com/downloads/installer/")
+        End If
     End Sub
 
     Private Sub SetFormatting_dataGridView4()

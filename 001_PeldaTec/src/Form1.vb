@@ -449,6 +449,8 @@ ENDE2:
 
 
                 End If
+            ElseIf Environment.OSVersion.Platform = PlatformID.Unix Then
+                System.Diagnostics.Process.Start("xdg-open", Chr(34) & Replace(strfile, "\", "/") & Chr(34))
             Else
                 ' Non-PDF hits open with the program associated with the file type.
                 System.Diagnostics.Process.Start(strfile)

@@ -236,6 +236,8 @@ Partial Public Class Kontakte
             Dim wordDoc As Word.Document
             wordDoc = Docs.Open(AFileName)
             myApp.Visible = True
+        ElseIf Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", Chr(34) & Replace(AFileName, "\", "/") & Chr(34))
         Else
             Dim fname As New ProcessStartInfo(AFileName)
             Process.Start(fname)

@@ -254,6 +254,8 @@ Partial Public Class Kontaktsingle
             doc = DOCs.Open(pfad)
             ' Word is left open and visible, and the user closes it.
             APP.Visible = True
+        ElseIf Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", Chr(34) & Replace(pfad, "\", "/") & Chr(34))
         Else                                      'Pdf-Document
             ' Everything else, PDF or JPG, opens in the shell's default program.
             Dim p As New ProcessStartInfo(pfad)

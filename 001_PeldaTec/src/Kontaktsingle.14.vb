@@ -261,7 +261,7 @@ Partial Public Class Kontaktsingle
                 Dim drfStr As String
                 Dim TArr As Object
                 Schlagworte = "Allgemein"
-                drfStr = ("\" + pfad)
+                drfStr = ("\" + Replace(pfad, "/", "\"))
                 ' Splitten:
                 TArr = Split(drfStr, "\")
                 ordnerdatum = oDBClasses.Datum_english(Strings.Left(DateAndTime.Now, 10)) & Strings.Right(DateAndTime.Now, 9)

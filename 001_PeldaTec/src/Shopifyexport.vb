@@ -424,7 +424,11 @@ Public Class Shopifyexport
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Call Process.Start(System.Configuration.ConfigurationManager.AppSettings("ShopifySyncUrl"))
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", System.Configuration.ConfigurationManager.AppSettings("ShopifySyncUrl"))
+        Else
+            Call Process.Start(System.Configuration.ConfigurationManager.AppSettings("ShopifySyncUrl"))
+        End If
     End Sub
 
     Private Sub ImporttoMaria(fname As String)
