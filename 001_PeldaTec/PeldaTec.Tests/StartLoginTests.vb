@@ -1,4 +1,4 @@
-' The start of the program through its own code: the database "Datenbank initialisieren" made,
+' The start of the program through its own code: the update check, the database "Datenbank initialisieren" made,
 ' the login window, the main window's tree and Infoboard, the settings pages for areas and access
 ' restrictions, help and the licence dialogs.
 Imports System.Diagnostics
@@ -262,6 +262,37 @@ Public Class StartLoginTests
     End Sub
 
     <Fact>
+    Public Sub The_update_check_asks_only_for_a_higher_served_version_and_Nein_goes_on()
+        ' The constructor's check, as from a folder named BDPMGTAPP, against the static stand-in's version file.
+        Dim served = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "servers", "www", "Version_PeldaTecSetup.txt")
+        Dim version = File.ReadAllText(served)
+        Dim check = GetType(PeldaTec.MainForm1).GetMethod("CheckApplicationUpdate", BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim asked As New List(Of String)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                For Each dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                    asked.Add(CStr(Member(dialog, "msgbox_text")))
+                    DatabaseTestUi.AllControls(dialog).OfType(Of Button)().Single(Function(b) b.Text = "No").PerformClick()
+                Next
+            End Sub
+        timer.Start()
+        Try
+            ' The served version is the program's own: no question, the start goes on.
+            Assert.False(check.Invoke(Nothing, Nothing))
+            Assert.Empty(asked)
+            ' A higher one: the question, and "Nein" goes on as well.
+            File.WriteAllText(served, "1.0.0.1")
+            Assert.False(check.Invoke(Nothing, Nothing))
+            Assert.Contains("Ein Update von Version 1.0.0.0 auf Version 1.0.0.1", Assert.Single(asked))
+        Finally
+            timer.Stop()
+            timer.Dispose()
+            File.WriteAllText(served, version)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Help_opens_the_configured_help_address_with_the_desktop_opener()
         Dim bin = Path.Combine(Path.GetTempPath(), "peldatec-opener-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(bin)
@@ -280,6 +311,8 @@ Public Class StartLoginTests
                 waited += 1
             Loop
             Assert.Equal(System.Configuration.ConfigurationManager.AppSettings("Hilfelink"), File.ReadAllText(opened))
+            ' The address serves the help document (the static stand-in's placeholder).
+            Assert.Equal(1, UglyToad.PdfPig.PdfDocument.Open(New Net.WebClient().DownloadData(File.ReadAllText(opened))).NumberOfPages)
         Finally
             Environment.SetEnvironmentVariable("PATH", searchPath)
             Directory.Delete(bin, True)

@@ -82,7 +82,7 @@ Partial Public Class MainForm1
     End Sub
 
     Private Shared Function CheckApplicationUpdate() As Boolean
-        Const sDeploymentFileUrl As String = "https://updates.example/app_x64/PeldaTecSetup.msi"
+        Dim sDeploymentFileUrl As String = System.Configuration.ConfigurationManager.AppSettings("Updatelink") & "PeldaTecSetup.msi"
 
         Dim lokalbat As String = "c:\windows\temp\update.bat"
         Dim updateready As Boolean
@@ -129,7 +129,7 @@ Partial Public Class MainForm1
 
 
     Private Shared Function Downloadfile() As Boolean
-        Dim filepath As String = "https://updates.example/app_x64/"
+        Dim filepath As String = System.Configuration.ConfigurationManager.AppSettings("Updatelink")
         Dim file As String = "Version_PeldaTecSetup.txt"
         Dim locDestination As String = Nothing
 

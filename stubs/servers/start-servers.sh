@@ -1,8 +1,10 @@
 #!/bin/bash
-# Starts the local stand-ins for the servers the program talks to, on 127.0.0.1 only: SMTP sink (587), KI service (8088), FTP (2121, passive 30000-30009), SQL Server/TDS (1433).
+# Starts the local stand-ins for the servers the program talks to, on 127.0.0.1 only: SMTP sink (587), KI service (8088), FTP (2121, passive 30000-30009), SQL Server/TDS (1433),
+# static web server (8089: the update check's version file and the help document).
 # Usage: start-servers.sh <run folder>   Idempotent: a stand-in already running from that folder is left as it is.
 # Writes <run>/<name>.pid and <name>.log, the mailbox <run>/mail.mbox and the certificates <run>/certs/.
-# Optional: FTP_ROOT (folder holding Preisliste/), TDS_DATA (folder with one folder per database), TDS_USER/TDS_PASSWORD (else any login), KI_CORPUS (text files for research).
+# Optional: FTP_ROOT (folder holding Preisliste/), TDS_DATA (folder with one folder per database), TDS_USER/TDS_PASSWORD (else any login), KI_CORPUS (text files for research),
+# WWW_ROOT (folder the static web server serves, default www/).
 set -euo pipefail
 here="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)"
 stubs="$(dirname "$here")"
@@ -16,6 +18,7 @@ KI_PORT=8088
 FTP_PORT=2121
 FTP_PASSIVE=30000-30009
 TDS_PORT=1433
+WWW_PORT=8089
 
 running() {
     local pidfile="$run/$1.pid"
@@ -85,3 +88,5 @@ tds="$(build TdsServer TdsServer.exe)"
 tds_args=(--port "$TDS_PORT" --data "${TDS_DATA:-$stubs/TdsServer/Daten}")
 if [ -n "${TDS_USER:-}" ]; then tds_args+=(--user "$TDS_USER" --password "${TDS_PASSWORD:-}"); fi
 start tds "$TDS_PORT" TdsServer.exe mono "$tds" "${tds_args[@]}"
+
+start www "$WWW_PORT" http.server "$python" -m http.server "$WWW_PORT" --bind 127.0.0.1 --directory "${WWW_ROOT:-$here/www}"

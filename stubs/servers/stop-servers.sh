@@ -3,7 +3,7 @@
 # Usage: stop-servers.sh <run folder>
 set -uo pipefail
 run="${1:?Aufruf: stop-servers.sh <Laufordner>}"
-for name in smtp ki ftp tds; do
+for name in smtp ki ftp tds www; do
     pidfile="$run/$name.pid"
     [ -s "$pidfile" ] || continue
     pid="$(cat "$pidfile")"
