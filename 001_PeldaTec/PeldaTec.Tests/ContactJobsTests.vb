@@ -643,7 +643,7 @@ Public Class ContactJobsTests
     ' ---------------- J24, J25, J26: training record, bank details, further info ----------------
 
     <Theory>
-    <InlineData("RadMenuItem9", "RadGridView18", "Ausbildung", "", "")>
+    <InlineData("RadMenuItem9", "RadGridView18", "Ausbildung", "Grundlehrgang", "True")>
     <InlineData("RadMenuItem1", "RadGridView3", "Bankdaten", "IBAN", "DE02120300000000202051")>
     <InlineData("RadMenuItem2", "RadGridView4", "Sonstigedaten", "", "")>
     Public Sub The_new_line_adds_the_contacts_one_record_and_Aendern_saves_it(menu As String, gridName As String, table As String, field As String, value As String)
@@ -666,7 +666,9 @@ Public Class ContactJobsTests
         ' „Ändern" opens the record's fields; OK saves them.
         Dim steps As New Dictionary(Of String, Action(Of Form)) From {
             {"Editform1", Sub(f)
-                              DatabaseTestUi.AllControls(f).First(Function(c) c.Name = field).Text = value
+                              Dim box = DatabaseTestUi.AllControls(f).First(Function(c) c.Name = field)
+                              ' A tick-box column is ticked, a text field typed into.
+                              If TypeOf box Is CheckBox Then DirectCast(box, CheckBox).Checked = True Else box.Text = value
                               DirectCast(DatabaseTestUi.AllControls(f).First(Function(c) c.Name = "But_OK"), Button).PerformClick()
                           End Sub}}
         shown = Answering(Sub() ClickCell(grid, grid.Rows(0), "Ändern"), steps:=steps)
@@ -674,6 +676,30 @@ Public Class ContactJobsTests
         Assert.True(value = Execute("SELECT " & field & " FROM " & table & " WHERE KontaktID=@p0", id).ToString(), String.Join(" | ", shown))
         Assert.Equal(value, Execute("SELECT " & field & " FROM " & table & " WHERE KontaktID=@p0", id).ToString())
         Assert.Equal(value, grid.Rows(0).Cells(field).Value.ToString())
+    End Sub
+
+    <Fact>
+    Public Sub The_single_contact_window_adds_the_training_record_and_Aendern_ticks_Grundlehrgang()
+        Dim id = Contact("Frau", "Greta", Unique("Ausbildung"))
+        ' A list opens the contact in Kontaktsingle: the new line, then „Ändern" with „Grundlehrgang" ticked.
+        _main.Kontaktbearbeitung = id
+        Dim shown As Object = Nothing
+        Dim steps As New Dictionary(Of String, Action(Of Form)) From {
+            {"Kontaktsingle", Sub(f)
+                                  Item(f, "RadMenuItem9").PerformClick()
+                                  Dim grid = DirectCast(DatabaseTestUi.Part(f, "RadGridView18"), RadGridView)
+                                  ClickCell(grid, Nothing, "")
+                                  ClickCell(grid, grid.Rows(0), "Ändern")
+                                  shown = grid.Rows(0).Cells("Grundlehrgang").Value
+                                  f.Close()
+                              End Sub},
+            {"Editform1", Sub(f)
+                              DirectCast(DatabaseTestUi.AllControls(f).First(Function(c) c.Name = "Grundlehrgang"), CheckBox).Checked = True
+                              DirectCast(DatabaseTestUi.AllControls(f).First(Function(c) c.Name = "But_OK"), Button).PerformClick()
+                          End Sub}}
+        Dim texts = Answering(Sub() DirectCast(DatabaseTestUi.DefaultForm("Kontaktsingle"), Form).ShowDialog(), steps:=steps)
+        Assert.True(steps.Count = 0 AndAlso True.Equals(shown), String.Join(" | ", texts))
+        Assert.True(CBool(Execute("SELECT Grundlehrgang FROM Ausbildung WHERE KontaktID=@p0", id)))
     End Sub
 
     ' ---------------- J15: contact photo ----------------

@@ -282,8 +282,8 @@ Partial Public Class Kontakte
     End Sub
 
     ''' <summary>
-    ''' A click on the new-row line adds the contact's one training record; it is filled through
-    ''' „Ändern".
+    ''' A click on the new-row line adds the contact's one training record, its tick boxes at 0
+    ''' for the check boxes of „Ändern" (Editform1), through which it is filled.
     ''' </summary>
     Private Sub RadGridView18_CellClick(sender As Object, e As GridViewCellEventArgs) Handles RadGridView18.CellClick
         Dim cell As GridCellElement = CType(sender, GridCellElement)
@@ -293,7 +293,7 @@ Partial Public Class Kontakte
                 RadMessageBox.Show("Es ist nur 1 Datensatz pro Kontakt zulässig! ", "Information")
                 Exit Sub
             End If
-            Dim strerror As String = KontaktDatensatzAnlegen("INSERT Ausbildung (KontaktID) VALUES(:KontaktID)")
+            Dim strerror As String = KontaktDatensatzAnlegen("INSERT Ausbildung (KontaktID,Grundlehrgang,Aufbaulehrgang_i,Aufbaulehrgang_ii,Baustein_1,Baustein_2,Baustein_3,Onlinemodul_gl,Onlinemodule_ai,TmR_Einsteigermodul,TmR_TL_Modul,WB_Flaeche,WB_TiS,Lizenz_C_alt) VALUES(:KontaktID,0,0,0,0,0,0,0,0,0,0,0,0,0)")
             If strerror <> "" Then
                 RadMessageBox.Show(strerror, "Information")
                 Me.Cursor = Cursors.Default
