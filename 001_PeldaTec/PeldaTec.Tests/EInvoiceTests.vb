@@ -206,6 +206,31 @@ Public Class EInvoiceTests
         Assert.Equal(counter + 1, EInvoiceTests.Counter())
     End Sub
 
+    <Fact>
+    Public Sub RE_on_a_standard_offer_numbers_it_once_and_opens_the_ZUGFeRD_invoice()
+        Dim contact = NewContact()
+        Dim offer = NewDocument(contact, False, Line("Wartung Server", 500D), Line("Einrichtung Arbeitsplatz", 120.5D))
+        Dim counter = EInvoiceTests.Counter()
+        Dim number = Numbered(counter + 1)
+        _main.KontaktNr = contact.ToString(CultureInfo.InvariantCulture)
+        ' „RE" on the offer, then on the invoice the list shows in its place; „Standardrechnung"
+        ' stays chosen and the window's question is answered „Ja".
+        For Each numbers In {({"0", offer.ToString(CultureInfo.InvariantCulture)}), ({number.ToString(CultureInfo.InvariantCulture), "0"})}
+            _main.AktReNr = numbers(0) : _main.AktANr = numbers(1)
+            Dim shown = ChooseInvoice(contact)
+            Dim title As String = Nothing
+            Dim window As Form = DatabaseTestUi.DefaultForm("RechnungenRENVEREL_Report")
+            shown.AddRange(Work(window, Sub() title = window.Text,
+                                Function(dialog) As DialogResult?
+                                    If TypeOf dialog Is JNInputBox Then DirectCast(DatabaseTestUi.Part(dialog, "But_OK"), Telerik.WinControls.UI.RadButton).PerformClick()
+                                    Return Nothing
+                                End Function))
+            Assert.True(title = "Report5 – ZUGFeRD – R" & number.ToString(CultureInfo.InvariantCulture), title & " | " & String.Join(" | ", shown))
+            Assert.Equal(counter + 1, EInvoiceTests.Counter())
+            Assert.Equal({number, number}, Rows("SELECT RENR FROM Rechnungen WHERE ANR=@p0", offer).AsEnumerable().Select(Function(r) Convert.ToInt64(r(0))).ToArray())
+        Next
+    End Sub
+
     ''' <summary>
     ''' The „RE" cell of the invoice list: each dialog first gets the choices, then the output
     ''' dialog and the rest are confirmed, the question answered „Ja"; the print flags are set

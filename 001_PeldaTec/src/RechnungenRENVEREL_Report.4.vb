@@ -394,7 +394,8 @@ Partial Public Class RechnungenRENVEREL_Report
             End If
 
             normalInvoiceZugferdEnabled = True
-            ' Without an invoice number, one is resolved from the offer. A result of 0 closes the
+            ' Without an invoice number, the offer gets the next one of the invoice number range
+            ' through RENRneu, as the plain invoice does. A result of 0 (answer „Nein") closes the
             ' form; otherwise AktReNr is updated so later number checks use it.
             If reservedNumber = 0 Then
                 Dim offerNumber As Long
@@ -407,7 +408,7 @@ Partial Public Class RechnungenRENVEREL_Report
                 Dim offerData As RenverelInvoiceData = New RenverelInvoiceDataReader().ReadOffer(connect,
                     ReadTestDatabase, offerNumber)
                 reservedNumber = Report5OfferInvoicePreparation.Resolve(offerData,
-                    RenverelInvoiceMappingFile.ReadGeneral(GeneralMappingPath()), Date.Today, Function() offerNumber)
+                    RenverelInvoiceMappingFile.ReadGeneral(GeneralMappingPath()), Date.Today, Function() CLng(RENRneu(MainForm1.AktReNr, MainForm1.AktANr)))
                 If reservedNumber = 0 Then
                     BeginInvoke(New Action(AddressOf Close))
                     Return True
