@@ -214,17 +214,13 @@ Public Class EInvoiceTests
         Dim number = Numbered(counter + 1)
         _main.KontaktNr = contact.ToString(CultureInfo.InvariantCulture)
         ' „RE" on the offer, then on the invoice the list shows in its place; „Standardrechnung"
-        ' stays chosen and the window's question is answered „Ja".
+        ' stays chosen.
         For Each numbers In {({"0", offer.ToString(CultureInfo.InvariantCulture)}), ({number.ToString(CultureInfo.InvariantCulture), "0"})}
             _main.AktReNr = numbers(0) : _main.AktANr = numbers(1)
             Dim shown = ChooseInvoice(contact)
             Dim title As String = Nothing
             Dim window As Form = DatabaseTestUi.DefaultForm("RechnungenRENVEREL_Report")
-            shown.AddRange(Work(window, Sub() title = window.Text,
-                                Function(dialog) As DialogResult?
-                                    If TypeOf dialog Is JNInputBox Then DirectCast(DatabaseTestUi.Part(dialog, "But_OK"), Telerik.WinControls.UI.RadButton).PerformClick()
-                                    Return Nothing
-                                End Function))
+            shown.AddRange(Work(window, Sub() title = window.Text))
             Assert.True(title = "Report5 – ZUGFeRD – R" & number.ToString(CultureInfo.InvariantCulture), title & " | " & String.Join(" | ", shown))
             Assert.Equal(counter + 1, EInvoiceTests.Counter())
             Assert.Equal({number, number}, Rows("SELECT RENR FROM Rechnungen WHERE ANR=@p0", offer).AsEnumerable().Select(Function(r) Convert.ToInt64(r(0))).ToArray())

@@ -394,9 +394,9 @@ Partial Public Class RechnungenRENVEREL_Report
             End If
 
             normalInvoiceZugferdEnabled = True
-            ' Without an invoice number, the offer gets the next one of the invoice number range
-            ' through RENRneu, as the plain invoice does. A result of 0 (answer „Nein") closes the
-            ' form; otherwise AktReNr is updated so later number checks use it.
+            ' Without an invoice number, the offer gets the next one of the invoice number range,
+            ' written to its rows in one transaction. A result of 0 closes the form; otherwise
+            ' AktReNr is updated so later number checks use it.
             If reservedNumber = 0 Then
                 Dim offerNumber As Long
                 If Not Long.TryParse(Convert.ToString(MainForm1.AktANr, CultureInfo.InvariantCulture),
@@ -408,7 +408,22 @@ Partial Public Class RechnungenRENVEREL_Report
                 Dim offerData As RenverelInvoiceData = New RenverelInvoiceDataReader().ReadOffer(connect,
                     ReadTestDatabase, offerNumber)
                 reservedNumber = Report5OfferInvoicePreparation.Resolve(offerData,
-                    RenverelInvoiceMappingFile.ReadGeneral(GeneralMappingPath()), Date.Today, Function() CLng(RENRneu(MainForm1.AktReNr, MainForm1.AktANr)))
+                    RenverelInvoiceMappingFile.ReadGeneral(GeneralMappingPath()), Date.Today,
+                    Function()
+                        Using connection = connect()
+                            connection.Open()
+                            Using transaction = connection.BeginTransaction(IsolationLevel.Serializable)
+                                Dim counter = CorrectionRecordCreator.Scalar(connection, transaction, "SELECT RNR FROM Verwaltung WHERE ID=1 FOR UPDATE") + 1
+                                Dim number = Long.Parse(Date.Today.ToString("yyMM", CultureInfo.InvariantCulture) & (counter Mod 10000L).ToString("0000", CultureInfo.InvariantCulture), CultureInfo.InvariantCulture)
+                                CorrectionRecordCreator.ExecuteOne(connection, transaction, "UPDATE Verwaltung SET RNR=@p0 WHERE ID=1", counter)
+                                For Each row As DataRow In offerData.Rows.Rows
+                                    CorrectionRecordCreator.ExecuteOne(connection, transaction, "UPDATE Rechnungen SET RENR=@p0,Datum=@p1 WHERE id=@p2 AND ANR=@p3", number, Date.Today, row("id"), offerNumber)
+                                Next
+                                transaction.Commit()
+                                Return number
+                            End Using
+                        End Using
+                    End Function)
                 If reservedNumber = 0 Then
                     BeginInvoke(New Action(AddressOf Close))
                     Return True
