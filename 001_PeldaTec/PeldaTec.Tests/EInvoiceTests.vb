@@ -129,6 +129,48 @@ Public Class EInvoiceTests
     End Sub
 
     <Fact>
+    Public Sub The_invoice_window_shows_its_buttons_with_text_beside_every_viewer_item()
+        Dim contact = NewContact()
+        _main.KontaktNr = contact.ToString(CultureInfo.InvariantCulture)
+        _main.AktReNr = NewDocument(contact, True, Line("Wartung Server", 500D)).ToString(CultureInfo.InvariantCulture)
+        _main.AktANr = "0"
+
+        Dim window As Form = DatabaseTestUi.DefaultForm("RechnungenRENVEREL_Report")
+        Dim seen As New List(Of String), faults As New List(Of String)
+        Work(window,
+            Sub()
+                Dim items = DatabaseTestUi.AllControls(DatabaseTestUi.Part(window, "ReportViewer1")).OfType(Of ToolStrip)().
+                    SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)()).Where(Function(i) i.Available).ToList()
+                seen.AddRange(items.Select(Function(i) If(i.AccessibleName, i.Text)))
+                For Each button In window.Controls.OfType(Of Telerik.WinControls.UI.RadButton)().Where(Function(b) b.Visible)
+                    seen.Add(button.Text.Trim())
+                    If Not DrawsText(button) Then faults.Add(button.Text.Trim() & ": no text")
+                    For Each item In items.Where(Function(i) i.Placement <> ToolStripItemPlacement.Main OrElse
+                                                     i.Owner.RectangleToScreen(i.Bounds).IntersectsWith(button.RectangleToScreen(button.ClientRectangle)))
+                        faults.Add(button.Text.Trim() & " covers " & If(item.AccessibleName, item.Text))
+                    Next
+                Next
+            End Sub)
+
+        Assert.True(seen.Contains("FiBu speichern") AndAlso seen.Contains("Korrektur auswählen") AndAlso seen.Contains("Suchen"), String.Join(" | ", seen))
+        Assert.Empty(faults)
+    End Sub
+
+    ''' <summary>Whether the button, painted as on screen, shows dark text pixels inside its border and focus frame.</summary>
+    Private Shared Function DrawsText(button As Control) As Boolean
+        Using picture As New Drawing.Bitmap(button.Width, button.Height), graphics = Drawing.Graphics.FromImage(picture)
+            graphics.Clear(Drawing.Color.White)
+            DatabaseTestUi.Invoke(button, "OnPaint", New PaintEventArgs(graphics, button.ClientRectangle))
+            For x = 5 To button.Width - 6
+                For y = 5 To button.Height - 6
+                    If picture.GetPixel(x, y).GetBrightness() < 0.3F Then Return True
+                Next
+            Next
+        End Using
+        Return False
+    End Function
+
+    <Fact>
     Public Sub The_mapped_invoice_is_refused_by_the_XML_writer_without_licence_and_its_PDF_A3_with_invoice_XML_is_valid()
         Dim contact = NewContact()
         Dim invoice = NewDocument(contact, True, Line("Wartung Server", 500D), Line("Einrichtung Arbeitsplatz", 120.5D))

@@ -310,7 +310,7 @@ Namespace Telerik.ReportViewer.WinForms
         Public Event PrintBegin As EventHandler(Of Telerik.ReportViewer.Common.PrintBeginEventArgs)
 
         Private ReadOnly _resources As New TextResources()
-        Private ReadOnly _tools As New ToolStrip()
+        Private ReadOnly _tools As New ToolStrip() With {.LayoutStyle = ToolStripLayoutStyle.Flow}
         Private ReadOnly _first As New ToolStripButton("«")
         Private ReadOnly _previous As New ToolStripButton("‹")
         Private ReadOnly _pageBox As New ToolStripComboBox() With {.DropDownStyle = ComboBoxStyle.DropDownList, .Width = 50}
@@ -354,6 +354,8 @@ Namespace Telerik.ReportViewer.WinForms
             AddHandler _zoom.SelectedIndexChanged, Sub(s, e) ArrangeCanvas()
             AddHandler _area.Resize, Sub(s, e) ArrangeCanvas()
             AddHandler _resources.Changed, Sub(s, e) ApplyTexts()
+            AddHandler ParentChanged, Sub(s, e) LeaveRowToFormControls()
+            AddHandler Resize, Sub(s, e) LeaveRowToFormControls()
             _tools.Dock = DockStyle.Top
             Controls.Add(_area)
             Controls.Add(_tools)
@@ -443,6 +445,22 @@ Namespace Telerik.ReportViewer.WinForms
             End If
             _pageIndex = 0
             UpdateView()
+        End Sub
+
+        ''' <summary>
+        ''' Leaves the part of the tool bar row free that the form's own controls in front of the viewer
+        ''' cover (buttons the form places on that row, shown or hidden), as Telerik's bar stops short of
+        ''' them: the items stand left of them, on a further row where they need more room.
+        ''' </summary>
+        Private Sub LeaveRowToFormControls()
+            If Parent Is Nothing Then Return
+            Dim row As New Rectangle(Left, Top + _tools.Top, Width, _tools.Height)
+            Dim free = Right
+            For Each c As Control In Parent.Controls
+                If c IsNot Me AndAlso Parent.Controls.GetChildIndex(c) < Parent.Controls.GetChildIndex(Me) AndAlso
+                    c.Bounds.IntersectsWith(row) Then free = Math.Min(free, c.Left)
+            Next
+            If _tools.Padding.Right <> Right - free Then _tools.Padding = New Padding(0, 0, Right - free, 0)
         End Sub
 
         Private Sub ShowPage(index As Integer)

@@ -66,6 +66,25 @@ Namespace Telerik.WinControls.UI
             box.Controls.Add(hint)
         End Sub
 
+        ''' <summary>Draws a control's text on one line in the area, placed as the alignment says and cut
+        ''' at the edge, as Telerik draws a text that does not wrap; where the text is wider than the area
+        ''' (the fonts here run wider than Segoe UI), its leading blanks give way first.</summary>
+        Sub DrawTextLine(g As Graphics, owner As Control, area As Rectangle, align As ContentAlignment, mnemonic As Boolean)
+            Dim flags = TextFormatFlags.SingleLine Or TextFormatFlags.NoPadding
+            If Not mnemonic Then flags = flags Or TextFormatFlags.NoPrefix
+            Dim text = owner.Text
+            If TextRenderer.MeasureText(g, text, owner.Font, area.Size, flags).Width > area.Width Then text = text.TrimStart()
+            Select Case align
+                Case ContentAlignment.TopCenter, ContentAlignment.MiddleCenter, ContentAlignment.BottomCenter : flags = flags Or TextFormatFlags.HorizontalCenter
+                Case ContentAlignment.TopRight, ContentAlignment.MiddleRight, ContentAlignment.BottomRight : flags = flags Or TextFormatFlags.Right
+            End Select
+            Select Case align
+                Case ContentAlignment.MiddleLeft, ContentAlignment.MiddleCenter, ContentAlignment.MiddleRight : flags = flags Or TextFormatFlags.VerticalCenter
+                Case ContentAlignment.BottomLeft, ContentAlignment.BottomCenter, ContentAlignment.BottomRight : flags = flags Or TextFormatFlags.Bottom
+            End Select
+            TextRenderer.DrawText(g, text, owner.Font, area, If(owner.Enabled, owner.ForeColor, SystemColors.GrayText), flags)
+        End Sub
+
         ''' <summary>A fill colour set on an element becomes the control's background.</summary>
         Sub FollowFill(owner As Control, fill As FillPrimitive)
             AddHandler fill.PropertyChanged,
@@ -180,13 +199,18 @@ Namespace Telerik.WinControls.UI
             End Set
         End Property
 
+        ''' <summary>Without TextWrap the text stands on one line, as on Telerik's button; WinForms would
+        ''' break it into lines and draw none where the button is lower than a line and its margins.</summary>
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
-            _hideText = (DisplayStyle = DisplayStyle.Image)
+            _hideText = (DisplayStyle = DisplayStyle.Image) OrElse Not TextWrap
             Try
                 MyBase.OnPaint(e)
             Finally
                 _hideText = False
             End Try
+            If DisplayStyle <> DisplayStyle.Image AndAlso Not TextWrap Then
+                DrawTextLine(e.Graphics, Me, New Rectangle(Padding.Left, Padding.Top, ClientSize.Width - Padding.Horizontal, ClientSize.Height - Padding.Vertical), TextAlign, UseMnemonic)
+            End If
         End Sub
 
         Public Overrides Function GetPreferredSize(proposedSize As Size) As Size
@@ -530,17 +554,7 @@ Namespace Telerik.WinControls.UI
                 MyBase.OnPaint(e)
                 Return
             End If
-            Dim flags = TextFormatFlags.SingleLine Or TextFormatFlags.NoPadding
-            If Not UseMnemonic Then flags = flags Or TextFormatFlags.NoPrefix
-            Select Case TextAlign
-                Case ContentAlignment.TopCenter, ContentAlignment.MiddleCenter, ContentAlignment.BottomCenter : flags = flags Or TextFormatFlags.HorizontalCenter
-                Case ContentAlignment.TopRight, ContentAlignment.MiddleRight, ContentAlignment.BottomRight : flags = flags Or TextFormatFlags.Right
-            End Select
-            Select Case TextAlign
-                Case ContentAlignment.MiddleLeft, ContentAlignment.MiddleCenter, ContentAlignment.MiddleRight : flags = flags Or TextFormatFlags.VerticalCenter
-                Case ContentAlignment.BottomLeft, ContentAlignment.BottomCenter, ContentAlignment.BottomRight : flags = flags Or TextFormatFlags.Bottom
-            End Select
-            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, If(Enabled, ForeColor, SystemColors.GrayText), flags)
+            DrawTextLine(e.Graphics, Me, ClientRectangle, TextAlign, UseMnemonic)
         End Sub
 
         ''' <summary>Whether the text may break onto more lines; a label of fixed size breaks its text
