@@ -410,6 +410,37 @@ Public Class ContactJobsTests
         Assert.Equal(expected, grid.Rows(0).Cells("RENR").Value.ToString())
     End Sub
 
+    ''' <summary>A click on a button that Mono's message loop hands on, as it hands on the user's click.</summary>
+    Private Shared Sub ClickThroughMessageLoop(button As Control)
+        Dim forms = GetType(Control).Assembly
+        Dim msg = forms.GetType("System.Windows.Forms.Msg")
+        Dim send = forms.GetType("System.Windows.Forms.XplatUI").GetMethod("SendMessage", BindingFlags.Static Or BindingFlags.NonPublic, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing)
+        For Each message In {&H201, &H202}
+            send.Invoke(Nothing, {button.Handle, [Enum].ToObject(msg, message), New IntPtr(1), New IntPtr(5 << 16 Or 5)})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub An_error_in_a_click_is_shown_by_the_program_and_its_windows_stay()
+        Dim id = "", kursNr = ""
+        Dim kontakte = Registered(id, kursNr)
+        _invoiceNumber = Execute("SELECT RNR FROM Verwaltung WHERE ID=1")
+        ' The program's application framework, whose error handler Mono's message loop calls.
+        Assert.NotNull(PeldaTec.My.MyProject.Application)
+        Dim stayed = False
+        ' „Veranstaltung hinzufügen" with no event chosen fails to read the empty price.
+        Dim steps As New Dictionary(Of String, Action(Of Form)) From {
+            {"VA_Erfassung", Sub(f)
+                                 ClickThroughMessageLoop(DatabaseTestUi.Part(f, "ArtHinzu"))
+                                 stayed = f.Visible AndAlso kontakte.Visible
+                                 f.Close()
+                             End Sub}}
+        Dim grid = DirectCast(DatabaseTestUi.Part(kontakte, "RadGridView1"), RadGridView)
+        Dim shown = Answering(Sub() ClickCell(grid, grid.Rows(0), "Ändern"), steps:=steps)
+        Assert.Contains(shown, Function(t) t.StartsWith("Fehler: ") AndAlso t.Contains("Double"))
+        Assert.True(stayed)
+    End Sub
+
     ' ---------------- J19, J20: registration confirmation and participation certificate ----------------
 
     ''' <summary>A contact registered for a new course, its registrations shown; returns the window.</summary>
