@@ -441,6 +441,18 @@ Public Class ContactJobsTests
         Assert.True(stayed)
     End Sub
 
+    <Fact>
+    Public Sub Speichern_und_schliessen_ends_the_invoice_dialog_and_the_windows_take_input_again()
+        Dim id = "", kursNr = ""
+        Dim kontakte = Registered(id, kursNr)
+        _invoiceNumber = Execute("SELECT RNR FROM Verwaltung WHERE ID=1")
+        Dim grid = DirectCast(DatabaseTestUi.Part(kontakte, "RadGridView1"), RadGridView)
+        Dim steps As New Dictionary(Of String, Action(Of Form)) From {{"VA_Erfassung", Sub(f) Item(f, "RadMenuItem1").PerformClick()}}
+        Answering(Sub() ClickCell(grid, grid.Rows(0), "Ändern"), steps:=steps)
+        Assert.True(kontakte.Enabled)
+        Assert.True(DirectCast(_main, Form).Enabled)
+    End Sub
+
     ' ---------------- J19, J20: registration confirmation and participation certificate ----------------
 
     ''' <summary>A contact registered for a new course, its registrations shown; returns the window.</summary>

@@ -249,6 +249,18 @@ Public Class TextProcessingTests
     End Sub
 
     <Fact>
+    Public Sub A_letter_whose_template_file_is_missing_says_so_and_the_main_window_takes_input_again()
+        ShowMainWindow()
+        Config("Textverarbeitungslink3", Path.Combine(_folder, "vorlagen", "Fehlt.docx"))
+        Dim script As New LetterScript()
+        ' The letter window closes itself on the missing file before it is shown; the refusal to show
+        ' it is what the program's error handler then reports.
+        script.Run(Sub() Assert.Throws(Of ObjectDisposedException)(Sub() ClickNode("Textverarbeitungslink3")))
+        Assert.Contains(script.Shown, Function(t) t.EndsWith("Fehlt.docx nicht vorhanden!"))
+        Assert.True(DirectCast(_main, Form).Enabled)
+    End Sub
+
+    <Fact>
     Public Sub With_documents_kept_digitally_the_letter_comes_from_a_stored_template_and_goes_to_the_contacts_archive()
         Dim id = Contact("Herr", "Jonas", "Weber", "", "Am Markt 3", "", "20095", "Hamburg")
         Dim stored = "Spendenbrief " & _tag & ".docx"

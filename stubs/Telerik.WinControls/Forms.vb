@@ -170,6 +170,19 @@ Namespace Telerik.WinControls.UI
             _initializing = False
             RaiseEvent Initialized(Me, EventArgs.Empty)
         End Sub
+
+        ''' <summary>Mono's ShowDialog disables the other windows and enables them again only when a dialog
+        ''' result closes the dialog. As in Windows Forms, a disposed form is refused before any window is
+        ''' disabled, and disposing the shown form ends the dialog with Cancel.</summary>
+        Public Overloads Function ShowDialog() As DialogResult
+            If IsDisposed Then Throw New ObjectDisposedException(Me.GetType().Name)
+            Return MyBase.ShowDialog()
+        End Function
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso Modal AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
+            MyBase.Dispose(disposing)
+        End Sub
     End Class
 
 End Namespace
