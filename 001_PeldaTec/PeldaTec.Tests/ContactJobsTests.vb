@@ -357,6 +357,27 @@ Public Class ContactJobsTests
         Assert.Equal("Gesamtbetrag: 100,00 €", Item(kontakte, "CommandBarLabel5").Text)
     End Sub
 
+    <Fact>
+    Public Sub The_donation_date_typed_character_by_character_is_saved()
+        Dim id = Contact("Frau", "Doris", Unique("Datum"))
+        Donation(id, 10D, New Date(2025, 2, 1))
+        Dim kontakte = OpenContact(id)
+        Click(kontakte, "RadMenuItem7")
+        ' „Hinzufügen" shows a new donation, still without a date.
+        Assert.Empty(Click(kontakte, "CommandBarButton4"))
+        Dim box = DatabaseTestUi.Part(kontakte, "RadTextBox2_7")
+        Assert.Equal("", box.Text)
+        ' Each key stroke changes the text; the date parses only at its end.
+        Dim typed = "15.03.2026"
+        For i = 1 To typed.Length
+            box.Text = typed.Substring(0, i)
+        Next
+        Assert.Equal(typed, box.Text)
+        DirectCast(DatabaseTestUi.Part(kontakte, "RadDropDownList2_5"), RadDropDownList).SelectedIndex = 0
+        Assert.Contains(Click(kontakte, "CommandBarButton3"), Function(t) t.Contains("Ihre Spendenänderungen wurden gespeichert!"))
+        Assert.Equal(New Date(2026, 3, 15), Convert.ToDateTime(Execute("SELECT Tag_der_Zuwendung FROM Spenden WHERE id=@p0", DatabaseTestUi.Part(kontakte, "RadTextBox2_1").Text)))
+    End Sub
+
     ' ---------------- J16, J17: registrations and their invoice ----------------
 
     <Fact>

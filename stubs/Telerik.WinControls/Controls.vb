@@ -608,6 +608,32 @@ Namespace Telerik.WinControls.UI
             _root = MakeRoot(Me, _element)
             FollowFill(Me, _element.Fill)
             FollowNullText(Me, _element.TextBoxItem)
+            AddHandler DataBindings.CollectionChanging, AddressOf BindingsClearing
+            AddHandler DataBindings.CollectionChanged, AddressOf BindingAdded
+        End Sub
+
+        ''' <summary>Mono keeps cleared bindings working on the box; as in Windows Forms they stop here. The box
+        ''' starts empty for the next binding, whose first text Mono reads back as if typed.</summary>
+        Private Sub BindingsClearing(sender As Object, e As CollectionChangeEventArgs)
+            If e.Action <> CollectionChangeAction.Refresh Then Return
+            For Each cleared As Binding In DataBindings
+                cleared.DataSourceUpdateMode = DataSourceUpdateMode.Never
+                cleared.ControlUpdateMode = ControlUpdateMode.Never
+            Next
+            Text = ""
+        End Sub
+
+        ''' <summary>Mono's Binding constructor drops its formattingEnabled argument. A binding given a format
+        ''' string was made with formatting on, so it gets it back: as in Windows Forms, a typed value that does
+        ''' not parse yet stays in the box, and the value goes to the data source once it parses. As there too,
+        ''' the text the binding itself puts into the box (an empty one for a missing date) is not read back.</summary>
+        Private Sub BindingAdded(sender As Object, e As CollectionChangeEventArgs)
+            Dim added = TryCast(e.Element, Binding)
+            If added Is Nothing OrElse added.FormatString = "" Then Return
+            Dim mode = added.DataSourceUpdateMode
+            AddHandler added.Format, Sub() added.DataSourceUpdateMode = DataSourceUpdateMode.Never
+            AddHandler added.BindingComplete, Sub(b, c) If c.BindingCompleteContext = BindingCompleteContext.ControlUpdate Then added.DataSourceUpdateMode = mode
+            added.FormattingEnabled = True
         End Sub
 
         Public Property ThemeName As String = ""
