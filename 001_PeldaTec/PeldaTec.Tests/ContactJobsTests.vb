@@ -357,6 +357,27 @@ Public Class ContactJobsTests
         Assert.Equal("Gesamtbetrag: 100,00 €", Item(kontakte, "CommandBarLabel5").Text)
     End Sub
 
+    <Fact>
+    Public Sub The_donation_date_typed_character_by_character_is_saved()
+        Dim id = Contact("Frau", "Doris", Unique("Datum"))
+        Donation(id, 10D, New Date(2025, 2, 1))
+        Dim kontakte = OpenContact(id)
+        Click(kontakte, "RadMenuItem7")
+        ' „Hinzufügen" shows a new donation, still without a date.
+        Assert.Empty(Click(kontakte, "CommandBarButton4"))
+        Dim box = DatabaseTestUi.Part(kontakte, "RadTextBox2_7")
+        Assert.Equal("", box.Text)
+        ' Each key stroke changes the text; the date parses only at its end.
+        Dim typed = "15.03.2026"
+        For i = 1 To typed.Length
+            box.Text = typed.Substring(0, i)
+        Next
+        Assert.Equal(typed, box.Text)
+        DirectCast(DatabaseTestUi.Part(kontakte, "RadDropDownList2_5"), RadDropDownList).SelectedIndex = 0
+        Assert.Contains(Click(kontakte, "CommandBarButton3"), Function(t) t.Contains("Ihre Spendenänderungen wurden gespeichert!"))
+        Assert.Equal(New Date(2026, 3, 15), Convert.ToDateTime(Execute("SELECT Tag_der_Zuwendung FROM Spenden WHERE id=@p0", DatabaseTestUi.Part(kontakte, "RadTextBox2_1").Text)))
+    End Sub
+
     ' ---------------- J16, J17: registrations and their invoice ----------------
 
     <Fact>
@@ -408,6 +429,49 @@ Public Class ContactJobsTests
         Assert.Equal(kursNr & " Töpferkurs", invoice.Rows(0)("Projekt").ToString())
         ' The registration line shows its invoice number.
         Assert.Equal(expected, grid.Rows(0).Cells("RENR").Value.ToString())
+    End Sub
+
+    ''' <summary>A click on a button that Mono's message loop hands on, as it hands on the user's click.</summary>
+    Private Shared Sub ClickThroughMessageLoop(button As Control)
+        Dim forms = GetType(Control).Assembly
+        Dim msg = forms.GetType("System.Windows.Forms.Msg")
+        Dim send = forms.GetType("System.Windows.Forms.XplatUI").GetMethod("SendMessage", BindingFlags.Static Or BindingFlags.NonPublic, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing)
+        For Each message In {&H201, &H202}
+            send.Invoke(Nothing, {button.Handle, [Enum].ToObject(msg, message), New IntPtr(1), New IntPtr(5 << 16 Or 5)})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub An_error_in_a_click_is_shown_by_the_program_and_its_windows_stay()
+        Dim id = "", kursNr = ""
+        Dim kontakte = Registered(id, kursNr)
+        _invoiceNumber = Execute("SELECT RNR FROM Verwaltung WHERE ID=1")
+        ' The program's application framework, whose error handler Mono's message loop calls.
+        Assert.NotNull(PeldaTec.My.MyProject.Application)
+        Dim stayed = False
+        ' „Veranstaltung hinzufügen" with no event chosen fails to read the empty price.
+        Dim steps As New Dictionary(Of String, Action(Of Form)) From {
+            {"VA_Erfassung", Sub(f)
+                                 ClickThroughMessageLoop(DatabaseTestUi.Part(f, "ArtHinzu"))
+                                 stayed = f.Visible AndAlso kontakte.Visible
+                                 f.Close()
+                             End Sub}}
+        Dim grid = DirectCast(DatabaseTestUi.Part(kontakte, "RadGridView1"), RadGridView)
+        Dim shown = Answering(Sub() ClickCell(grid, grid.Rows(0), "Ändern"), steps:=steps)
+        Assert.Contains(shown, Function(t) t.StartsWith("Fehler: ") AndAlso t.Contains("Double"))
+        Assert.True(stayed)
+    End Sub
+
+    <Fact>
+    Public Sub Speichern_und_schliessen_ends_the_invoice_dialog_and_the_windows_take_input_again()
+        Dim id = "", kursNr = ""
+        Dim kontakte = Registered(id, kursNr)
+        _invoiceNumber = Execute("SELECT RNR FROM Verwaltung WHERE ID=1")
+        Dim grid = DirectCast(DatabaseTestUi.Part(kontakte, "RadGridView1"), RadGridView)
+        Dim steps As New Dictionary(Of String, Action(Of Form)) From {{"VA_Erfassung", Sub(f) Item(f, "RadMenuItem1").PerformClick()}}
+        Answering(Sub() ClickCell(grid, grid.Rows(0), "Ändern"), steps:=steps)
+        Assert.True(kontakte.Enabled)
+        Assert.True(DirectCast(_main, Form).Enabled)
     End Sub
 
     ' ---------------- J19, J20: registration confirmation and participation certificate ----------------
