@@ -136,6 +136,39 @@ Public Class RenverelWorkflowTests
     End Sub
 
     <Fact>
+    Public Sub A_standing_offer_takes_the_month_and_first_due_date_picked_in_the_calendars()
+        Dim contact As Integer, offer As Decimal
+        Using con = Connection()
+            contact = NewContact(con)
+            offer = NewOffer(con, contact, 80D, "Monatliche Pauschale Serverbetreuung")
+        End Using
+        _main.AktANr = offer.ToString(CultureInfo.InvariantCulture)
+        _main.AktReNr = "0"
+
+        Dim answer As String = Nothing
+        Dim shown As New List(Of String)
+        Dim chosen = Choose(shown, Sub(dialog)
+                                       Radio(dialog, "standing").IsChecked = True
+                                       Dim pickers = DatabaseTestUi.AllControls(dialog).OfType(Of Telerik.WinControls.UI.RadDateTimePicker)().ToArray()
+                                       ' Picks as Mono's drop-down calendar delivers them, with no CloseUp: the date
+                                       ' it shows only as DateSelected of the calendar, another date as the new value
+                                       ' of the DateTimePicker underneath.
+                                       Dim calendar = DirectCast(GetType(DateTimePicker).GetField("month_calendar", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(pickers(0)), MonthCalendar)
+                                       GetType(MonthCalendar).GetMethod("OnDateSelected", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(calendar, {New DateRangeEventArgs(calendar.SelectionStart, calendar.SelectionStart)})
+                                       DatabaseTestUi.AllControls(dialog).OfType(Of Telerik.WinControls.UI.RadTextBox)().Single().Text = "nach Vereinbarung"
+                                       DirectCast(pickers(1), DateTimePicker).Value = New Date(2026, 3, 20)
+                                   End Sub,
+                            Function() DocumentOutputChoice.TryChoose(Nothing, "AN", contact.ToString(CultureInfo.InvariantCulture), answer))
+
+        Assert.True(chosen, String.Join(" | ", shown))
+        Using con = Connection()
+            Dim terms = StandingInvoiceTermsStorage.Read(con, contact, offer, Nothing)
+            Assert.Equal(New Date(Today.Year, Today.Month, 1), terms.FirstPeriodStart)
+            Assert.Equal(New Date(2026, 3, 20), terms.FirstAgreedDueDate)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Standing_terms_are_saved_with_the_kind_and_cleared_with_it()
         Using con = Connection()
             Dim contact = NewContact(con)

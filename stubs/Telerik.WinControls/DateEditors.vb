@@ -140,6 +140,10 @@ Namespace Telerik.WinControls.UI
         Public Sub New()
             _element = New RadDateTimePickerElement(Me)
             _root = RadControlSupport.MakeRoot(Me, _element)
+            ' Mono raises no CloseUp. A date picked in its drop-down calendar comes as ValueChanged, the
+            ' date the calendar showed only as DateSelected of that calendar (Mono's month_calendar).
+            Dim calendar = TryCast(GetType(DateTimePicker).GetField("month_calendar", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)?.GetValue(Me), MonthCalendar)
+            If calendar IsNot Nothing Then AddHandler calendar.DateSelected, Sub() If _isNull Then OnValueChanged(EventArgs.Empty)
         End Sub
 
         Public Property ThemeName As String = ""
@@ -214,7 +218,9 @@ Namespace Telerik.WinControls.UI
             Finally
                 _switching = False
             End Try
-            OnValueChanged(EventArgs.Empty)
+            ' Mono repaints on a new Format, not on a new CustomFormat.
+            Invalidate()
+            MyBase.OnValueChanged(EventArgs.Empty)
         End Sub
 
         Private Sub LeaveNull()
@@ -227,6 +233,7 @@ Namespace Telerik.WinControls.UI
             Finally
                 _switching = False
             End Try
+            Invalidate()
         End Sub
 
         Public Shadows Property Value As Date
@@ -260,15 +267,6 @@ Namespace Telerik.WinControls.UI
             End Set
         End Property
 
-        ''' <summary>A date the user picks ends the empty state.</summary>
-        Protected Overrides Sub OnCloseUp(e As EventArgs)
-            If _isNull Then
-                LeaveNull()
-                OnValueChanged(EventArgs.Empty)
-            End If
-            MyBase.OnCloseUp(e)
-        End Sub
-
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
             If e.KeyCode = Keys.Delete OrElse e.KeyCode = Keys.Back Then
                 SetToNullValue()
@@ -278,8 +276,10 @@ Namespace Telerik.WinControls.UI
             MyBase.OnKeyDown(e)
         End Sub
 
+        ''' <summary>A date the user picks or types ends the empty state.</summary>
         Protected Overrides Sub OnValueChanged(eventargs As EventArgs)
             If _switching Then Return
+            LeaveNull()
             MyBase.OnValueChanged(eventargs)
         End Sub
 
