@@ -679,6 +679,20 @@ Public Class EvaluationsTests
     End Sub
 
     <Fact>
+    Public Sub Firmenspenden_scrolls_sideways_to_its_pencil_column()
+        Dim firms = Open(1)
+        Dim inner = DatabaseTestUi.AllControls(Grid(firms)).OfType(Of DataGridView)().Single()
+        Dim pencil = inner.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.HeaderText = "Ändern").Index
+        Assert.True(inner.GetColumnDisplayRectangle(pencil, False).Right > inner.ClientSize.Width)
+        ' The user takes the scroll bar to its end; Mono's grid scrolls on the bar's Scroll event.
+        Dim bar = DirectCast(GetType(DataGridView).GetProperty("HorizontalScrollBar", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(inner), ScrollBar)
+        Dim last = bar.Maximum - bar.LargeChange + 1
+        bar.Value = last
+        GetType(ScrollBar).GetMethod("OnScroll", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(bar, {New ScrollEventArgs(ScrollEventType.ThumbPosition, last)})
+        Assert.InRange(inner.GetColumnDisplayRectangle(pencil, False).Right, 1, inner.ClientSize.Width)
+    End Sub
+
+    <Fact>
     Public Sub Columns_follow_the_users_Tabellenmanager_row_else_the_row_for_all_else_the_designer()
         Dim designer = Open(12)
         Dim designed = Grid(designer).Columns.Cast(Of GridViewColumn)().Where(Function(c) c.IsVisible).Select(Function(c) c.Name).ToList()

@@ -598,7 +598,7 @@ Namespace Telerik.WinControls.UI
         Friend Sub OnColumnPropertyChanged(column As GridViewDataColumn, propertyName As String)
             If _columnsDirty Then Return
             Dim dgc = _grid.Columns.Cast(Of DataGridViewColumn)().FirstOrDefault(Function(c) c.Tag Is column)
-            If dgc Is Nothing Then
+            If dgc Is Nothing OrElse dgc.Visible <> IsShown(column) Then
                 _columnsDirty = True
                 InvalidateLayout()
                 Return
@@ -941,7 +941,7 @@ Namespace Telerik.WinControls.UI
                 _grid.SelectionMode = If(_template.SelectionMode = GridViewSelectionMode.CellSelect, DataGridViewSelectionMode.CellSelect, DataGridViewSelectionMode.FullRowSelect)
                 _grid.ColumnHeadersHeight = _tableElement.TableHeaderHeight
                 Dim groupNames As New HashSet(Of String)(_template.GroupDescriptors.SelectMany(Function(g) g.GroupNames).Select(Function(s) s.PropertyName), StringComparer.OrdinalIgnoreCase)
-                For Each c In _template.Columns
+                For Each c In _template.Columns.OrderBy(Function(x) Not IsShown(x))
                     Dim dgc As New DataGridViewTextBoxColumn()
                     dgc.Tag = c
                     dgc.ValueType = GetType(Object)
@@ -955,11 +955,18 @@ Namespace Telerik.WinControls.UI
             End Try
         End Sub
 
+        ''' <summary>Whether the column is shown: visible and not grouped away. The inner grid holds the hidden
+        ''' ones after the shown ones: Mono's DataGridView scrolls sideways by the columns' widths in their
+        ''' order and counts hidden ones too, so hidden columns in between keep it from scrolling.</summary>
+        Private Function IsShown(c As GridViewDataColumn) As Boolean
+            Dim groupedAway = Not _template.ShowGroupedColumns AndAlso _template.GroupDescriptors.SelectMany(Function(g) g.GroupNames).Any(Function(s) String.Equals(s.PropertyName, c.FieldName, StringComparison.OrdinalIgnoreCase))
+            Return c.IsVisible AndAlso Not groupedAway
+        End Function
+
         Private Sub ApplyColumn(dgc As DataGridViewColumn, c As GridViewDataColumn)
             dgc.Name = c.Name
             dgc.HeaderText = If(c.DisplayHeader, "")
-            Dim groupedAway = Not _template.ShowGroupedColumns AndAlso _template.GroupDescriptors.SelectMany(Function(g) g.GroupNames).Any(Function(s) String.Equals(s.PropertyName, c.FieldName, StringComparison.OrdinalIgnoreCase))
-            dgc.Visible = c.IsVisible AndAlso Not groupedAway
+            dgc.Visible = IsShown(c)
             dgc.MinimumWidth = Math.Max(2, Math.Min(c.MinWidth, c.Width))
             dgc.Width = Math.Max(dgc.MinimumWidth, c.Width)
             dgc.FillWeight = Math.Max(1, c.Width)
