@@ -74,6 +74,12 @@ Namespace Telerik.WinControls.UI
             If Not mnemonic Then flags = flags Or TextFormatFlags.NoPrefix
             Dim text = owner.Text
             If TextRenderer.MeasureText(g, text, owner.Font, area.Size, flags).Width > area.Width Then text = text.TrimStart()
+            TextRenderer.DrawText(g, text, owner.Font, area, If(owner.Enabled, owner.ForeColor, SystemColors.GrayText), flags Or AlignmentFlags(align))
+        End Sub
+
+        ''' <summary>The text flags that place a text as the content alignment says.</summary>
+        Function AlignmentFlags(align As ContentAlignment) As TextFormatFlags
+            Dim flags = TextFormatFlags.Default
             Select Case align
                 Case ContentAlignment.TopCenter, ContentAlignment.MiddleCenter, ContentAlignment.BottomCenter : flags = flags Or TextFormatFlags.HorizontalCenter
                 Case ContentAlignment.TopRight, ContentAlignment.MiddleRight, ContentAlignment.BottomRight : flags = flags Or TextFormatFlags.Right
@@ -82,8 +88,8 @@ Namespace Telerik.WinControls.UI
                 Case ContentAlignment.MiddleLeft, ContentAlignment.MiddleCenter, ContentAlignment.MiddleRight : flags = flags Or TextFormatFlags.VerticalCenter
                 Case ContentAlignment.BottomLeft, ContentAlignment.BottomCenter, ContentAlignment.BottomRight : flags = flags Or TextFormatFlags.Bottom
             End Select
-            TextRenderer.DrawText(g, text, owner.Font, area, If(owner.Enabled, owner.ForeColor, SystemColors.GrayText), flags)
-        End Sub
+            Return flags
+        End Function
 
         ''' <summary>A fill colour set on an element becomes the control's background.</summary>
         Sub FollowFill(owner As Control, fill As FillPrimitive)
@@ -805,16 +811,7 @@ Namespace Telerik.WinControls.UI
             Dim shaped = _root.ApplyShapeToControl AndAlso _root.Shape IsNot Nothing
             If _element.PanelBorder.Visibility = ElementVisibility.Visible AndAlso Not shaped Then ControlPaint.DrawBorder(e.Graphics, ClientRectangle, SystemColors.WindowFrame, ButtonBorderStyle.Solid)
             If String.IsNullOrEmpty(Text) Then Return
-            Dim flags = TextFormatFlags.WordBreak
-            Select Case TextAlignment
-                Case ContentAlignment.TopCenter, ContentAlignment.MiddleCenter, ContentAlignment.BottomCenter : flags = flags Or TextFormatFlags.HorizontalCenter
-                Case ContentAlignment.TopRight, ContentAlignment.MiddleRight, ContentAlignment.BottomRight : flags = flags Or TextFormatFlags.Right
-            End Select
-            Select Case TextAlignment
-                Case ContentAlignment.MiddleLeft, ContentAlignment.MiddleCenter, ContentAlignment.MiddleRight : flags = flags Or TextFormatFlags.VerticalCenter
-                Case ContentAlignment.BottomLeft, ContentAlignment.BottomCenter, ContentAlignment.BottomRight : flags = flags Or TextFormatFlags.Bottom
-            End Select
-            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, flags)
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, TextFormatFlags.WordBreak Or AlignmentFlags(TextAlignment))
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
