@@ -45,6 +45,8 @@ Public Class ContactJobsTests
         DatabaseTestUi.Invoke(_main, "Formopen")
         If _node IsNot Nothing Then _tree.Nodes.Remove(_node)
         For Each id In _contacts
+            Execute("DELETE d FROM Dokumente d JOIN Archiv a ON a.Docid=d.id WHERE a.KontaktID=@p0", id)
+            Execute("DELETE FROM Archiv WHERE KontaktID=@p0", id)
             Execute("DELETE FROM Rechnungen WHERE KontaktID=@p0", id)
             Execute("DELETE FROM Bankdaten WHERE KontaktID=@p0", id)
             Execute("DELETE FROM Ausbildung WHERE KontaktID=@p0", id)
@@ -697,10 +699,6 @@ Public Class ContactJobsTests
             Assert.Equal(0L, Convert.ToInt64(Execute("SELECT COUNT(*) FROM Dokumente WHERE id=@p0", docid)))
             Assert.Equal(0, list.RowCount)
         Finally
-            For Each docid In Rows("SELECT Docid FROM Archiv WHERE KontaktID=@p0", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0))
-                Execute("DELETE FROM Dokumente WHERE id=@p0", docid)
-            Next
-            Execute("DELETE FROM Archiv WHERE KontaktID=@p0", id)
             SetSetting("docpath", "Scanpfad", scans)
             Directory.Delete(folder, True)
         End Try
@@ -728,10 +726,6 @@ Public Class ContactJobsTests
             add("But_OK")
             Assert.Equal(2L, count())
         Finally
-            For Each docid In Rows("SELECT Docid FROM Archiv WHERE KontaktID=@p0", id).Rows.Cast(Of DataRow)().Select(Function(r) r(0))
-                Execute("DELETE FROM Dokumente WHERE id=@p0", docid)
-            Next
-            Execute("DELETE FROM Archiv WHERE KontaktID=@p0", id)
             Directory.Delete(folder, True)
         End Try
     End Sub
