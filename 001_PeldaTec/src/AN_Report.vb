@@ -93,7 +93,12 @@ Public Class AN_Report
             System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
             ' If this send fails, the copy is not sent. If the copy fails, the contact already has
             ' the mail although an error is shown.
-            client.Send(message)
+            Try
+                client.Send(message)
+            Finally
+                message.Dispose()
+                client.Dispose()
+            End Try
 
             'Kopie versenden
             ms = New System.IO.MemoryStream()
@@ -121,7 +126,12 @@ Public Class AN_Report
             client.DeliveryMethod = System.Net.Mail.SmtpDeliveryMethod.Network
             client.EnableSsl = True
             System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
-            client.Send(message)
+            Try
+                client.Send(message)
+            Finally
+                message.Dispose()
+                client.Dispose()
+            End Try
 
             MessageBox.Show("Ihre Mail wurde versendet!")
         Catch ex As Exception
