@@ -211,6 +211,7 @@ Start_a:
                          Replace(Replace(Replace(Replace(My.Settings.PELDATECConnectionString1, "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
 
         oleConn1.Open()
+        Try
 
         sql = "Select KontaktID from Spenden WHERE " & Replace(DFilter, "ID IN", "KontaktID IN") &
                   " Union Select KontaktID from Spenden WHERE " & Replace(DFilter, "ID IN", "KontaktID IN")
@@ -234,7 +235,9 @@ Start_a:
 
         fil = fil & ")" & MainForm1.DFilter1
 
-        oleConn1.Close()
+        Finally
+            oleConn1.Close()
+        End Try
         FirmenspenderabfrageBindingSource.Filter = fil
         RadGridView10.MasterTemplate.CaseSensitive = False
         RadGridView10.DataSource = FirmenspenderabfrageBindingSource
