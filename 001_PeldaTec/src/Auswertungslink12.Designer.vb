@@ -165,12 +165,12 @@ Partial Class Auswertungslink12
         GridViewSummaryItem1.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Sum
         GridViewSummaryItem1.AggregateExpression = Nothing
         GridViewSummaryItem1.FormatString = "{0:C2}"
-        GridViewSummaryItem1.Name = "Beitrag"
+        GridViewSummaryItem1.Name = "Betrag"
         Me.RadGridView21.MasterTemplate.SummaryRowsBottom.Add(New Telerik.WinControls.UI.GridViewSummaryRowItem(New Telerik.WinControls.UI.GridViewSummaryItem() {GridViewSummaryItem1}))
         GridViewSummaryItem2.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Sum
         GridViewSummaryItem2.AggregateExpression = Nothing
         GridViewSummaryItem2.FormatString = "{0:C2}"
-        GridViewSummaryItem2.Name = "Beitrag"
+        GridViewSummaryItem2.Name = "Betrag"
         Me.RadGridView21.MasterTemplate.SummaryRowsTop.Add(New Telerik.WinControls.UI.GridViewSummaryRowItem(New Telerik.WinControls.UI.GridViewSummaryItem() {GridViewSummaryItem2}))
         Me.RadGridView21.MasterTemplate.ViewDefinition = TableViewDefinition1
         Me.RadGridView21.Name = "RadGridView21"
