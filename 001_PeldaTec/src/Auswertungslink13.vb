@@ -47,6 +47,7 @@ Public Class Auswertungslink13
         oleConn1.Open()
 
         Me.SpendenstatistikTableAdapter.Fill(Me.PeldatecDataSet11.spendenstatistik)
+        oleConn1.Dispose()
         oleConn1 = Nothing
         oleConn1 = New MySqlConnection(Replace(Replace(Replace(Replace(My.MySettings.Default.PELDATECConnectionString1, "XXX", My.Forms.LoginForm1.Servername), "YYY", My.Forms.LoginForm1.DBPeldaTecName), "ZZZ", My.Forms.LoginForm1.Port), "PPP", My.Forms.LoginForm1.PWRenverelMgtuser))
         oleConn1.Open()
