@@ -171,6 +171,7 @@ Public Class Auswertungslink14
             sql = "SELECT YEAR(Tag_der_Zuwendung) AS Jahr, MONTH(Tag_der_Zuwendung) AS Monat, SUM(Betrag) AS Summe, CONCAT(CONCAT(CAST(EXTRACT(MONTH FROM Tag_der_Zuwendung) AS VARCHAR(10)), '/'), CAST(EXTRACT(YEAR FROM  Tag_der_Zuwendung) AS VARCHAR(10))) AS Periode FROM Spenden WHERE EinrichtungID =" & einrichtungId.ToString & " and Tag_der_Zuwendung <> '1900-01-01' AND (YEAR(Tag_der_Zuwendung) > 1900) AND (Tag_der_Zuwendung >= '" & Year(Now.AddMonths(1).AddYears(-2)) & "-" & Month(Now.AddMonths(1)) & "-01') GROUP BY YEAR(Tag_der_Zuwendung), MONTH(Tag_der_Zuwendung) ORDER BY Jahr, Monat"
             sort = ""
             oDBClasses.Load_RadDatagridMySql(sql, RadGridView23, xtableMGMT, dsMGMT, oleConn1, daMGMT, sort, oSqlCommandBuilder, SpendenstatistikmonatlichBindingSource)
+            RadGridView23.TitleText = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink14'", "Alias_Inhalt") & " (" & RadGridView23.RowCount.ToString & ")"
             RadGridView23.Refresh()
         End If
 
