@@ -158,15 +158,15 @@ Partial Class Auswertungslink17
         Me.RadGridView26.MasterTemplate.ShowGroupedColumns = True
         SortDescriptor1.PropertyName = "KontaktID"
         Me.RadGridView26.MasterTemplate.SortDescriptors.AddRange(New Telerik.WinControls.Data.SortDescriptor() {SortDescriptor1})
-        GridViewSummaryItem1.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Count
+        GridViewSummaryItem1.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Sum
         GridViewSummaryItem1.AggregateExpression = Nothing
         GridViewSummaryItem1.FormatString = "{0:C2}"
-        GridViewSummaryItem1.Name = "Beitrag"
+        GridViewSummaryItem1.Name = "Betrag"
         Me.RadGridView26.MasterTemplate.SummaryRowsBottom.Add(New Telerik.WinControls.UI.GridViewSummaryRowItem(New Telerik.WinControls.UI.GridViewSummaryItem() {GridViewSummaryItem1}))
-        GridViewSummaryItem2.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Count
+        GridViewSummaryItem2.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Sum
         GridViewSummaryItem2.AggregateExpression = Nothing
         GridViewSummaryItem2.FormatString = "{0:C2}"
-        GridViewSummaryItem2.Name = "Beitrag"
+        GridViewSummaryItem2.Name = "Betrag"
         Me.RadGridView26.MasterTemplate.SummaryRowsTop.Add(New Telerik.WinControls.UI.GridViewSummaryRowItem(New Telerik.WinControls.UI.GridViewSummaryItem() {GridViewSummaryItem2}))
         Me.RadGridView26.MasterTemplate.ViewDefinition = TableViewDefinition1
         Me.RadGridView26.Name = "RadGridView26"
