@@ -60,12 +60,12 @@ Partial Class Auswertungslink19
         Me.RadGridView28.MasterTemplate.ShowGroupedColumns = true
         SortDescriptor1.PropertyName = "KontaktID"
         Me.RadGridView28.MasterTemplate.SortDescriptors.AddRange(New Telerik.WinControls.Data.SortDescriptor() {SortDescriptor1})
-        GridViewSummaryItem1.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Count
+        GridViewSummaryItem1.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Sum
         GridViewSummaryItem1.AggregateExpression = Nothing
         GridViewSummaryItem1.FormatString = "{0:C2}"
         GridViewSummaryItem1.Name = "Beitrag"
         Me.RadGridView28.MasterTemplate.SummaryRowsBottom.Add(New Telerik.WinControls.UI.GridViewSummaryRowItem(New Telerik.WinControls.UI.GridViewSummaryItem() {GridViewSummaryItem1}))
-        GridViewSummaryItem2.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Count
+        GridViewSummaryItem2.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Sum
         GridViewSummaryItem2.AggregateExpression = Nothing
         GridViewSummaryItem2.FormatString = "{0:C2}"
         GridViewSummaryItem2.Name = "Beitrag"
