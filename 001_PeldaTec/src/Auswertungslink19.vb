@@ -66,10 +66,10 @@ Public Class Auswertungslink19
         End If
         dateien = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink19'", "Alias_Inhalt")
         ' Slashes and dots in the alias become underscores so they cannot form subfolders or shift
-        ' the extension. Spaces in the timestamp become underscores and dots and colons are
+        ' the extension. Spaces and slashes in the timestamp become underscores and dots and colons are
         ' removed, because Windows file names cannot contain colons. The timestamp format follows
         ' the current culture.
-        dateien = Replace(Replace(dateien, "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        dateien = Replace(Replace(dateien, "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") & ".xlsx"
         ' The folder value is joined without a separator, so it must end with a backslash.
         filePath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & dateien
 
@@ -92,7 +92,7 @@ Public Class Auswertungslink19
         End If
         ' This name has no extension. The exporter appends FileExtension, which is why the message
         ' below adds ".csv".
-        filePath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink19'", "Alias_Inhalt") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        filePath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink19'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_")
 
         ' Both the top and the bottom summary rows are written to the file.
         csvExporter.SummariesExportOption = SummariesOption.ExportAll
