@@ -173,9 +173,13 @@ Lab1:   Dim Message As String = "Bitte einen Filternamen eingeben (z. B. Weihnac
 #Disable Warning BC42016
         SQL = "Select KontaktID from Spenden WHERE " & Replace(DFilter, "ID IN", "KontaktID IN") & " Union Select KontaktID from Spenden WHERE " & Replace(DFilter, "ID IN", "KontaktID IN")
 #Enable Warning BC42016
-        da = New MySqlDataAdapter(SQL, oleConn1.ConnectionString)
-        ds = New DataSet
-        da.Fill(ds)
+        Try
+            da = New MySqlDataAdapter(SQL, oleConn1.ConnectionString)
+            ds = New DataSet
+            da.Fill(ds)
+        Finally
+            oleConn1.Close()
+        End Try
         dtb = New DataTable
         dtb = ds.Tables(0)
         If dtb.Rows.Count = 0 Then
