@@ -158,12 +158,12 @@ Partial Class Auswertungslink5
         Me.RadGridView14.MasterTemplate.EnableFiltering = True
         Me.RadGridView14.MasterTemplate.PageSize = 30
         Me.RadGridView14.MasterTemplate.ShowGroupedColumns = True
-        GridViewSummaryItem1.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Count
+        GridViewSummaryItem1.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Sum
         GridViewSummaryItem1.AggregateExpression = Nothing
         GridViewSummaryItem1.FormatString = "{0:C2}"
-        GridViewSummaryItem1.Name = "Betrag"
+        GridViewSummaryItem1.Name = "Beitrag"
         Me.RadGridView14.MasterTemplate.SummaryRowsBottom.Add(New Telerik.WinControls.UI.GridViewSummaryRowItem(New Telerik.WinControls.UI.GridViewSummaryItem() {GridViewSummaryItem1}))
-        GridViewSummaryItem2.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Count
+        GridViewSummaryItem2.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Sum
         GridViewSummaryItem2.AggregateExpression = Nothing
         GridViewSummaryItem2.FormatString = "{0:C2}"
         GridViewSummaryItem2.Name = "Beitrag"
