@@ -110,7 +110,7 @@ Partial Class Auswertungslink6
         GridViewSummaryItem1.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Sum
         GridViewSummaryItem1.AggregateExpression = Nothing
         GridViewSummaryItem1.FormatString = "{0:C2}"
-        GridViewSummaryItem1.Name = "Betrag"
+        GridViewSummaryItem1.Name = "Umsatz"
         Me.RadGridView15.MasterTemplate.SummaryRowsBottom.Add(New Telerik.WinControls.UI.GridViewSummaryRowItem(New Telerik.WinControls.UI.GridViewSummaryItem() {GridViewSummaryItem1}))
         GridViewSummaryItem2.Aggregate = Telerik.WinControls.UI.GridAggregateFunction.Sum
         GridViewSummaryItem2.AggregateExpression = Nothing
