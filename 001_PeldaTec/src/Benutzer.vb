@@ -139,14 +139,14 @@ Public Class Benutzer
             .Columns("Benutzername").TextAlignment = System.Drawing.ContentAlignment.MiddleLeft
             .Columns("Benutzername").HeaderTextAlignment = System.Drawing.ContentAlignment.MiddleCenter
             .Columns("Passwort").NullValue = defaultdata(2, 1)
-            ' The password column stays visible but is only 1 pixel wide, with an empty header and
-            ' a fixed width.
+            ' The password column is hidden and only 1 pixel wide, with an empty header and a fixed
+            ' width.
             .Columns("Passwort").Width = 1
             .Columns("Passwort").AllowResize = False
             .Columns("Passwort").MaxWidth = 1
             .Columns("Passwort").MaxWidth = 1
             .Columns("Passwort").MinWidth = 1
-            .Columns("Passwort").IsVisible = True
+            .Columns("Passwort").IsVisible = False
             .Columns("Passwort").HeaderText = ""
             .Columns("Passwort").TextAlignment = System.Drawing.ContentAlignment.MiddleLeft
             .Columns("Passwort").HeaderTextAlignment = System.Drawing.ContentAlignment.MiddleCenter
@@ -244,6 +244,7 @@ Public Class Benutzer
 
         Dim exportrunner = New Telerik.WinControls.Export.GridViewSpreadStreamExport(RadGridView24) With {
             .SummariesExportOption = SummariesOption.DoNotExport,
+            .HiddenColumnOption = Telerik.WinControls.UI.Export.HiddenOption.DoNotExport,
             .ExportVisualSettings = True
         }
 
@@ -265,6 +266,7 @@ Public Class Benutzer
         Dim path12 = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Benutzer_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
 
         CSV.SummariesExportOption = SummariesOption.DoNotExport
+        CSV.HiddenColumnOption = Telerik.WinControls.UI.Export.HiddenOption.DoNotExport
         CSV.FileExtension = "csv"
         CSV.Encoding = New System.Text.UTF8Encoding
         CSV.RunExport(path12)
