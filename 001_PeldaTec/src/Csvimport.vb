@@ -42,6 +42,7 @@ Public Class Csvimport
                 values = " VALUES ("
                 cmd = New MySqlCommand()
                 cmd.Connection = oleConn1
+                Dim badRow As Boolean = False
                 For j = 0 To dt.Columns.Count() - 1
 
                     ' ID is left out here and in the header list built when the file is loaded.
@@ -77,7 +78,13 @@ Public Class Csvimport
                         ' "07.03.2021" becomes "2021-3-7".
                         If LTrim(RTrim(dt.Rows(i)(j).ToString())) <> "" Then
                             Dim mdate As Date
-                            mdate = LTrim(RTrim(dt.Rows(i)(j).ToString()))
+                            Try
+                                mdate = LTrim(RTrim(dt.Rows(i)(j).ToString()))
+                            Catch exDate As Exception
+                                err = err & exDate.Message
+                                badRow = True
+                                Exit For
+                            End Try
                             values = values & AddValueParameter(cmd, Year(mdate) & "-" & Month(mdate) & "-" & DateAndTime.Day(mdate)) & ","
                         Else
                             values = values & "Null,"
@@ -130,6 +137,11 @@ Public Class Csvimport
                     End If
                 Next
 
+                If badRow Then
+                    cmd.Dispose()
+                    err = err & vbCrLf
+                    Continue For
+                End If
                 ' This drops the trailing comma left by the column loop.
                 values = Microsoft.VisualBasic.Left(values, Len(values) - 1)
                 values = values & ") "
@@ -173,6 +185,16 @@ Public Class Csvimport
         Return ":" & name
     End Function
 
+    Private Function GehoertLaengeremPraefix(ByVal name As String, ByVal prefix As String) As Boolean
+        For Each r As DataRow In dt.Rows
+            Dim p As String = LTrim(RTrim(r(0).ToString()))
+            If Len(p) > Len(prefix) AndAlso p.StartsWith(prefix, StringComparison.OrdinalIgnoreCase) AndAlso name.StartsWith(p, StringComparison.OrdinalIgnoreCase) Then
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
     ' Import der Notizen
     Private Sub Notizen()
         Me.Cursor = Cursors.WaitCursor
@@ -210,6 +232,11 @@ Public Class Csvimport
 
                 orignote = LTrim(RTrim(dt.Rows(i)(0).ToString()))
 
+                If targetfolder = "" Then
+                    err = err & "Kontakt " & LTrim(RTrim(dt.Rows(i)(1).ToString())) & " nicht gefunden" & vbCrLf
+                    Continue For
+                End If
+
                 If Not System.IO.Directory.Exists(sourcedir & targetfolder) Then
                     System.IO.Directory.CreateDirectory(sourcedir & targetfolder)
                 End If
@@ -218,7 +245,9 @@ Public Class Csvimport
                 ' is replaced by "Notiz" in the copy's name, e.g. N100_1.txt becomes Notiz_1.txt,
                 ' and an existing file is overwritten.
                 For Each treffer In My.Computer.FileSystem.GetFiles(sourcedir & "files\", FileIO.SearchOption.SearchTopLevelOnly, orignote & "*.txt")
-                    My.Computer.FileSystem.CopyFile(treffer, sourcedir & "\" & targetfolder & "\" & Replace(My.Computer.FileSystem.GetName(treffer), orignote, "Notiz"), True)
+                    If Not GehoertLaengeremPraefix(My.Computer.FileSystem.GetName(treffer), orignote) Then
+                        My.Computer.FileSystem.CopyFile(treffer, sourcedir & "\" & targetfolder & "\" & "Notiz" & Mid(My.Computer.FileSystem.GetName(treffer), Len(orignote) + 1), True)
+                    End If
                 Next
 
             Next
@@ -282,9 +311,14 @@ Public Class Csvimport
         ' umlauts misread.
         _Encoding = System.Text.Encoding.Default
         reader = New StreamReader(fileName, _Encoding)
+        Try
 
         ' reading the first line
         fileLine = reader.ReadLine()
+        If fileLine Is Nothing Then
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         ' splitting line by delimiter
         columns = fileLine.Split(";")
 
@@ -320,7 +354,9 @@ Public Class Csvimport
             End If
         End While
 
-        reader.Close()
+        Finally
+            reader.Close()
+        End Try
         Me.RadGridView1.DataSource = dt
         Me.RadGridView1.TitleText = "Vorschau (" & Me.RadGridView1.RowCount.ToString & ")"
         Me.RadGridView1.AllowAddNewRow = False
