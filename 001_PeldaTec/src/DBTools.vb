@@ -21,7 +21,7 @@ Public Class DBTools
         Return Replace(Replace(value, "\", "\\"), "'", "''")
     End Function
     Private Sub RadButton2_Click(sender As Object, e As EventArgs) Handles RadButton2.Click
-        Dim txt1, txt2, txt3, txt4, txt5 As String
+        Dim txt1, txt2, txt3, txt4, txt5, ergDS As String
         Dim z1, z2, z4, z5, c1 As Integer
         DS_Counttext1 = ""
         erg1 = ""
@@ -84,8 +84,8 @@ Public Class DBTools
             If c1 = 0 Then GoTo next_DS1
             strSQL1 = strSQL1 & " WHERE ID = " & dataTable1.Rows(z1)("id").ToString
             ' Returned text is collected for the results button.
-            erg1 = erg1 & oDBClasses.ExecSQLSQLMySql(strSQL1)
-            If erg1 <> "" Then erg1 = erg1 & vbNewLine Else GoTo next_DS1
+            ergDS = oDBClasses.ExecSQLSQLMySql(strSQL1)
+            If ergDS <> "" Then erg1 = erg1 & ergDS & vbNewLine Else GoTo next_DS1
 next_DS1:
         Next
         DS_Counttext1 = ""
@@ -154,8 +154,8 @@ next_DS1:
             strSQL1 = Strings.Left(strSQL1, strSQL1.Length - 1)
             If c1 = 0 Then Continue For
             strSQL1 = strSQL1 & " WHERE ID = " & dataTable1.Rows(z1)("id").ToString
-            erg1 = erg1 & oDBClasses.ExecSQLSQLMySql(strSQL1)
-            If erg1 <> "" Then erg1 = erg1 & vbNewLine Else Continue For
+            ergDS = oDBClasses.ExecSQLSQLMySql(strSQL1)
+            If ergDS <> "" Then erg1 = erg1 & ergDS & vbNewLine Else Continue For
 
         Next
         VTextBox1.Text = "Bearbeitung erledigt!                       "
