@@ -23,7 +23,6 @@ Public Class Dokname_vb
 
         oleConn1 = Nothing
         oleConn1 = New Devart.Data.MySql.MySqlConnection(Replace(Replace(Replace(Replace(My.MySettings.Default.PELDATECConnectionString1, "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
-        oleConn1.Open()
         m_BlankValid = BlankValid
 
 
@@ -50,6 +49,7 @@ Public Class Dokname_vb
 
 
     Private Sub But_OK_Click(sender As System.Object, e As EventArgs) Handles But_OK.Click
+        If Not m_BlankValid AndAlso RadTextBox1.Text = "" Then Exit Sub
         Me.DialogResult = Windows.Forms.DialogResult.OK
         ' The name always comes from the text box. A dropdown pick counts only through the copy
         ' placed there.
