@@ -127,6 +127,7 @@ Public Class Editform1
         myBindingSource.DataSource = dataTable1
 
         Feld_DataBindings(Datafields, Field_Tablebindings, Aliasname, Tabname, AktID)
+        oleConn1.Close()
 
     End Sub
     Private Sub Feld_DataBindings(ByRef Datafields(,) As String, ByRef Field_Tablebindings(,) As String, ByRef Aliasname(,) As String, ByRef Tabname As String, ByRef AktID As String)
@@ -762,7 +763,9 @@ Public Class Editform1
                                 End If
 
                                 Textbox(i).DataBindings.Clear()
-                                Textbox(i).Text = dataset17.Tables(0).Rows(0).Item("KontaktCode").ToString()
+                                If dataset17.Tables(0).Rows.Count > 0 Then
+                                    Textbox(i).Text = dataset17.Tables(0).Rows(0).Item("KontaktCode").ToString()
+                                End If
                                 If Textbox(i).Text = "" Then
                                     Textbox(i).Text = KontaktID
                                 End If
@@ -957,10 +960,12 @@ Public Class Editform1
     End Sub
     Private Sub Editform1_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
 
-        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        m_ReturnText = "N"
-        Me.Dispose()
-        Me.Close()
+        If Me.DialogResult <> System.Windows.Forms.DialogResult.OK Then
+            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+            m_ReturnText = "N"
+            Me.Dispose()
+            Me.Close()
+        End If
 
     End Sub
     Public Class Item
