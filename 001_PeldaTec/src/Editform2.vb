@@ -94,6 +94,7 @@ Public Class Editform2
         Dim sql_Anw_add_z As String = "Select * from " & Tabname & " where ID=:AktID"
         ' The adapter is built from the connection string, not from oleConn1.
         dtCmd = New MySqlDataAdapter(sql_Anw_add_z, oleConn1.ConnectionString)
+        oleConn1.Dispose()
         dtCmd.SelectCommand.Parameters.AddWithValue("AktID", AktID)
         ' The command builder derives the update commands from the select and the key found by
         ' FillSchema.
@@ -118,10 +119,9 @@ Public Class Editform2
     Private Sub Feld_DataBindings(ByRef Datafields As String(,), ByRef Field_Tablebindings As String(,), ByRef Aliasname As String(,), ByRef Tabname As String, ByRef AktID As String)
         Dim MaxL As Integer
         For Each column As DataColumn In dataTable1.Columns
-            ' The length comes from the column at position i - 1, where i counts placed fields
-            ' starting at 1, not from the loop's column. MaxLength -1 means the schema gave no
+            ' The length comes from the loop's column. MaxLength -1 means the schema gave no
             ' limit, so string columns fall back to oDBClasses.MaxLength by column name.
-            MaxL = dataTable1.Columns(i - 1).MaxLength
+            MaxL = column.MaxLength
             If MaxL = -1 And column.DataType.ToString = "System.String" Then
                 MaxL = oDBClasses.MaxLength(column.ColumnName)
             End If
@@ -179,9 +179,9 @@ Public Class Editform2
                         Textbox(i).MaxLength = MaxL
                         Textbox(i).Font = New Font("Segoe UI", 11.25, FontStyle.Regular)
                         Textbox(i).Width = 400
-                        ' Height bands by MaxL: 100 to 254 gives 74 pixels (+47), 255 to 2027
-                        ' gives 137 (+65), and 2048 or more gives 274 (+130). Values below 100,
-                        ' and 2028 to 2047, match no band and stay single-line.
+                        ' Height bands by MaxL: 100 to 254 gives 74 pixels (+47), 255 to 2047
+                        ' gives 137 (+65), and 2048 or more gives 274 (+130). Values below 100
+                        ' match no band and stay single-line.
                         If MaxL >= 100 And MaxL < 255 Then
                             Textbox(i).Multiline = True : Textbox(i).Height = 74
                             Textbox(i).MaxLength = MaxL
@@ -192,7 +192,7 @@ Public Class Editform2
                                 hadd2 = hadd2 + 47
                             End If
                         End If
-                        If MaxL >= 255 And MaxL < 2028 Then
+                        If MaxL >= 255 And MaxL < 2048 Then
                             Textbox(i).Multiline = True : Textbox(i).Height = 137
                             Textbox(i).MaxLength = MaxL
                             Textbox(i).ScrollBars = ScrollBars.Vertical
@@ -277,10 +277,12 @@ Public Class Editform2
                                 Textbox(i).Location = New Point(145 + ji * 500, 37 * (i - ji * 11) + hadd2)
                             End If
                             Textbox(i).DataBindings.Clear()
-                            ' If the query returns no row, Rows(0) throws. The box is not
+                            ' If the query returns no row, the box stays empty. The box is not
                             ' data-bound, so the shown contact code is never written back through
                             ' the binding source.
-                            Textbox(i).Text = PeldaTecDataSet9.Tables(0).Rows(0).Item("KontaktCode").ToString
+                            If PeldaTecDataSet9.Tables(0).Rows.Count > 0 Then
+                                Textbox(i).Text = PeldaTecDataSet9.Tables(0).Rows(0).Item("KontaktCode").ToString
+                            End If
                             Textbox(i).ThemeName = "VisualStudio2022Lightbdp"
                             Textbox(i).Font = New Font("Segoe UI", 11.25, FontStyle.Regular)
                             Textbox(i).Width = 290
@@ -383,8 +385,10 @@ Public Class Editform2
         End If
     End Sub
     Private Sub Editform2_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
-        DialogResult = Windows.Forms.DialogResult.Cancel
-        m_ReturnText = "N"
+        If DialogResult <> Windows.Forms.DialogResult.OK Then
+            DialogResult = Windows.Forms.DialogResult.Cancel
+            m_ReturnText = "N"
+        End If
         Me.Dispose() : Close()
     End Sub
     ''' <summary>
