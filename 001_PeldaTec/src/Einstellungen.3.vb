@@ -1346,7 +1346,7 @@ Anfang:
                                             "Kontaktliste.Anr_Titel, Kontaktliste.Vorname, Kontaktliste.Name, Veranstaltungsteilnehmer.RENR, Veranstaltungsteilnehmer.ID " &
                                             "FROM " & DBPeldaTecName.Text & ".Kontaktliste INNER JOIN Veranstaltungsteilnehmer ON Kontaktliste.ID=Veranstaltungsteilnehmer.KontaktID INNER JOIN " &
                                             "Veranstaltungen ON Veranstaltungsteilnehmer.VeranstaltungsID=Veranstaltungen.ID"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Veranstaltungsteilnehmerabfrage kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1381,7 +1381,7 @@ Anfang:
                                            "WHERE (Kontaktliste.Status = 'aktiv' OR " &
                                            "Kontaktliste.Status = 'gesperrt') AND (Kontaktliste.Firma = '' OR " &
                                            "Kontaktliste.Firma IS NULL) " & "ORDER BY Name"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Spenderabfrage kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1413,7 +1413,7 @@ Anfang:
                    "        Zahlungsmethode ON Spenden.ZahlungsmethodeID = Zahlungsmethode.ID WHERE (Kontaktliste.Status = 'aktiv' OR " &
                    " Kontaktliste.Status = 'gesperrt') AND (Kontaktliste.Firma <> '') AND " &
                     "(Kontaktliste.Firma IS NOT NULL) " & "ORDER BY Name"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Firmenspenderabfrage kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1440,7 +1440,7 @@ Anfang:
                            "FROM Mitgliedsbeitraege INNER JOIN Kontaktliste ON Mitgliedsbeitraege.KontaktID = Kontaktliste.ID " &
                            "INNER JOIN " &
                            " Sonstigedaten ON Kontaktliste.ID = Sonstigedaten.KontaktID WHERE (Sonstigedaten.Austrittsdatum <> '1900-01-01' and Sonstigedaten.Austrittsdatum is not Null and Sonstigedaten.Austrittsdatum >= CURRENT_DATE())" & vbCrLf
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Austrittsliste kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1458,7 +1458,7 @@ Anfang:
                            "WHERE (Mitgliedsbeitraege.Status = 'aktiv') AND " &
                            "(Mitgliedsbeitraege.Naechste_Zahlung >= CURRENT_DATE() and Mitgliedsbeitraege.Naechste_Zahlung <> '1900-01-10') " &
                            "AND (Bankdaten.Zahlungsweise = 'Lastschrift')"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Beitragseinzugsliste kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1478,7 +1478,7 @@ Anfang:
                            "WHERE (Mitgliedsbeitraege.Status = 'aktiv') AND " &
                            "(Mitgliedsbeitraege.Letzte_Zahlung <= CURRENT_DATE() AND Mitgliedsbeitraege.Letzte_Zahlung <> '1900-01-01') " &
                            "AND (Bankdaten.Zahlungsweise = 'Rechnung')  "
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Beitragsrechnungsliste kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1501,7 +1501,7 @@ Anfang:
                            "Kontaktliste ON Mitgliedsbeitraege.KontaktID = Kontaktliste.ID INNER JOIN " &
                            "Sonstigedaten ON Kontaktliste.ID = Sonstigedaten.KontaktID " &
                            "WHERE (Mitgliedsbeitraege.Status = 'aktiv')"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Mitgliederliste kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1521,7 +1521,7 @@ Anfang:
                            "Rechnungen.ANR FROM Rechnungen INNER JOIN Kontaktliste ON Rechnungen.KontaktID = Kontaktliste.ID GROUP BY Rechnungen.RENR, Rechnungen.ANR, Rechnungen.Datum, " &
                            "Kontaktliste.Firma, Kontaktliste.Firma_Zusatz, Kontaktliste.Name, Kontaktliste.Vorname, " &
                            "Rechnungen.Projekt, Kontaktliste.PLZ, Kontaktliste.Ort, Kontaktliste.ID, Rechnungen.Bezahlt, Rechnungen.Bezahlt_am, Rechnungen.KontaktID ORDER BY Rechnungen.Datum DESC"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Rechnungsliste1 kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1534,7 +1534,7 @@ Anfang:
                     ' block reassigns Sql_Stmt. It runs only when MainForm1.Lizname is exactly
                     ' "RENVEREL".
                     Sql_Stmt = FinalInvoiceAllocationStorage.CreateRenverelInvoiceListViewSql(Sql_Stmt)
-                    ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                    ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                     If Not ErrorText = "" Then
                         RadMessageBox.Show(Me, "Die RENVEREL-Anzahlungsansicht kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                         Exit Sub
@@ -1547,7 +1547,7 @@ Anfang:
                 Sql_Stmt = "CREATE OR REPLACE VIEW " & DBPeldaTecName.Text & ".Rechnungsliste AS " &
                            "SELECT KontaktID, RENR, Datum, Bezahlt, Bezahlt_am, Rechnungsbetrag, Projekt, ReEmpf, PLZ, Ort FROM  Rechnungsliste1 " &
                            "WHERE (ANR >= 0)"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Rechnungsliste kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1559,7 +1559,7 @@ Anfang:
                     ' not the Rechnungsliste1 text. Moving either RENVEREL block changes which
                     ' statement text its helper receives.
                     Sql_Stmt = FinalInvoiceAllocationStorage.CreateRenverelSummaryViewSql(Sql_Stmt)
-                    ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                    ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                     If Not ErrorText = "" Then
                         RadMessageBox.Show(Me, "Die RENVEREL-Anzahlungsansicht kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                         Exit Sub
@@ -1575,7 +1575,7 @@ Anfang:
                            "WHERE (`Artikel-Nr` IN ('EINZELZIMMER', 'DOPPELZIMMER', 'TEILNEHMER', 'BILDUNGSSCHECK', 'ARBEITS DVD', 'GUTSCHEIN', " &
                            "'KOSTEN ÜBERNACHTUNG', 'LEHRGANGSMATERIAL', 'STORNOGEBÜHREN', 'TEILNEHMER', 'VERPFLEGUNGSPAUSCH', 'VERWALTUNGSPAUSCH')) " &
                            "GROUP BY YEAR(Datum), `Artikel-Nr`"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Umsatzstatistik_Ausbildung kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1591,7 +1591,7 @@ Anfang:
                            "AND (`Artikel-Nr` <> 'KOSTEN ÜBERNACHTUNG') AND (`Artikel-Nr` <> 'LEHRGANGSMATERIAL') AND (`Artikel-Nr` <> 'STORNOGEBÜHREN') " &
                            "AND (`Artikel-Nr` <> 'TEILNEHMER') AND (`Artikel-Nr` <> 'VERPFLEGUNGSPAUSCH') AND (`Artikel-Nr` <> 'VERWALTUNGSPAUSCH') " &
                            "GROUP BY YEAR(Datum), `Artikel-Nr`, Artikeltext"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Verkaufsstatistik kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1603,7 +1603,7 @@ Anfang:
                 Sql_Stmt = "CREATE OR REPLACE VIEW " & DBPeldaTecName.Text & ".Lagerliste AS " &
                                 "SELECT ArtNr, Artikelname, Produktgruppe, Lager, `EK-Preis`, SUM(`EK-Preis` * Lager) AS `EK-Gesamt` FROM Artikel " &
                                 "GROUP BY ArtNr, Artikelname, Lager, `EK-Preis`, Produktgruppe"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Lagerliste kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1621,7 +1621,7 @@ Anfang:
                            "FROM Kontaktliste " &
                            "WHERE (Status = 'aktiv' OR Status = 'gesperrt') AND (Name IS NOT NULL) OR " &
                            "(Status = 'aktiv' OR Status = 'gesperrt') AND (Firma IS NOT NULL) ORDER BY Name, Firma"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Adressen kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1634,7 +1634,7 @@ Anfang:
                         "(SELECT Bankdaten.KontaktID, Bankdaten.IBAN FROM Bankdaten WHERE ID > 0 and Bankdaten.IBAN is not Null and Bankdaten.IBAN <> '' UNION SELECT Bankdaten.KontaktID, Bankdaten.IBAN FROM Bankdaten WHERE ID > 0  and Bankdaten.IBAN is not Null and Bankdaten.IBAN <> '') " &
                          "UNION (SELECT Spenden.KontaktID, Spenden.IBAN FROM Spenden WHERE ID > 0 and Spenden.IBAN is not Null and Spenden.IBAN <> '' UNION SELECT Spenden.KontaktID, Spenden.IBAN FROM Spenden WHERE ID > 0 and Spenden.IBAN is not Null and Spenden.IBAN <> '')"
 
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View IBANSuche kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1650,7 +1650,7 @@ Anfang:
                             "CASE WHEN Kontaktliste.Firma_Zusatz <> '' THEN Concat(' ', LTRIM_ORACLE(CONCAT(CONCAT(Kontaktliste.Firma, ' '), Kontaktliste.Firma_Zusatz))) " &
                             "ELSE Concat(' ', CONCAT(Kontaktliste.Firma, ' ')) END) }) AS Kontaktname " &
                             "FROM Kontaktliste WHERE (Status = 'aktiv') OR (Status = 'gesperrt') ORDER BY KontaktID"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Kontaktsuche kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1664,9 +1664,9 @@ Anfang:
                            "SELECT YEAR(Tag_der_Zuwendung) AS Jahr, MONTH(Tag_der_Zuwendung) AS Monat, SUM(Betrag) AS Summe," &
                            "{ fn CONCAT({ fn CONCAT(CAST(EXTRACT(MONTH FROM Tag_der_Zuwendung) AS VARCHAR(10)), '/') }, CAST(EXTRACT(YEAR FROM  " &
                            "Tag_der_Zuwendung) AS VARCHAR(10))) } AS Periode FROM Spenden " &
-                           "WHERE (YEAR(Tag_der_Zuwendung) > 1900) AND (Tag_der_Zuwendung >= Cast(CONCAT(CONCAT(CONCAT(YEAR(CURRENT_DATE())-2, '-'),Month(ADD_MONTHS(CURRENT_DATE(),1))) ,'-01') AS DATETIME)) " &
+                           "WHERE (YEAR(Tag_der_Zuwendung) > 1900) AND (Tag_der_Zuwendung >= Cast(CONCAT(CONCAT(CONCAT(YEAR(ADD_MONTHS(CURRENT_DATE(),1))-2, '-'),Month(ADD_MONTHS(CURRENT_DATE(),1))) ,'-01') AS DATETIME)) " &
                            "GROUP BY YEAR(Tag_der_Zuwendung), MONTH(Tag_der_Zuwendung) ORDER BY Jahr, Monat"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Spendenstatistikmonatlich kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1694,7 +1694,7 @@ Anfang:
                            "Spendenzweck ON Spenden.SpendenzweckID = Spendenzweck.ID INNER JOIN " &
                            "Kontaktliste ON Spenden.KontaktID = Kontaktliste.ID INNER JOIN " &
                            "Zahlungsmethode ON Spenden.ZahlungsmethodeID = Zahlungsmethode.ID WHERE (Kontaktliste.Status = 'aktiv') AND (Kontaktliste.Firma <> '') AND (Kontaktliste.Firma IS NOT NULL) ORDER BY Name"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Firmenspenderauswahl kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1726,7 +1726,7 @@ Anfang:
                            "Zahlungsmethode ON Spenden.ZahlungsmethodeID = Zahlungsmethode.ID " &
                            "WHERE (Kontaktliste.Status = 'aktiv') AND (Kontaktliste.Firma = '' OR " &
                            "Kontaktliste.Firma IS NULL) ORDER BY Name"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Spenderauswahl kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1752,7 +1752,7 @@ Anfang:
                              "(Spenden.Bemerkungen <> '') AND (Spenden.EinrichtungID > 0) " &
                              "ORDER BY Datum"
 
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Spendenaufrufe kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1779,7 +1779,7 @@ Anfang:
                    "Zahlungsmethode ON Spenden.ZahlungsmethodeID = Zahlungsmethode.ID " &
                    "WHERE (Kontaktliste.Status = 'aktiv') OR (Kontaktliste.Status = 'gesperrt') ORDER BY Name"
 
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Allespenderabfrage kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1800,7 +1800,7 @@ Anfang:
                       "Kampagnen AS Kampagnen_1 ON Spenden.KampagnenID = Kampagnen_1.ID INNER JOIN Spendenart ON Spenden.SpendenartID = Spendenart.ID INNER JOIN   " &
                       "Spendenzweck ON Spenden.SpendenzweckID = Spendenzweck.ID INNER JOIN Kontaktliste ON Spenden.KontaktID = Kontaktliste.ID INNER JOIN " &
                       "Zahlungsmethode ON Spenden.ZahlungsmethodeID = Zahlungsmethode.ID WHERE (Kontaktliste.Status = 'aktiv') ORDER BY Name, Firma "
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Allespenderauswahl kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1809,7 +1809,7 @@ Anfang:
                 Sql_Stmt = "CREATE OR REPLACE VIEW " & DBPeldaTecName.Text & ".Spendenstatistik AS " &
                            "SELECT YEAR(Tag_der_Zuwendung) AS Jahr, SUM(Betrag) AS Summe FROM Spenden " &
                            "WHERE (YEAR(Tag_der_Zuwendung) > 1900) GROUP BY YEAR(Tag_der_Zuwendung) ORDER BY Jahr"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Spendenstatistik kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1829,7 +1829,7 @@ Anfang:
                             "Mitgliedsbeitraege.Naechste_Zahlung AS `Letzte Zahlung`, Mitgliedsbeitraege.Bezahlt FROM Mitgliedsbeitraege INNER JOIN " &
                             "Kontaktliste ON Mitgliedsbeitraege.KontaktID = Kontaktliste.ID ORDER BY Name, Firma"
 
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Dauerspendenliste kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1846,7 +1846,7 @@ Anfang:
                        "Kontaktliste.CuraPatNr AS Nr, Kontaktliste.Angeh_Name AS Kontakttyp, sonstigedaten.Geburtsdatum, " &
                        "sonstigedaten.Eintrittsdatum, sonstigedaten.Austrittsdatum, sonstigedaten.Landesverband AS Kategorie1, sonstigedaten.Arbeitskreis AS Kategorie2 " &
                        "FROM kontaktliste,sonstigedaten WHERE (Kontaktliste.Status = 'aktiv') and Kontaktliste.ID=sonstigedaten.KontaktID ORDER BY NAME, Firma "
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Gesamtauswahl kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
@@ -1855,7 +1855,7 @@ Anfang:
                 ' UNION returns each distinct combination of HERSTELLER and GRUPPE1 to GRUPPE3
                 ' once. Repeating the same SELECT adds no rows.
                 Sql_Stmt = "CREATE OR REPLACE VIEW " & DBPeldaTecName.Text & ".Artikelgruppen AS " & "SELECT HERSTELLER, GRUPPE1, GRUPPE2, GRUPPE3 FROM Artikelimport UNION SELECT HERSTELLER, GRUPPE1, GRUPPE2, GRUPPE3 FROM  Artikelimport"
-                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "peldatec")
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, DBPeldaTecName.Text)
                 If Not ErrorText = "" Then
                     RadMessageBox.Show(Me, "Der View Artikelgruppen kann nicht initialisiert werden. Ursache: " & ErrorText, "Fehler")
                     Exit Sub
