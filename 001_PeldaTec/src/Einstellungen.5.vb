@@ -23,6 +23,7 @@ Partial Public Class Einstellungen
 
             oleConn11 = New MySqlConnector.MySqlConnection(Replace(Replace(Replace(Replace(System.Configuration.ConfigurationManager.AppSettings("MySQLDB"), "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
             oleConn11.Open()
+            Try
 
             MyDataAdapter3 = New MySqlConnector.MySqlDataAdapter("SELECT * FROM Benutzerverwaltung WHERE LKZ='N' ORDER BY Benutzername", oleConn11.ConnectionString)
             MyDataSet2 = New DataSet
@@ -43,7 +44,9 @@ Partial Public Class Einstellungen
 
             RadDropDownList1.Refresh()
 
+            Finally
             oleConn11.Close()
+            End Try
         End If
 
         If Art = "0" Or Art = "2" Then
@@ -53,6 +56,7 @@ Partial Public Class Einstellungen
             oleConn12 = New MySqlConnector.MySqlConnection
             oleConn12 = New MySqlConnector.MySqlConnection(Replace(Replace(Replace(Replace(System.Configuration.ConfigurationManager.AppSettings("MySQLDB"), "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
             oleConn12.Open()
+            Try
 
             MyDataAdapter2 = New MySqlConnector.MySqlDataAdapter("SELECT * FROM Bereiche WHERE LKZ='N' ORDER BY Bereich", oleConn12.ConnectionString)
             MyDataSet2 = New DataSet
@@ -73,9 +77,12 @@ Partial Public Class Einstellungen
 
             RadDropDownList2.Refresh()
 
+            Finally
             oleConn12.Close()
+            End Try
         End If
 
+        If Art = "0" Then
         Tablename4 = "Zugriffsbeschraenkungen"
         DS_Counttext = ""
         strSQL4 = "SELECT ID,(Select Benutzername from Benutzerverwaltung Where " & Tablename4 & ".BenutzerID=Benutzerverwaltung.ID) as Name, (Select Bereich from Bereiche Where " & Tablename4 & ".BereichID=ID) as Bereich,LKZ FROM " & Tablename4 & " WHERE LKZ='N' ORDER BY Bereich "
@@ -83,9 +90,10 @@ Partial Public Class Einstellungen
         SetFormatting_dataGridView4()
         Label3.Text = DS_Counttext
         Label3.Refresh()
+        End If
 
         Cursor = Cursors.Default
-        RadGridView1.Focus()
+        If Art = "0" Then RadGridView1.Focus()
     End Sub
 
     Private Sub RadDropDownList1_GotFocus(sender As Object, e As EventArgs) Handles RadDropDownList1.GotFocus
@@ -102,6 +110,7 @@ Partial Public Class Einstellungen
 
         oleConn1 = New MySqlConnector.MySqlConnection(Replace(Replace(Replace(Replace(System.Configuration.ConfigurationManager.AppSettings("MySQLDB"), "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
         oleConn1.Open()
+        Try
 
         dtCmd = New MySqlConnector.MySqlDataAdapter(strSQL, oleConn1.ConnectionString)
         cbldr = New MySqlConnector.MySqlCommandBuilder(dtCmd)
@@ -116,7 +125,9 @@ Partial Public Class Einstellungen
 
         bSource.DataSource = dataTable1
         DataGridView1.DataSource = bSource
+        Finally
         oleConn1.Close()
+        End Try
     End Sub
 
     Public Function ExecSQLSQLMySql_NewDB(strSQL As String, Admin As String, AdminPW As String, DBPeldaTecName As String) As String
