@@ -291,9 +291,9 @@ Public Class Einstellungslink12
             Dim sql As String
             Dim Clicks As Integer
 
-            ' Taken before the insert, so the reload makes the row at the old count current, e.g.
-            ' 5 rows give index 5, the sixth row.
-            Clicks = RadGridView14.RowCount.ToString
+            ' The reload sorts by Beschreibung, so the new record with its empty text comes first
+            ' and index 0 becomes the current row.
+            Clicks = 0
             ' The new record starts with empty texts and Status 'aktiv'; it is filled in through
             ' the edit dialog.
             sql = "INSERT Mitgliedsart (Mitgliedsart,Beschreibung,Status) VALUES('','','aktiv')"
