@@ -349,9 +349,9 @@ Public Class Einstellungslink14
         Dim cellElement As GridCellElement = CType(sender, GridCellElement)
 
         If TypeOf cellElement.RowElement Is GridNewRowElement Then
-            ' Row count taken before the insert. After the reload there is one more row, so this
-            ' index stays in range.
-            Dim aktrow As Integer = RadGridView16.RowCount.ToString
+            ' The new record has an empty Dokumentname and sorts first after the reload, so row 0
+            ' is made current.
+            Dim aktrow As Integer = 0
             Dim strSQL2, strerrout As String
             ' Leerer Eintrag für den Status ist richtig
             strSQL2 = "INSERT Vorlagen (Dokumentname,Beschreibung,Docbinary,Status) VALUES('','',Null,'aktiv')"
