@@ -121,10 +121,10 @@ Public Class Einstellungslink3
             Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         End If
 
-        ' The timestamp comes from Now.ToString with spaces turned into "_" and dots and colons
+        ' The timestamp comes from Now.ToString with spaces turned into "_" and dots, colons and slashes
         ' removed, so its form follows the current culture. docpath is concatenated directly, so
         ' it must end with a path separator.
-        strExportFilePath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink3'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".xlsx"
+        strExportFilePath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink3'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") + ".xlsx"
 
         Dim export As New GridViewSpreadStreamExport(RadGridView4)
 
@@ -152,7 +152,7 @@ Public Class Einstellungslink3
         End If
 
         ' This path has no extension. The message below adds ".csv" to match FileExtension.
-        strExportFilePath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink3'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        strExportFilePath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink3'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
 
         export.SummariesExportOption = SummariesOption.DoNotExport
 
