@@ -92,7 +92,7 @@ Friend Sub New(source As FinalInvoiceSelectionData)
     summary.ThemeName = ThemeName : summary.LabelElement.TextWrap = True : summary.Padding = New Padding(0, 10, 0, 0) : root.Controls.Add(summary, 0, 2)
     Dim buttons As New FlowLayoutPanel() With {.Dock = DockStyle.Fill, .AutoSize = True, .FlowDirection = FlowDirection.RightToLeft, .WrapContents = False, .BackColor = Color.Transparent, .Padding = New Padding(0, 4, 0, 4)}
     Dim dismissButton = New RadButton() With {.Text = "Abbrechen", .Size = New Size(120, 32), .ThemeName = ThemeName, .DialogResult = DialogResult.Cancel}
-    nextButton.ThemeName = ThemeName : pdfButton.ThemeName = ThemeName : previewButton.ThemeName = ThemeName : buttons.Controls.Add(dismissButton) : buttons.Controls.Add(nextButton) : root.Controls.Add(buttons, 0, 3) : Controls.Add(root) : CancelButton = dismissButton
+    nextButton.ThemeName = ThemeName : pdfButton.ThemeName = ThemeName : previewButton.ThemeName = ThemeName : buttons.Controls.Add(dismissButton) : buttons.Controls.Add(nextButton) : buttons.Controls.Add(pdfButton) : buttons.Controls.Add(previewButton) : root.Controls.Add(buttons, 0, 3) : Controls.Add(root) : CancelButton = dismissButton
     ' Update totals and completion state immediately after checkbox-cell edits.
     AddHandler payments.ValueChanged, Sub(sender As Object, e As EventArgs) If ready AndAlso TypeOf payments.ActiveEditor Is RadCheckBoxEditor Then payments.EndEdit()
     AddHandler payments.CellValueChanged, Sub(sender As Object, e As GridViewCellEventArgs) RefreshSummary()
