@@ -104,8 +104,8 @@ Public Class Form1
         Dim provider3 As New PdfFormatProvider
         Dim provider2 As New DocxFormatProvider
         Dim provider As New TxtFormatProvider
-        ' Hits are stored from index 1, so at most 1000 fit. A 1001st hit throws, and the Catch
-        ' then ends the scan before any row reaches the table.
+        ' Hits are stored from index 1. The array is resized to the file count before the scan,
+        ' so every hit fits.
         Dim dateiname(1000) As String
         Dim ii, icount, jj As Integer
         Dim dname As String
@@ -117,7 +117,13 @@ Public Class Form1
 
         ' The folder tree is read before the search term is checked, so this walk runs even when
         ' the empty-term message below then exits.
-        allFiles = getAllFiles(RadTextBox1.Text)
+        Try
+            allFiles = getAllFiles(RadTextBox1.Text)
+        Catch ex As Exception
+            RadMessageBox.Show(Me, ex.ToString, "Fehler")
+            Exit Sub
+        End Try
+        ReDim dateiname(allFiles.Count)
 
         If RadTextBox5.Text = "" Then
             RadMessageBox.Show(Me, "Bitte Suchbegriff(e) eingeben!", "Fehler")
@@ -135,7 +141,7 @@ Public Class Form1
         ProgressBar2.Minimum = 0
         ProgressBar2.Maximum = allFiles.Count
         ProgressBar2.Step = 1
-        ProgressBar2.Value1 = 1
+        ProgressBar2.Value1 = 0
         ProgressBar2.Refresh()
         Application.DoEvents()
 
@@ -161,16 +167,17 @@ Public Class Form1
             findwords = Split(UCase(RadTextBox5.Text) + " ", " ")
 
             For Each strfile In allFiles
-                ' A stop jumps past the result rows, the grid rebind and the hit-count label, so
-                ' hits found so far are not listed; only the cursor is reset.
+                ' A stop ends the loop; hits found so far are still listed.
                 If Sstop = 1 Then
-                    GoTo ENDE2
+                    Exit For
                 End If
                 If strfile = "Thumbs.db" Then
                     GoTo ThumbsDBSkip
                 End If
 
-                If InStr(strfile, ".pdf") > 0 Or InStr(strfile, ".PDF") > 0 Then
+                ' A file that cannot be read is skipped and the scan goes on.
+                Try
+                If InStr(UCase(strfile), ".PDF") > 0 Then
                     ' The whole file is read into memory, and the import is limited to 60 seconds.
                     Dim document As Telerik.Windows.Documents.Fixed.Model.RadFixedDocument = provider3.Import(System.IO.File.ReadAllBytes(strfile), TimeSpan.FromSeconds(60))
                     Dim Text1 As TextSearch = New TextSearch(document)
@@ -182,8 +189,7 @@ Public Class Form1
                     End If
                 Else
                     ' ".doc" also matches ".docx", and these tests match the text anywhere in the
-                    ' path, lower or upper case only. Any import failure jumps to the Catch and
-                    ' ends the whole scan.
+                    ' path, lower or upper case only.
                     If InStr(strfile, ".doc") > 0 Or InStr(strfile, ".DOC") > 0 Or
                                         InStr(strfile, ".docx") > 0 Or InStr(strfile, ".DOCX") > 0 Then
                         Dim document2 As RadFlowDocument = provider2.Import(System.IO.File.ReadAllBytes(strfile), TimeSpan.FromSeconds(60))
@@ -210,6 +216,8 @@ Public Class Form1
                     End If
 
                 End If
+                Catch exDatei As Exception
+                End Try
 
                 ' Counts processed files; files skipped by ThumbsDBSkip are not counted.
                 jj = jj + 1
@@ -217,6 +225,7 @@ Public Class Form1
                 ProgressBar2.Refresh()
                 RadLabel11.Text = CStr(jj) & " Datei(en) von " & allFiles.Count & " verarbeitet"
                 RadLabel11.Refresh()
+                Application.DoEvents()
 
 ThumbsDBSkip:
             Next
