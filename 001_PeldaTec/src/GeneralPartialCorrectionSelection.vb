@@ -60,7 +60,7 @@ Public Class GeneralPartialCorrectionSelection
         Next
         For Each item In indexedLines
             If Not positions.Contains(item.Column) AndAlso
-                HasVisibleText(RowText(item.Line)) AndAlso item.Line.Net <> 0D Then _
+                HasVisibleText(RowText(item.Line)) AndAlso item.Line.Net = 0D Then _
                 Throw New InvalidOperationException($"In Position {item.Column} fehlt der originale Nettobetrag. Bitte prüfen, ob die Sparte sowohl Beträge als auch Leireihe hat; danach die Rechnung neu aus RENVEREL aufnehmen.")
         Next
 
@@ -70,7 +70,7 @@ Public Class GeneralPartialCorrectionSelection
         ' Every line first gets the suffix with number 1. Selected lines are rebuilt below
         ' from the original line, so they carry only their own suffix.
         normalized.Lines = normalized.Lines.Select(Function(line) FormatLine(line, correctionNumber)).ToList()
-        If normalized.Lines.Count > 700 Then _
+        If normalized.Lines.Count > 699 Then _
             Throw New InvalidOperationException("Eine Teilkorrektur darf bei RENVEREL-Cockpit aufgrund der Detailposition0700-Begrenzung insgesamt nicht mehr als 699 Positionen enthalten.")
         For Each item In indexedLines.Where(Function(x) positions.Contains(x.Column))
             Dim selection = byPosition(item.Column)
@@ -82,8 +82,11 @@ Public Class GeneralPartialCorrectionSelection
             ' two suffixes.
             normalized.Lines(item.Column - 1) = FormatLine(item.Line, correctionNumber)
             ' The original net is negated. 30,00 becomes -30,00 for both Net and UnitPrice.
+            ' Tax and Gross of the original line are negated as well.
             normalized.Lines(item.Column - 1).Net = -originalNet
             normalized.Lines(item.Column - 1).UnitPrice = -originalNet
+            normalized.Lines(item.Column - 1).Tax = -item.Line.Tax
+            normalized.Lines(item.Column - 1).Gross = -item.Line.Gross
             ' Selected lines are numbered 1, 2, 3 … in line order.
             correctionNumber += 1
             ' The line right after a credited one becomes a zero-amount comment line whose
