@@ -37,7 +37,7 @@ Namespace GermanLocalizations
                 Case "Documents_FindReplaceDialog_TextToFind"
                     Return "Suchen nach"
                 Case "Documents_FindReplaceDialog_RestartSearch"
-                    Return "Zeigen unten die Multifunktionsleiste"
+                    Return "Das Ende des Dokuments wurde erreicht. Soll die Suche am Anfang fortgesetzt werden?"
                 Case "Documents_FindReplaceDialog_SearchedTextNotFound"
                     Return "Der Suchbegriff wurde nicht gefunden"
                 ' From here on the Cases roughly follow the ribbon tabs, with Documents_ ids
@@ -52,7 +52,7 @@ Namespace GermanLocalizations
                 Case "RibbonUI_BackstageButtonSaveAs"
                     Return "Speichern unter"
                 Case "Documents_RadRichTextBox_HyperlinkToolTipFormatString"
-                    Return "Formatstring"
+                    Return "{0}" & Environment.NewLine & "Strg+Klick, um dem Link zu folgen"
                 ' The Documents_RadDocument ids are looked up through this same method as the
                 ' ribbon labels. They follow the same fallback when they are missing.
                 Case "Documents_RadDocument_FigureCaption"
@@ -298,10 +298,10 @@ Namespace GermanLocalizations
                     Return "Spalten rechts"
                 Case "RibbonUI_MenuItemSectionColumnsMoreColumns"
                     Return "Mehrere Spalten"
-                ' This returns the same text as RibbonUI_GroupParagraph. The two ids are
+                ' This is separate from RibbonUI_GroupParagraph. The two ids are
                 ' translated independently.
                 Case "RibbonUI_DropDownButtonBreaks"
-                    Return "Absatz"
+                    Return "Umbrüche"
                 Case "RibbonUI_MenuHeaderItemPageBreaks"
                     Return "Seitenumbrüche"
                 Case "RibbonUI_MenuItemPage"
@@ -575,7 +575,7 @@ Namespace GermanLocalizations
                 Case "RibbonUI_SplitButtonAcceptChange"
                     Return "Änderung akzeptieren"
                 Case "RibbonUI_AcceptChangeText"
-                    Return "Text ändern"
+                    Return "Änderung akzeptieren"
                 Case "RibbonUI_AcceptAllChangesText"
                     Return "Alle Änderungen akzeptieren"
                 Case "RibbonUI_SplitButtonRejectChange"
