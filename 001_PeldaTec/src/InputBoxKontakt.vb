@@ -21,7 +21,6 @@ Public Class InputBoxKontakt
         ConString = Replace(ConString, "ZZZ", LoginForm1.Port)
         ConString = Replace(ConString, "PPP", LoginForm1.PWRenverelMgtuser)
         oleConn1 = New Devart.Data.MySql.MySqlConnection(ConString)
-        oleConn1.Open()
 
         VTextBox1.Text = ""
         VTextBox1.Refresh()
