@@ -76,19 +76,33 @@ Public Class InvoiceSnapshot
             Convert.ToString(BillingPeriodEnd, Globalization.CultureInfo.InvariantCulture), SellerTaxId, SellerTaxIdScheme, PaymentTerms, _
             PaymentDays.ToString(), BuyerReference }
         For Each party As InvoiceParty In { Seller, Buyer }
-            ' A missing party, collection or entry yields a fixed marker instead of a fingerprint.
-            ' Two snapshots with the same kind of gap therefore produce equal signatures.
-            If party Is Nothing Then Return "invalid-party"
+            ' A missing party, collection or entry adds a marker part, and all remaining fields
+            ' are still part of the fingerprint.
+            If party Is Nothing Then
+                parts.Add("invalid-party")
+                Continue For
+            End If
             parts.AddRange({ party.Name, party.Street, party.AdditionalAddress, party.PostalCode, party.City, party.Country, party.Id, party.Email, party.Phone, party.Contact })
         Next
-        If Lines Is Nothing OrElse Notes Is Nothing OrElse BankAccounts Is Nothing Then Return "invalid-collections"
-        For Each line As InvoiceLine In Lines
-            If line Is Nothing Then Return "invalid-line"
+        If Lines Is Nothing Then parts.Add("invalid-lines")
+        For Each line As InvoiceLine In If(Lines, New List(Of InvoiceLine)())
+            If line Is Nothing Then
+                parts.Add("invalid-line")
+                Continue For
+            End If
             parts.AddRange({ line.Name, line.Description, line.UnitCode, line.SourcePosition.ToString(), line.Quantity.ToString(Globalization.CultureInfo.InvariantCulture), line.UnitPrice.ToString(Globalization.CultureInfo.InvariantCulture), line.TaxRate.ToString(Globalization.CultureInfo.InvariantCulture) })
         Next
-        parts.AddRange(Notes)
-        For Each bank As InvoiceBankAccount In BankAccounts
-            If bank Is Nothing Then Return "invalid-bank"
+        If Notes Is Nothing Then
+            parts.Add("invalid-notes")
+        Else
+            parts.AddRange(Notes)
+        End If
+        If BankAccounts Is Nothing Then parts.Add("invalid-bank-accounts")
+        For Each bank As InvoiceBankAccount In If(BankAccounts, New List(Of InvoiceBankAccount)())
+            If bank Is Nothing Then
+                parts.Add("invalid-bank")
+                Continue For
+            End If
             parts.AddRange({ bank.Iban, bank.Bic, bank.AccountName })
         Next
         Return String.Concat(parts.Select(Function(part As String) If(part Is Nothing, "-1:", part.Length.ToString() & ":" & part)))
