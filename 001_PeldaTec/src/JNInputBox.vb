@@ -29,10 +29,12 @@ Public Class JNInputBox
         ' Cleared before each showing; only ticking the checkbox sets it to True.
         MainForm1.groupfooter = False
         CheckBox1.Checked = False
+        CheckBox1.Visible = False
         If Lbl_Prompt.Text = "Soll das Angebot mit Briefbogen gedruckt/anzeigt werden?" Then
             CheckBox1.Visible = True
         End If
         Me.Text = TitleText
+        m_ReturnText = ""
 		Me.ShowDialog()
 		EnteredText = m_ReturnText
 		PromptText = ""
