@@ -119,30 +119,30 @@ Partial Public Class Kontakte
                 'eine Rechnung mit nur einem Artikel 
                 '----------------------------------------
                 Therapeutin = ""
-                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "EK-Preis") <> "" Then
-                    Ekpreis = oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "EK-Preis")
+                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "EK-Preis") <> "" Then
+                    Ekpreis = oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "EK-Preis")
                 Else
                     Ekpreis = 0
                 End If
 
 
-                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "VK-Preis") <> "" Then
-                    Vkpreis = oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "VK-Preis")
+                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "VK-Preis") <> "" Then
+                    Vkpreis = oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "VK-Preis")
                 Else
                     Vkpreis = 0
                 End If
 
-                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "VK-Preis_MGL") <> "" Then
-                    VkpreisMGL = oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "VK-Preis_MGL")
+                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "VK-Preis_MGL") <> "" Then
+                    VkpreisMGL = oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "VK-Preis_MGL")
                 Else
                     VkpreisMGL = 0
                 End If
-                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "MWST") <> "" Then
-                    Mwst = oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "MWST")
+                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "MWST") <> "" Then
+                    Mwst = oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "MWST")
                 Else
                     Mwst = 0
                 End If
-                Einheit = oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "Einheit")
+                Einheit = oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "Einheit")
                 RgNetto = Vkpreis
                 RgBrutto = RgNetto * 1
                 Rabatt = RgBrutto + RgBrutto * Mwst / 100
