@@ -221,7 +221,7 @@ Partial Public Class Kontakte
         End Select
         TreeView1.Nodes.Clear()
         PopulateTreeView()
-        TreeView1.SelectedNode = TreeView1.Nodes.Item(0)
+        If TreeView1.Nodes.Count > 0 Then TreeView1.SelectedNode = TreeView1.Nodes.Item(0)
         TreeView1.Select()
         SplitContainer1.Refresh()
     End Sub
@@ -252,7 +252,12 @@ Partial Public Class Kontakte
             FirmaName = Splits(Splits.length - 2)
         End If
         Dim Ziel As String = nodeDirInfo.FullName
-        My.Computer.FileSystem.CopyFile(filepath, Ziel & "\" & FirmaName)
+        Try
+            My.Computer.FileSystem.CopyFile(filepath, Ziel & "\" & FirmaName)
+        Catch ex As IOException
+            RadMessageBox.Show(ex.Message, "Information")
+            Exit Sub
+        End Try
         TreeView1.Nodes.Clear()
         PopulateTreeView()
         TreeView1.SelectedNode = TreeView1.Nodes.Item(0)
