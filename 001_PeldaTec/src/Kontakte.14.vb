@@ -72,8 +72,11 @@ Partial Public Class Kontakte
                 sSQL = "DELETE FROM Archiv WHERE (Docid=" & Trim(Docid) & ")"
                 ErrText = oDBClasses.ExecSQLSQLMySql(sSQL)
 
-                sSQL = "DELETE FROM dokumente WHERE (id=" & Trim(Docid) & ")"
-                Antwort = oDBClasses.ExecSQLSQLMySql(sSQL)
+                Antwort = ""
+                If ErrText = "" Then
+                    sSQL = "DELETE FROM dokumente WHERE (id=" & Trim(Docid) & ")"
+                    Antwort = oDBClasses.ExecSQLSQLMySql(sSQL)
+                End If
 
                 If ErrText <> "" Then
                     RadMessageBox.Show(Me, ErrText, "Fehler")
@@ -86,7 +89,7 @@ Partial Public Class Kontakte
 
                         ErrListe = ""
                         oConnectionListe = Nothing
-                        sSQL = "Select id, Docid, Datum, Dateiname from Archiv WHERE KontaktID=" & RadTextBox22.Text & " order by Datum Desc"
+                        sSQL = "Select id, Docid, Datum, Dateiname from Archiv WHERE KontaktID='" & Replace(Replace(RadTextBox22.Text, "\", "\\"), "'", "''") & "' order by Datum Desc"
 
                         oDBClasses.Load_RadDatagridMySql(sSQL, RadGridView2, oDataTableListe, oDataSetListe, oConnectionListe, oDataAdapterListe, ErrListe, oCommandBuilderListe, oBindingSourceListe)
                         RadGridView2.Refresh()
@@ -257,7 +260,7 @@ Partial Public Class Kontakte
                     myText = provider.Export(document, TimeSpan.FromSeconds(60))
                 End If
 
-                If InStr(FNENDE, ".docx") > 0 Or InStr(FNENDE, ".DOCX") > 0 Then
+                If InStr(fname, ".docx") > 0 Or InStr(fname, ".DOCX") > 0 Then
                     Dim provider As New DocxFormatProvider()
                     Dim document As RadFlowDocument
 
@@ -269,7 +272,7 @@ Partial Public Class Kontakte
                     myText = provider2.Export(document, TimeSpan.FromSeconds(60))
 
                 Else
-                    If InStr(FNENDE, ".doc") > 0 Or InStr(FNENDE, ".DOC") > 0 Then
+                    If InStr(fname, ".doc") > 0 Or InStr(fname, ".DOC") > 0 Then
 
                         Dim provider As New DocFormatProvider()
                         Dim document As RadFlowDocument
@@ -282,7 +285,7 @@ Partial Public Class Kontakte
                         myText = provider2.Export(document, TimeSpan.FromSeconds(60))
 
                     Else
-                        If InStr(FNENDE, ".rtf") > 0 Or InStr(FNENDE, ".RTF") > 0 Then
+                        If InStr(fname, ".rtf") > 0 Or InStr(fname, ".RTF") > 0 Then
                             Dim provider As New RtfFormatProvider()
                             Dim document As RadFlowDocument
 
@@ -294,7 +297,7 @@ Partial Public Class Kontakte
                             myText = provider2.Export(document, TimeSpan.FromSeconds(60))
 
                         Else
-                            If InStr(FNENDE, ".html") > 0 Or InStr(FNENDE, ".HTML") > 0 Or InStr(FNENDE, ".htm") > 0 Or InStr(FNENDE, ".HTM") > 0 Then
+                            If InStr(fname, ".html") > 0 Or InStr(fname, ".HTML") > 0 Or InStr(fname, ".htm") > 0 Or InStr(fname, ".HTM") > 0 Then
 
 
                                 Dim provider As New HtmlFormatProvider()
@@ -308,24 +311,26 @@ Partial Public Class Kontakte
                                 myText = provider2.Export(document, TimeSpan.FromSeconds(60))
 
                             Else
-                                If InStr(FNENDE, ".xml") > 0 Or InStr(FNENDE, ".XML") > 0 Then
+                                If InStr(fname, ".xml") > 0 Or InStr(fname, ".XML") > 0 Then
 
                                     Dim XRead As XmlTextReader
 
                                     XRead = New XmlTextReader(FNENDE)
-                                    XRead.XmlResolver = Nothing
-                                    XRead.WhitespaceHandling = WhitespaceHandling.None
+                                    Try
+                                        XRead.XmlResolver = Nothing
+                                        XRead.WhitespaceHandling = WhitespaceHandling.None
 
-                                    Do While XRead.Read
+                                        Do While XRead.Read
 
-                                        If Trim(XRead.Value) <> "" Then myText = myText & " " & Trim(XRead.Value)
+                                            If Trim(XRead.Value) <> "" Then myText = myText & " " & Trim(XRead.Value)
 
-                                    Loop
-
-                                    XRead.Close()
+                                        Loop
+                                    Finally
+                                        XRead.Close()
+                                    End Try
 
                                 Else
-                                    If InStr(FNENDE, ".txt") > 0 Or InStr(FNENDE, ".TXT") > 0 Then
+                                    If InStr(fname, ".txt") > 0 Or InStr(fname, ".TXT") > 0 Then
                                         Dim provider As New TxtFormatProvider()
                                         Dim document As RadFlowDocument
 
@@ -361,7 +366,7 @@ Partial Public Class Kontakte
                 fnname = "\" & Replace(docname, "/", "\")
                 test = Split(fnname, "\")
 
-                sSQL = "INSERT Archiv (Datum, Ordnerdatum, Docgruppe, Dateiname, docid, KontaktID, Inhalt) VALUES('" & oDBClasses.Datum_english(Strings.Left(Now, 10)) & Strings.Right(Now, 9) & "','" & qryDate & "','" & fnt & "','" & Trim(Replace(test(test.length - 1), "'", "''")) & "'," & Docid & "," & RadTextBox22.Text & ",'" & UCase(Replace(myText, "'", " ")) & "')"
+                sSQL = "INSERT Archiv (Datum, Ordnerdatum, Docgruppe, Dateiname, docid, KontaktID, Inhalt) VALUES('" & oDBClasses.Datum_english(Strings.Left(Now, 10)) & Strings.Right(Now, 9) & "','" & qryDate & "','" & fnt & "','" & Trim(Replace(test(test.length - 1), "'", "''")) & "'," & Docid & ",'" & Replace(RadTextBox22.Text, "'", "''") & "','" & UCase(Replace(myText, "'", " ")) & "')"
 
                 sSQL = Replace(sSQL, "\", "\\")
                 ANTWORT = oDBClasses.ExecSQLSQLMySql(sSQL)                   ' kontaktverknüpfung einpflegen
@@ -384,7 +389,7 @@ Partial Public Class Kontakte
         Dim ErrText As String = ""
         oConnectionListe = Nothing
 
-        sSQL = "Select id, Docid, Datum, Dateiname from Archiv WHERE KontaktID=" & RadTextBox22.Text & " order by Datum Desc"
+        sSQL = "Select id, Docid, Datum, Dateiname from Archiv WHERE KontaktID='" & Replace(Replace(RadTextBox22.Text, "\", "\\"), "'", "''") & "' order by Datum Desc"
 
         oDBClasses.Load_RadDatagridMySql(sSQL, RadGridView2, oDataTableListe, oDataSetListe, oConnectionListe, oDataAdapterListe, ErrText, oCommandBuilderListe, oBindingSourceListe)
         RadGridView2.Refresh()
