@@ -54,8 +54,8 @@ Partial Public Class Kontakte
         sql = "Select id, Docid, Datum, Dateiname from Archiv WHERE KontaktID=" & kontaktId & " and ("
 
         For i = 0 To items.length - 1
-            ' Only the first item gets no connector in front.
-            If i = 0 Then
+            ' Only the first non-blank item gets no connector in front.
+            If sql.EndsWith("(") Then
                 If Trim(items(i)) <> "" Then sql = sql & "UPPER(Inhalt) Like '%" & SqlLiteral(Trim(items(i))) & "%'"
             Else
                 If Trim(items(i)) <> "" Then sql = sql & verknüpfen & "UPPER(Inhalt) Like '%" & SqlLiteral(Trim(items(i))) & "%'"
