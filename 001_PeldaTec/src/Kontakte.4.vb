@@ -56,10 +56,11 @@ Partial Class Kontakte
                     System.IO.Directory.CreateDirectory(MainForm1.anlagenpath & "Bilder")
                 End If
 
-                ' The old picture is removed first because CopyFile without overwrite throws when
-                ' the target exists. The picture name is the trimmed contact id plus ".jpg", so id
+                ' The new picture is read in full before the old one is removed, so a failed read
+                ' leaves the stored picture in place. The picture name is the trimmed contact id plus ".jpg", so id
                 ' 42 gives "Bilder\42.jpg". anlagenpath is concatenated directly, so it must end
                 ' with a path separator.
+                Dim newPicture As Byte() = System.IO.File.ReadAllBytes(currentCommand)
                 If System.IO.File.Exists(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg") Then
                     ' Clears the displayed picture before the file under it is deleted.
                     RadPictureBox1.Image() = Nothing
@@ -67,7 +68,7 @@ Partial Class Kontakte
                 End If
 
 
-                My.Computer.FileSystem.CopyFile(currentCommand, MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg")
+                System.IO.File.WriteAllBytes(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg", newPicture)
             Else
                 oDBClasses.AddDoc2ArchivSave(Trim(RadTextBox22.Text), Trim(RadTextBox22.Text) & ".jpg", currentCommand, False)
             End If
@@ -77,7 +78,9 @@ Partial Class Kontakte
             If Not MainForm1.docdigital Then
                 If System.IO.File.Exists(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg") Then
                     Dim fs2 As New System.IO.FileStream(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg", IO.FileMode.Open, IO.FileAccess.Read)
-                    RadPictureBox1.Image = Image.FromStream(fs2)
+                    Using img As Image = Image.FromStream(fs2)
+                        RadPictureBox1.Image = New Bitmap(img)
+                    End Using
                     fs2.Close()
                 Else
                     RadPictureBox1.Image = Nothing
@@ -122,17 +125,17 @@ Partial Class Kontakte
 
                 strinfobox = oDBClasses.ExecSQLSQLMySql(sql)
 
-                sql = "DELETE FROM Archiv WHERE Upper(Dateiname)='" & UCase(Trim(RadTextBox22.Text).Replace("\", "\\").Replace("'", "''") & ".jpg") & "'"
-
-                sqlmod = oDBClasses.ExecSQLSQLMySql(sql)
-
-                ' Both deletes have already run before either result is checked; a non-empty
-                ' return is treated as error text and shown.
+                ' The archiv row is only deleted once the dokumente delete has succeeded; a
+                ' non-empty return is treated as error text and shown.
                 If strinfobox <> "" Then
                     RadMessageBox.Show(Me, strinfobox, "Fehler")
                     Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
+
+                sql = "DELETE FROM Archiv WHERE Upper(Dateiname)='" & UCase(Trim(RadTextBox22.Text).Replace("\", "\\").Replace("'", "''") & ".jpg") & "'"
+
+                sqlmod = oDBClasses.ExecSQLSQLMySql(sql)
 
                 If sqlmod <> "" Then
                     RadMessageBox.Show(Me, sqlmod, "Fehler")
@@ -180,7 +183,9 @@ Partial Class Kontakte
 
             If System.IO.File.Exists(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg") Then
                 Dim fs2 As New System.IO.FileStream(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg", IO.FileMode.Open, IO.FileAccess.Read)
-                RadPictureBox1.Image = Image.FromStream(fs2)
+                Using img As Image = Image.FromStream(fs2)
+                    RadPictureBox1.Image = New Bitmap(img)
+                End Using
                 fs2.Close()
             Else
                 RadPictureBox1.Image = Nothing
