@@ -425,6 +425,7 @@ Partial Public Class Kontakte
         ' a real id loads a record.
         If InStr(RadDropDownList1.SelectedValue.ToString, "System.Data.DataRowView") = 0 Then
             ' Connection öffnen
+            If oleConn1 IsNot Nothing Then oleConn1.Close()
             oleConn1 = New MySqlConnection(Replace(Replace(Replace(Replace(My.Settings.PELDATECConnectionString1, "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
             oleConn1.Open()
             ' DataAdapter auf Kontaktstamm erzeugen
