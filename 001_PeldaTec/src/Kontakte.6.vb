@@ -17,10 +17,11 @@ Partial Public Class Kontakte
                     Directory.CreateDirectory(MainForm1.anlagenpath & "Bilder")
                 End If
                 If (System.IO.File.Exists(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg") = True) Then
-                    Dim FS As FileStream
-                    FS = New FileStream(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg", FileMode.Open, FileAccess.Read)
-                    RadPictureBox1.Image = Image.FromStream(FS)
-                    FS.Close()
+                    Using FS As New FileStream(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg", FileMode.Open, FileAccess.Read)
+                        Using img As Image = Image.FromStream(FS)
+                            RadPictureBox1.Image = New Bitmap(img)
+                        End Using
+                    End Using
                 Else
                     RadPictureBox1.Image = Nothing
                 End If
