@@ -233,9 +233,9 @@ Partial Public Class Kontakte
             If UCase(MsgE) = "J" Then
 
 
-                ' This removes every Veranstaltungsteilnehmer row carrying this RENR, with the
-                ' same escaping as the grid query.
-                SQL3 = "DELETE From Veranstaltungsteilnehmer WHERE RENR='" & Replace(Replace(CType(RadGridView1.SelectedRows(0).Cells("RENR").Value, System.String), "\", "\\"), "'", "''") & "'"
+                ' This removes the selected Veranstaltungsteilnehmer row by its ID, so rows of
+                ' other registrations with the same RENR (such as "0" for no invoice) stay.
+                SQL3 = "DELETE From Veranstaltungsteilnehmer WHERE ID=" & CType(RadGridView1.SelectedRows(0).Cells("ID").Value, System.String) & " AND RENR='" & Replace(Replace(CType(RadGridView1.SelectedRows(0).Cells("RENR").Value, System.String), "\", "\\"), "'", "''") & "'"
 
                 strReturn = oDBClasses.ExecSQLSQLMySql(SQL3)
 
