@@ -39,7 +39,7 @@ Partial Public Class Kontaktsingle
 
                 ' The grid is reloaded from the database after the dialog, whatever DialogResult
                 ' it returned.
-                SQLSt = "SELECT * FROM Bankdaten Where KontaktID=" & KontaktIDSqlWert()
+                SQLSt = "SELECT * FROM Bankdaten Where KontaktID=" & If(KontaktIDSqlWert() = "", "NULL", KontaktIDSqlWert())
                 ErrMsg = ""
                 oDBClasses.Load_RadDatagridMySql(SQLSt, RadGridView3, dt, ds, oleConn1, oleDAdater, ErrMsg, oleDAtBuilder, Me.BankdatenBindingSource)
                 RadGridView3.Refresh()
@@ -143,13 +143,13 @@ Partial Public Class Kontaktsingle
                     If RadTextBox22.Text = "" Then
                         SQLSt = "SELECT * FROM Sonstigedaten "
                     Else
-                        SQLSt = "SELECT * FROM Sonstigedaten Where KontaktID=" & KontaktIDSqlWert()
+                        SQLSt = "SELECT * FROM Sonstigedaten Where KontaktID=" & If(KontaktIDSqlWert() = "", "NULL", KontaktIDSqlWert())
                     End If
                 Else
                     If RadTextBox22.Text = "" Then
                         SQLSt = "SELECT id,KontaktID,Geburtsdatum,`Adresse Zusatz2`, Eintrittsdatum, Austrittsdatum, Vat_id, Sonstige_Merkmale FROM Sonstigedaten "
                     Else
-                        SQLSt = "SELECT id,KontaktID,Geburtsdatum,`Adresse Zusatz2`, Eintrittsdatum, Austrittsdatum, Vat_id, Sonstige_Merkmale FROM Sonstigedaten Where KontaktID=" & KontaktIDSqlWert()
+                        SQLSt = "SELECT id,KontaktID,Geburtsdatum,`Adresse Zusatz2`, Eintrittsdatum, Austrittsdatum, Vat_id, Sonstige_Merkmale FROM Sonstigedaten Where KontaktID=" & If(KontaktIDSqlWert() = "", "NULL", KontaktIDSqlWert())
                     End If
                 End If
 
