@@ -317,7 +317,7 @@ Partial Public Class Kontaktsingle
 
         TreeView1.Nodes.Clear()
         PopulateTreeView()
-        TreeView1.SelectedNode = TreeView1.Nodes(0)
+        If TreeView1.Nodes.Count > 0 Then TreeView1.SelectedNode = TreeView1.Nodes(0)
         TreeView1.Select()
         SplitContainer1.Refresh()
     End Sub
@@ -360,7 +360,12 @@ Partial Public Class Kontaktsingle
             strippedDirectory = SplitArray(SplitArray.length - 2)
         End If
         newFile = nodeDirInfo.FullName
-        My.Computer.FileSystem.CopyFile(filetext, newFile & "\" & strippedDirectory)
+        Try
+            My.Computer.FileSystem.CopyFile(filetext, newFile & "\" & strippedDirectory)
+        Catch ex As IOException
+            RadMessageBox.Show(ex.Message, "Information")
+            Exit Sub
+        End Try
 
         TreeView1.Nodes.Clear()
         PopulateTreeView()
