@@ -77,14 +77,20 @@ Partial Public Class Kontaktsingle
         If Directory.Exists(MainForm1.anlagenpath & Trim(MainForm1.KontaktNr.ToString)) = False Then
             Directory.CreateDirectory(MainForm1.anlagenpath & Trim(MainForm1.KontaktNr.ToString))
         End If
-        ' CopyFile without overwrite throws if this jpg already exists. The target folder is built
+        ' CopyFile overwrites this jpg if it already exists. The target folder is built
         ' from RadTextBox22, while the folder created above is built from KontaktNr.
-        My.Computer.FileSystem.CopyFile(dateiname, MainForm1.anlagenpath & Trim(RadTextBox22.Text) & "\" & Trim(RadTextBox22.Text) & ".jpg")
+        Dim altesBild As System.Drawing.Image = RadPictureBox1.Image
+        RadPictureBox1.Image = Nothing
+        If altesBild IsNot Nothing Then
+            altesBild.Dispose()
+        End If
+        My.Computer.FileSystem.CopyFile(dateiname, MainForm1.anlagenpath & Trim(RadTextBox22.Text) & "\" & Trim(RadTextBox22.Text) & ".jpg", True)
 
         If File.Exists(MainForm1.anlagenpath & Trim(RadTextBox22.Text) & "\" & Trim(RadTextBox22.Text) & ".jpg") Then
-            ' Image.FromFile keeps the jpg open while the image is shown, so copying over the same
-            ' file again fails until the image is released.
-            RadPictureBox1.Image = System.Drawing.Image.FromFile(MainForm1.anlagenpath & Trim(RadTextBox22.Text) & "\" & Trim(RadTextBox22.Text) & ".jpg")
+            ' The jpg is copied into a Bitmap, so the file is not kept open while the image is shown.
+            Using geladen As System.Drawing.Image = System.Drawing.Image.FromFile(MainForm1.anlagenpath & Trim(RadTextBox22.Text) & "\" & Trim(RadTextBox22.Text) & ".jpg")
+                RadPictureBox1.Image = New System.Drawing.Bitmap(geladen)
+            End Using
         Else
             RadPictureBox1.Image = Nothing
 
@@ -372,7 +378,13 @@ Partial Public Class Kontaktsingle
         oname = Replace(oname, ".JPG", "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".jpg")
         ' RenameFile takes a bare name, not a path. That is why only the last path segment of
         ' dname is kept above.
-        My.Computer.FileSystem.RenameFile(snamev, oname)
+        Try
+            My.Computer.FileSystem.RenameFile(snamev, oname)
+        Catch
+            My.Computer.FileSystem.DeleteFile(snamev)
+            RadMessageBox.Show("Datei konnte nicht umbenannt werden. Bereits vorhanden oder ungültiger Name?", "Information")
+            Exit Sub
+        End Try
         TreeView1.Nodes.Clear()
         PopulateTreeView()
         TreeView1.SelectedNode = TreeView1.Nodes(0)
