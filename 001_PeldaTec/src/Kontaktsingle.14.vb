@@ -169,7 +169,7 @@ Partial Public Class Kontaktsingle
 
                 End If
 
-                If InStr(Dateiname, ".docx") > 0 Or InStr(Dateiname, ".DOCX") > 0 Then
+                If InStr(kunde, ".docx") > 0 Or InStr(kunde, ".DOCX") > 0 Then
                     Dim oFlowDocxFormatProvider As New Telerik.Windows.Documents.Flow.FormatProviders.Docx.DocxFormatProvider
                     Dim Doc2 As Telerik.Windows.Documents.Flow.Model.RadFlowDocument
                     Using stream As Stream = File.OpenRead(Dateiname)
@@ -180,7 +180,7 @@ Partial Public Class Kontaktsingle
                     sContent1 = sb1
 
                 Else
-                    If InStr(Dateiname, ".doc") > 0 Or InStr(Dateiname, ".DOC") > 0 Then
+                    If InStr(kunde, ".doc") > 0 Or InStr(kunde, ".DOC") > 0 Then
                         Dim oFlowDocFormatProvider As New Telerik.Windows.Documents.Flow.FormatProviders.Doc.DocFormatProvider
                         Dim Doc3 As Telerik.Windows.Documents.Flow.Model.RadFlowDocument
                         Using stream As Stream = File.OpenRead(Dateiname)
@@ -190,7 +190,7 @@ Partial Public Class Kontaktsingle
                         Dim sb1 As String = oFlowtxtFormatProvider.Export(Doc3, TimeSpan.FromSeconds(60))
                         sContent1 = sb1
                     Else
-                        If InStr(Dateiname, ".rtf") > 0 Or InStr(Dateiname, ".RTF") > 0 Then
+                        If InStr(kunde, ".rtf") > 0 Or InStr(kunde, ".RTF") > 0 Then
                             Dim oFlowRtfFormatProvider As New Telerik.Windows.Documents.Flow.FormatProviders.Rtf.RtfFormatProvider
                             Dim Doc3 As Telerik.Windows.Documents.Flow.Model.RadFlowDocument
                             Using stream As Stream = File.OpenRead(Dateiname)
@@ -200,7 +200,7 @@ Partial Public Class Kontaktsingle
                             Dim sb1 As String = oFlowtxtFormatProvider.Export(Doc3, TimeSpan.FromSeconds(60))
                             sContent1 = sb1
                         Else
-                            If InStr(Dateiname, ".html") > 0 Or InStr(Dateiname, ".HTML") > 0 Or InStr(Dateiname, ".htm") > 0 Or InStr(Dateiname, ".HTM") > 0 Then
+                            If InStr(kunde, ".html") > 0 Or InStr(kunde, ".HTML") > 0 Or InStr(kunde, ".htm") > 0 Or InStr(kunde, ".HTM") > 0 Then
 
                                 Dim oFlowhtmlFormatProvider As New Telerik.Windows.Documents.Flow.FormatProviders.Html.HtmlFormatProvider
                                 Dim Doc3 As Telerik.Windows.Documents.Flow.Model.RadFlowDocument
@@ -211,7 +211,7 @@ Partial Public Class Kontaktsingle
                                 Dim sb1 As String = oFlowtxtFormatProvider.Export(Doc3, TimeSpan.FromSeconds(60))
                                 sContent1 = sb1
                             Else
-                                If InStr(Dateiname, ".xml") > 0 Or InStr(Dateiname, ".XML") > 0 Then
+                                If InStr(kunde, ".xml") > 0 Or InStr(kunde, ".XML") > 0 Then
 
                                     Dim oXmlReader As XmlTextReader
                                     oXmlReader = New XmlTextReader(Dateiname)
@@ -220,14 +220,17 @@ Partial Public Class Kontaktsingle
                                     ' Do not return whitespace nodes
                                     oXmlReader.WhitespaceHandling = WhitespaceHandling.None
 
-                                    Do While oXmlReader.Read
-                                        If Trim(oXmlReader.Value) <> "" Then
-                                            sContent1 = sContent1 + " " + Trim(oXmlReader.Value)
-                                        End If
-                                    Loop
-                                    oXmlReader.Close()
+                                    Try
+                                        Do While oXmlReader.Read
+                                            If Trim(oXmlReader.Value) <> "" Then
+                                                sContent1 = sContent1 + " " + Trim(oXmlReader.Value)
+                                            End If
+                                        Loop
+                                    Finally
+                                        oXmlReader.Close()
+                                    End Try
                                 Else
-                                    If InStr(Dateiname, ".txt") > 0 Or InStr(Dateiname, ".TXT") > 0 Then
+                                    If InStr(kunde, ".txt") > 0 Or InStr(kunde, ".TXT") > 0 Then
                                         Dim oFlowtxtFormatProvider As New Telerik.Windows.Documents.Flow.FormatProviders.Txt.TxtFormatProvider
                                         Dim Doc3 As Telerik.Windows.Documents.Flow.Model.RadFlowDocument
                                         Using stream As Stream = File.OpenRead(Dateiname)
@@ -267,7 +270,7 @@ Partial Public Class Kontaktsingle
                 ordnerdatum = oDBClasses.Datum_english(Strings.Left(DateAndTime.Now, 10)) & Strings.Right(DateAndTime.Now, 9)
 
                 sql1 = "INSERT Archiv (Datum, Ordnerdatum, Docgruppe, Dateiname, docid, KontaktID, Inhalt) " &
-                                      "VALUES('" & ordnerdatum & "','" & Searchstring & "','" & Schlagworte & "','" & Replace(Trim(TArr(TArr.length - 1)), "'", "''") & "'," & Docid & "," & RadTextBox22.Text & ",'" & UCase(Replace(sContent1, "'", " ")) & "')"
+                                      "VALUES('" & ordnerdatum & "','" & Searchstring & "','" & Schlagworte & "','" & Replace(Trim(TArr(TArr.length - 1)), "'", "''") & "'," & Docid & ",'" & Replace(RadTextBox22.Text, "'", "''") & "','" & UCase(Replace(sContent1, "'", " ")) & "')"
 
                 sql1 = Replace(sql1, "\", "\\")
 
@@ -301,7 +304,7 @@ Partial Public Class Kontaktsingle
         filterstr = ""
         conn1 = Nothing
 
-        sql1 = "Select id, Docid, Datum, Dateiname from Archiv WHERE KontaktID=" & RadTextBox22.Text & " order by Datum Desc"
+        sql1 = "Select id, Docid, Datum, Dateiname from Archiv WHERE KontaktID='" & Replace(Replace(RadTextBox22.Text, "\", "\\"), "'", "''") & "' order by Datum Desc"
 
         oDBClasses.Load_RadDatagridMySql(sql1, RadGridView2, dt1, ds1, conn1, objDA, filterstr, builder, bsGrid)
         RadGridView2.Refresh()
@@ -333,7 +336,7 @@ Partial Public Class Kontaktsingle
                 sql = "DELETE FROM Archiv WHERE (Docid=" & Trim(Docid) & ")"
                 antwort = oDBClasses.ExecSQLSQLMySql(sql)
                 sql = "DELETE FROM dokumente WHERE (id=" & Trim(Docid) & ")"
-                antwort1 = oDBClasses.ExecSQLSQLMySql(sql)
+                If antwort = "" Then antwort1 = oDBClasses.ExecSQLSQLMySql(sql)
                 If antwort <> "" Then
                     RadMessageBox.Show(Me, antwort, "Fehler")
                     Me.Cursor = Cursors.Default
@@ -351,7 +354,7 @@ Partial Public Class Kontaktsingle
                 filterstr = ""
                 conn = Nothing
 
-                sql = "Select id, Docid, Datum, Dateiname from Archiv WHERE KontaktID=" & RadTextBox22.Text & " order by Datum Desc"
+                sql = "Select id, Docid, Datum, Dateiname from Archiv WHERE KontaktID='" & Replace(Replace(RadTextBox22.Text, "\", "\\"), "'", "''") & "' order by Datum Desc"
 
                 oDBClasses.Load_RadDatagridMySql(sql, RadGridView2, dt1, ds1, conn, objDA, filterstr, builder, bsGrid)
                 RadGridView2.Refresh()
