@@ -55,9 +55,9 @@ Partial Public Class Kontaktsingle
         sSQL = "Select id, Docid, Datum, Dateiname from Archiv WHERE KontaktID=" & sKontaktID & " and ("
         For i = 0 To Suchbegriff.length - 1
 
-            ' The first term gets no join word, so the condition list does not start with OR or
-            ' AND.
-            If i = 0 Then
+            ' The first non-empty term gets no join word, so the condition list does not start with
+            ' OR or AND.
+            If Strings.Right(sSQL, 1) = "(" Then
                 If Trim(Suchbegriff(i)) <> "" Then
                     ' Backslashes and quotes are doubled to stay inside the MySQL string literal.
                     ' A % or _ in a term still acts as a LIKE wildcard.
@@ -69,6 +69,12 @@ Partial Public Class Kontaktsingle
                 End If
             End If
         Next
+
+        If Strings.Right(sSQL, 1) = "(" Then
+            Me.Cursor = Cursors.Default
+            RadMessageBox.Show("Keine Suchbegriffe eingegeben! Suche wird abgebrochen.", "Information")
+            Exit Sub
+        End If
 
         sSQL = sSQL & ") order by Datum Desc"
 
