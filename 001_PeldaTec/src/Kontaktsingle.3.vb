@@ -64,7 +64,7 @@ Partial Public Class Kontaktsingle
         KontaktlisteBindingSource2.Filter = Nothing
         ' The parameter takes the same value as the contact query above. This source feeds the
         ' donation navigator and the Feld_DataBindings2 call below.
-        SpendenTableAdapter2.SelectCommand = New Devart.Data.MySql.MySqlCommand("SELECT ID, KontaktID, KampagnenID, Betrag, Betrag_in_Worten, Bezahlt, Tag_der_Zuwendung, SpendenzweckID, ZahlungsmethodeID, SpendenartID, Kontoinhaber, IBAN, Spendenbesch_am, EinrichtungID, Bemerkungen FROM Spenden where id=:id", oleConn1)
+        SpendenTableAdapter2.SelectCommand = New Devart.Data.MySql.MySqlCommand("SELECT ID, KontaktID, KampagnenID, Betrag, Betrag_in_Worten, Bezahlt, Tag_der_Zuwendung, SpendenzweckID, ZahlungsmethodeID, SpendenartID, Kontoinhaber, IBAN, Spendenbesch_am, EinrichtungID, Bemerkungen FROM Spenden where KontaktID=:id", oleConn1)
         SpendenTableAdapter2.SelectCommand.Parameters.AddWithValue("id", MainForm1.Kontaktbearbeitung)
         SpendenTableAdapter2.Fill(PeldatecDataSet11, "spenden")
         SpendenBindingSource2.DataMember = "spenden"
@@ -237,8 +237,8 @@ Partial Public Class Kontaktsingle
         Me.RadGridView19.TabIndex = 103
         Me.RadGridView19.TabStop = False
 
-        ' Unlike the contact and donation queries, this one filters on KontaktID, so every
-        ' registration of the contact is loaded, newest registration first.
+        ' Like the donation query and unlike the contact query, this one filters on KontaktID, so
+        ' every registration of the contact is loaded, newest registration first.
         VeranstaltungsteilnehmerabfrageTableAdapter2.SelectCommand = New Devart.Data.MySql.MySqlCommand("SELECT Anmeldedatum, Bemerkungen, Vorname, Name, Veranstaltung, Beginn, Ende, KursNr, Anr_Titel, KontaktID, RENR, Teilnahmebesch_am, VeranstaltungsID, ID FROM Veranstaltungsteilnehmerabfrage where KontaktID=:id ORDER BY Anmeldedatum DESC", oleConn1)
         VeranstaltungsteilnehmerabfrageTableAdapter2.SelectCommand.Parameters.AddWithValue("id", MainForm1.Kontaktbearbeitung)
         VeranstaltungsteilnehmerabfrageTableAdapter2.Fill(PeldatecDataSet11, "veranstaltungsteilnehmerabfrage")
@@ -396,6 +396,7 @@ Partial Public Class Kontaktsingle
             End If
 
             MainForm1.anlagenpath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Kontaktlink8'", "docpath")
+            If MainForm1.anlagenpath = "" Then MainForm1.anlagenpath = MainForm1.vorlagenpath
             If System.IO.Directory.Exists(MainForm1.anlagenpath) = False Then
                 System.IO.Directory.CreateDirectory(MainForm1.anlagenpath)
             End If
