@@ -87,8 +87,11 @@ End Sub
                 If System.IO.File.Exists(MainForm1.anlagenpath & "Bilder" & "\" & Trim(RadTextBox22.Text) & ".jpg") Then
                     Dim fo4 As System.IO.FileStream
                     fo4 = New System.IO.FileStream(MainForm1.anlagenpath & "Bilder" & "\" & Trim(RadTextBox22.Text) & ".jpg", IO.FileMode.Open, IO.FileAccess.Read)
-                    RadPictureBox1.Image = System.Drawing.Image.FromStream(fo4)
-                    fo4.Close()
+                    Using fo4
+                        Using img As System.Drawing.Image = System.Drawing.Image.FromStream(fo4)
+                            RadPictureBox1.Image = New System.Drawing.Bitmap(img)
+                        End Using
+                    End Using
                 Else
                     RadPictureBox1.Image = Nothing
                 End If
@@ -173,8 +176,11 @@ End Sub
             If System.IO.File.Exists(MainForm1.anlagenpath & "Bilder" & "\" & Trim(RadTextBox22.Text) & ".jpg") Then
                 Dim fo4 As System.IO.FileStream
                 fo4 = New System.IO.FileStream(MainForm1.anlagenpath & "Bilder" & "\" & Trim(RadTextBox22.Text) & ".jpg", IO.FileMode.Open, IO.FileAccess.Read)
-                RadPictureBox1.Image = System.Drawing.Image.FromStream(fo4)
-                fo4.Close()
+                Using fo4
+                    Using img As System.Drawing.Image = System.Drawing.Image.FromStream(fo4)
+                        RadPictureBox1.Image = New System.Drawing.Bitmap(img)
+                    End Using
+                End Using
             Else
                 RadPictureBox1.Image = Nothing
             End If
