@@ -342,13 +342,17 @@ Partial Public Class Kontaktsingle
                 ' The photo file is named after the trimmed contact number plus ".jpg". If no such
                 ' file exists, the picture is cleared so the previous contact's photo is not
                 ' shown.
+                Dim altesBild As System.Drawing.Image = RadPictureBox1.Image
                 If System.IO.File.Exists(MainForm1.anlagenpath & "Bilder\" & Trim(Me.RadTextBox22.Text) & ".jpg") Then
-                    Dim anlage As New System.IO.FileStream(MainForm1.anlagenpath & "Bilder\" & Trim(Me.RadTextBox22.Text) & ".jpg", System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                    RadPictureBox1.Image = System.Drawing.Image.FromStream(anlage)
-                    anlage.Close()
+                    Using anlage As New System.IO.FileStream(MainForm1.anlagenpath & "Bilder\" & Trim(Me.RadTextBox22.Text) & ".jpg", System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                        Using geladen As System.Drawing.Image = System.Drawing.Image.FromStream(anlage)
+                            RadPictureBox1.Image = New System.Drawing.Bitmap(geladen)
+                        End Using
+                    End Using
                 Else
                     RadPictureBox1.Image = Nothing
                 End If
+                If altesBild IsNot Nothing Then altesBild.Dispose()
                 RadPictureBox1.Refresh()
             Else
                 ' When documents are stored in the database, the picture is cleared before loading
