@@ -262,7 +262,7 @@ Partial Public Class Kontaktsingle
             Dim dlgResult As DialogResult = JNInputBox.ShowDialog(titleinput, questioninput, "", myinput, True)
             myinput2 = myinput
             If UCase(myinput2) = "J" Then
-                Dim sqldelete As String = "DELETE From Veranstaltungsteilnehmer WHERE RENR=" & RadGridView1.SelectedRows(0).Cells("RENR").Value.ToString
+                Dim sqldelete As String = "DELETE From Veranstaltungsteilnehmer WHERE id=" & RadGridView1.SelectedRows(0).Cells("id").Value.ToString & " AND RENR=" & RadGridView1.SelectedRows(0).Cells("RENR").Value.ToString
 
                 Dim dg_ResultsErr As String = oDBClasses.ExecSQLSQLMySql(sqldelete)
                 If dg_ResultsErr <> "" Then
