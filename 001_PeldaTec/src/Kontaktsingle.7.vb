@@ -54,7 +54,7 @@ Partial Public Class Kontaktsingle
             ' run and the menu highlight stays unchanged.
             If Not Long.TryParse(RadTextBox22.Text, kontaktId) Then Exit Sub
             ' Newest donation first, so the navigator's first position is the latest Zuwendung.
-            as1 = "Select id,KampagnenID,Betrag,Betrag_in_Worten,Bezahlt,Tag_der_Zuwendung,SpendenzweckID,EinrichtungID,ZahlungsmethodeID,SpendenartID,Kontoinhaber,IBAN,Spendenbesch_am,Bemerkungen " & "FROM Spenden Where KontaktID=" & kontaktId.ToString() & " ORDER BY Tag_der_Zuwendung DESC"
+            as1 = "Select id,KampagnenID,Betrag,Betrag_in_Worten,Bezahlt,Tag_der_Zuwendung,SpendenzweckID,EinrichtungID,ZahlungsmethodeID,SpendenartID,Kontoinhaber,IBAN,Spendenbesch_am,Bemerkungen " & "FROM Spenden Where KontaktID=" & kontaktId.ToString() & " ORDER BY Tag_der_Zuwendung DESC, id ASC"
             oDBClasses.Load_RadDatanavigatorMySQL(as1, RadBindingNavigator2, SpendenBindingSource2, dt, ds, oleConn1, da, melding)
             Me.RadBindingNavigator2.BindingSource = Me.SpendenBindingSource2
             Me.RadBindingNavigator2.CountItemFormat = "von {0}"
@@ -306,7 +306,7 @@ Partial Public Class Kontaktsingle
         RadMenuItem7.PerformClick()
         ' MySQL sorts NULL last under DESC, and the new row has a Null Tag_der_Zuwendung, so
         ' MoveLast reaches it after the reload ordered at 54. Other rows without a date sort into
-        ' the same tail.
+        ' the same tail by ascending id, so the newest row comes last.
         RadBindingNavigator2MoveLastItem.PerformClick()
         ' This rebinds the fields and recomputes the total after moving to the new row, so both
         ' include it.
