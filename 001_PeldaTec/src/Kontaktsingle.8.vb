@@ -190,19 +190,17 @@ Partial Public Class Kontaktsingle
 
         SearchString = ""
         If RadTextBox22.Text = "" Then
-            ' The grid is already visible and LastMenuItem1 is already 10 at this point, but the
-            ' load and the menu highlighting are skipped. The grid keeps whatever it showed
-            ' before.
-            Exit Sub
+            ' Without a contact ID nothing is loaded, and the grid is emptied so it shows no rows
+            ' from before.
+            RadGridView19.DataSource = Nothing
         Else
             strSQL = "SELECT * FROM Rechnungsliste Where KontaktID='" & RadTextBox22.Text.Replace("\", "\\").Replace("'", "''") & "' ORDER BY RENR DESC "
             ' The filtered and sorted query is passed through InvoiceListQuery, and its result is
             ' what gets loaded.
             strSQL = Report5OutputEnvironment.InvoiceListQuery(strSQL)
 
+            oDBClasses.Load_RadDatagridMySql(strSQL, RadGridView19, dt, ds, oleConn1, OleDa, SearchString, OleCmdBuilder, RechnungslisteBindingSource)
         End If
-
-        oDBClasses.Load_RadDatagridMySql(strSQL, RadGridView19, dt, ds, oleConn1, OleDa, SearchString, OleCmdBuilder, RechnungslisteBindingSource)
 
 
         RadMenuItem6.FillPrimitive.BackColor = Color.Transparent
