@@ -126,27 +126,27 @@ Partial Public Class Kontaktsingle
             If MainForm1.Lizname = "RENVEREL" Or MainForm1.Lizname = "ASH" Or MainForm1.Lizname = "PELDATEC" Or MainForm1.Lizname = "BDPFAKT" Then
                 strHinweis = ""
                 ' An empty article field counts as 0.
-                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "EK-Preis") <> "" Then
-                    dEKPreis = CDbl(oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "EK-Preis"))
+                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "EK-Preis") <> "" Then
+                    dEKPreis = CDbl(oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "EK-Preis"))
                 Else
                     dEKPreis = 0
                 End If
-                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "VK-Preis") <> "" Then
-                    dVKPreis = CDbl(oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "VK-Preis"))
+                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "VK-Preis") <> "" Then
+                    dVKPreis = CDbl(oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "VK-Preis"))
                 Else
                     dVKPreis = 0
                 End If
-                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "VK-Preis_MGL") <> "" Then
-                    dVKPreis_MGL = CDbl(oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "VK-Preis_MGL"))
+                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "VK-Preis_MGL") <> "" Then
+                    dVKPreis_MGL = CDbl(oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "VK-Preis_MGL"))
                 Else
                     dVKPreis_MGL = 0
                 End If
-                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "MWST") <> "" Then
-                    dMwst = CDbl(oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "MWST"))
+                If oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "MWST") <> "" Then
+                    dMwst = CDbl(oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "MWST"))
                 Else
                     dMwst = 0
                 End If
-                strEinheit = oDBClasses.feldreadMySQL("Artikel", "ArtNr", "999999", "Einheit")
+                strEinheit = oDBClasses.feldreadMySQL("Artikel", "ArtNr", "9999999", "Einheit")
                 Bestand = 1
                 ' Gross is net plus VAT on the net amount, e.g. 100 at 19 gives 119.
                 dBetrag = dVKPreis * Bestand
