@@ -13,6 +13,7 @@ Public Class Listenauswahl
     Private Sub But_OK_Click(sender As Object, e As EventArgs) Handles But_OK.Click
         Dim xz As Telerik.WinControls.UI.RadListDataItem
         xz = RadListControl1.SelectedItem
+        If xz Is Nothing Then Exit Sub
         MainForm1.Listausw_wert = xz.Text
         Dispose()
     End Sub
@@ -28,6 +29,8 @@ Public Class Listenauswahl
             oleConn1.Open()
             oDBClasses.Load_TabledataMySql(strSQL, DataTable1, oleConn1, DS_Counttext)
         Catch ex As MySqlException
+            MessageBox.Show(ex.Message)
+            Exit Sub
         End Try
 
         RadListControl1.Items.Clear()
@@ -44,5 +47,9 @@ Public Class Listenauswahl
         CN.Open()
         RadTextBox1.Focus()
         Cursor = Cursors.Default
+    End Sub
+
+    Private Sub Listenauswahl_Closed(sender As Object, e As EventArgs) Handles Me.FormClosed, Me.Disposed
+        If CN IsNot Nothing Then CN.Dispose()
     End Sub
 End Class
