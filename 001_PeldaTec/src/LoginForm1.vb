@@ -408,6 +408,8 @@ Public Class LoginForm1
             Me.Close()
             Exit Sub
         Else
+            OleDbDataReader.Close()
+            con.Close()
             RadMessageBox.Show("Ungültiger Benutzername oder Passwort!", "Fehler")
             m_ReturnText = ""
             Exit Sub
@@ -517,7 +519,8 @@ Teil:
 
             If InStr(Servername1, "|") > 0 Then
                 Servername = Strings.Left(Servername1, InStr(Servername1, "|") - 1)
-                PictureBox1.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & feldread("Konfiguration", "Name", "'AppLogo'", "Alias_Inhalt"))
+                Dim Logo As String = feldread("Konfiguration", "Name", "'AppLogo'", "Alias_Inhalt")
+                If Logo <> "" Then PictureBox1.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & Logo)
                 ApplicationTitle.Text = feldread("Konfiguration", "Name", "'AppName'", "Alias_Inhalt") & "Management"
                 MainForm1.Personal = False
                 MainForm1.Servername = Servername
@@ -525,7 +528,8 @@ Teil:
         Else
             If InStr(Servername1, "|") > 0 Then
                 Servername = Strings.Right(Servername1, Len(Servername1) - InStr(Servername1, "|"))
-                PictureBox1.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & feldread("Konfiguration", "Name", "'AppLogo'", "Alias_Inhalt"))
+                Dim Logo As String = feldread("Konfiguration", "Name", "'AppLogo'", "Alias_Inhalt")
+                If Logo <> "" Then PictureBox1.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & Logo)
                 ApplicationTitle.Text = feldread("Konfiguration", "Name", "'AppName'", "Alias_Inhalt") & "Management"
                 MainForm1.Personal = True
                 MainForm1.Servername = Servername
