@@ -20,6 +20,7 @@ Public Class Mailabfrage
         Lbl_Prompt.Text = PromptText
         Me.Text = TitleText
         VTextBox1.Text = DefaultText2
+        VTextBox1_TextChanged(VTextBox1, EventArgs.Empty)
         VTextBox1.Refresh()
         VTextBox2.Text = DefaultText
         VTextBox2.Refresh()
