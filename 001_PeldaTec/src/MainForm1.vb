@@ -84,7 +84,7 @@ Partial Public Class MainForm1
     Private Shared Function CheckApplicationUpdate() As Boolean
         Dim sDeploymentFileUrl As String = System.Configuration.ConfigurationManager.AppSettings("Updatelink") & "PeldaTecSetup.msi"
 
-        Dim lokalbat As String = "c:\windows\temp\update.bat"
+        Dim lokalbat As String = Path.Combine(Path.GetTempPath(), "update_" & Guid.NewGuid().ToString("N") & ".bat")
         Dim updateready As Boolean
 
         updateready = False
@@ -139,10 +139,14 @@ Partial Public Class MainForm1
 
         Dim http = New Net.WebClient
         locDestination = filepath & file
-        ' Versionsdatei herunterladen
-        http.DownloadFile(locDestination, file)
-        ' Datei lesen und Version ermitteln
         file = Application.StartupPath & "\" & file
+        ' Versionsdatei herunterladen
+        Try
+            http.DownloadFile(locDestination, file)
+        Catch ex As Net.WebException
+            Return False
+        End Try
+        ' Datei lesen und Version ermitteln
         Using streamR As IO.StreamReader = New IO.StreamReader(file)
             downloadversion = streamR.ReadToEnd
         End Using
@@ -150,7 +154,7 @@ Partial Public Class MainForm1
         serverversion = Replace(downloadversion, ".", "", 1, -1)
         lokalversion = Replace(Reflection.Assembly.GetExecutingAssembly.GetName.Version.ToString(), ".", "", 1, -1)
 
-        If serverversion > lokalversion Then
+        If New Version(downloadversion.Trim()) > Reflection.Assembly.GetExecutingAssembly.GetName.Version Then
             downloadfile = True
             If MsgBox("Information:" & vbCrLf & "Ein Update von Version " & Reflection.Assembly.GetExecutingAssembly.GetName.Version.ToString() & " auf Version " & downloadversion & "ist verfügbar und kann jetzt installiert werden!" & vbCrLf & "Die bisherige Version wird automatisch entfernt und die Neue installiert." & vbCrLf & "Ihre Konfiguration und Ihre Daten bleiben erhalten.", MsgBoxStyle.YesNo,) = MsgBoxResult.Yes Then
                 downloadfile = True
@@ -547,7 +551,7 @@ Partial Public Class MainForm1
             Kontakt = False
             KontaktNr = ""
             Formopen()
-            RadTreeView1.Nodes(5).Selected = True
+            RadTreeView1.Nodes(6).Selected = True
             Bankimport.ShowDialog()
             Me.Cursor = Cursors.WaitCursor
             LastMenuItem1 = 0
@@ -566,7 +570,7 @@ Partial Public Class MainForm1
             Kontakt = False
             KontaktNr = ""
             Formopen()
-            RadTreeView1.Nodes(5).Selected = True
+            RadTreeView1.Nodes(6).Selected = True
             Webimport.ShowDialog()
             Me.Cursor = Cursors.WaitCursor
             LastMenuItem1 = 0
@@ -585,7 +589,7 @@ Partial Public Class MainForm1
             Kontakt = False
             KontaktNr = ""
             Formopen()
-            RadTreeView1.Nodes(5).Selected = True
+            RadTreeView1.Nodes(6).Selected = True
             Csvimport.ShowDialog()
             Me.Cursor = Cursors.WaitCursor
             LastMenuItem1 = 0
@@ -600,7 +604,7 @@ Partial Public Class MainForm1
             Kontakt = False
             KontaktNr = ""
             Formopen()
-            RadTreeView1.Nodes(5).Selected = True
+            RadTreeView1.Nodes(6).Selected = True
             Sql2maria.ShowDialog()
             Me.Cursor = Cursors.WaitCursor
             LastMenuItem1 = 0
@@ -615,7 +619,7 @@ Partial Public Class MainForm1
             Kontakt = False
             KontaktNr = ""
             Formopen()
-            RadTreeView1.Nodes(5).Selected = True
+            RadTreeView1.Nodes(6).Selected = True
             Wortmannimport.ShowDialog()
             Me.Cursor = Cursors.WaitCursor
             LastMenuItem1 = 0
@@ -634,7 +638,7 @@ Partial Public Class MainForm1
             Kontakt = False
             KontaktNr = ""
             Formopen()
-            RadTreeView1.Nodes(5).Selected = True
+            RadTreeView1.Nodes(6).Selected = True
             Shopifyexport.ShowDialog()
             Me.Cursor = Cursors.WaitCursor
             LastMenuItem1 = 0
@@ -652,7 +656,7 @@ Partial Public Class MainForm1
             Auswertungslink1.MdiParent = Me
             Auswertung(1) = True
             Auswertungslink1.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink2" Then
             Me.Cursor = Cursors.WaitCursor
@@ -661,7 +665,7 @@ Partial Public Class MainForm1
             Auswertungslink2.MdiParent = Me
             Auswertung(2) = True
             Auswertungslink2.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink3" Then
             Me.Cursor = Cursors.WaitCursor
@@ -670,7 +674,7 @@ Partial Public Class MainForm1
             Auswertungslink3.MdiParent = Me
             Auswertung(3) = True
             Auswertungslink3.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink4" Then
             Me.Cursor = Cursors.WaitCursor
@@ -679,7 +683,7 @@ Partial Public Class MainForm1
             Auswertungslink4.MdiParent = Me
             Auswertung(4) = True
             Auswertungslink4.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink5" Then
             Me.Cursor = Cursors.WaitCursor
@@ -688,7 +692,7 @@ Partial Public Class MainForm1
             Auswertungslink5.MdiParent = Me
             Auswertung(5) = True
             Auswertungslink5.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink6" Then
             Me.Cursor = Cursors.WaitCursor
@@ -697,7 +701,7 @@ Partial Public Class MainForm1
             Auswertungslink6.MdiParent = Me
             Auswertung(6) = True
             Auswertungslink6.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink7" Then
             Me.Cursor = Cursors.WaitCursor
@@ -706,7 +710,7 @@ Partial Public Class MainForm1
             Auswertungslink7.MdiParent = Me
             Auswertung(7) = True
             Auswertungslink7.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink8" Then
             Me.Cursor = Cursors.WaitCursor
@@ -715,7 +719,7 @@ Partial Public Class MainForm1
             Auswertungslink8.MdiParent = Me
             Auswertung(8) = True
             Auswertungslink8.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink9" Then
             Me.Cursor = Cursors.WaitCursor
@@ -724,7 +728,8 @@ Partial Public Class MainForm1
             Auswertungslink9.MdiParent = Me
             Auswertung(9) = True
             Auswertungslink9.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
+            Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink10" Then
             Me.Cursor = Cursors.WaitCursor
             KontaktNr = ""
@@ -732,7 +737,7 @@ Partial Public Class MainForm1
             Auswertungslink10.MdiParent = Me
             Auswertung(10) = True
             Auswertungslink10.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink11" Then
             Me.Cursor = Cursors.WaitCursor
@@ -741,7 +746,7 @@ Partial Public Class MainForm1
             Auswertungslink11.MdiParent = Me
             Auswertung(11) = True
             Auswertungslink11.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink12" Then
             Me.Cursor = Cursors.WaitCursor
@@ -750,7 +755,7 @@ Partial Public Class MainForm1
             Auswertungslink12.MdiParent = Me
             Auswertung(12) = True
             Auswertungslink12.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink13" Then
             Me.Cursor = Cursors.WaitCursor
@@ -759,7 +764,7 @@ Partial Public Class MainForm1
             Auswertungslink13.MdiParent = Me
             Auswertung(13) = True
             Auswertungslink13.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink14" Then
             Me.Cursor = Cursors.WaitCursor
@@ -768,7 +773,7 @@ Partial Public Class MainForm1
             Auswertungslink14.MdiParent = Me
             Auswertung(14) = True
             Auswertungslink14.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink15" Then
             Me.Cursor = Cursors.WaitCursor
@@ -777,7 +782,7 @@ Partial Public Class MainForm1
             Auswertungslink15.MdiParent = Me
             Auswertung(15) = True
             Auswertungslink15.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink16" Then
             Me.Cursor = Cursors.WaitCursor
@@ -786,7 +791,7 @@ Partial Public Class MainForm1
             Auswertungslink16.MdiParent = Me
             Auswertung(16) = True
             Auswertungslink16.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink17" Then
             Me.Cursor = Cursors.WaitCursor
@@ -795,7 +800,7 @@ Partial Public Class MainForm1
             Auswertungslink17.MdiParent = Me
             Auswertung(17) = True
             Auswertungslink17.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink18" Then
             Me.Cursor = Cursors.WaitCursor
@@ -804,7 +809,7 @@ Partial Public Class MainForm1
             Auswertungslink18.MdiParent = Me
             Auswertung(18) = True
             Auswertungslink18.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink19" Then
             Me.Cursor = Cursors.WaitCursor
@@ -813,7 +818,7 @@ Partial Public Class MainForm1
             Auswertungslink19.MdiParent = Me
             Auswertung(19) = True
             Auswertungslink19.Show()
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Auswertungslink20" Then
             Me.Cursor = Cursors.WaitCursor
@@ -831,7 +836,7 @@ Partial Public Class MainForm1
                 System.Diagnostics.Process.Start(browser_value)
             End If
 
-            RadTreeView1.Nodes(3).Selected = True
+            RadTreeView1.Nodes(4).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Textverarbeitungslink1" Then
             docpath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink1'", "docpath")
@@ -937,7 +942,7 @@ Partial Public Class MainForm1
                 Dim newprocess As New System.Diagnostics.Process
                 newprocess.StartInfo.FileName = "C:\Program Files\Microsoft Office\root\Office16\winword.exe"
                 ' set the URL as an argument for the command-line
-                newprocess.StartInfo.Arguments = "--app=" & Chr(34) & browser_url & Chr(34)
+                newprocess.StartInfo.Arguments = Chr(34) & browser_url & Chr(34)
                 newprocess.Start()
             ElseIf Environment.OSVersion.Platform = PlatformID.Unix Then
                 System.Diagnostics.Process.Start("xdg-open", Chr(34) & browser_url & Chr(34))
@@ -952,7 +957,7 @@ Partial Public Class MainForm1
             Einstellungslink1.MdiParent = Me
             Einstellung(1) = True
             Einstellungslink1.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Einstellungslink2" Then
             Me.Cursor = Cursors.WaitCursor
@@ -961,7 +966,7 @@ Partial Public Class MainForm1
             Einstellungslink2.MdiParent = Me
             Einstellung(2) = True
             Einstellungslink2.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Einstellungslink3" Then
             Me.Cursor = Cursors.WaitCursor
@@ -970,7 +975,7 @@ Partial Public Class MainForm1
             Einstellungslink3.MdiParent = Me
             Einstellung(3) = True
             Einstellungslink3.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Einstellungslink4" Then
             Me.Cursor = Cursors.WaitCursor
@@ -979,7 +984,7 @@ Partial Public Class MainForm1
             Einstellungslink4.MdiParent = Me
             Einstellung(4) = True
             Einstellungslink4.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
 
         ElseIf e.Node.Name = "Einstellungslink5" Then
@@ -989,7 +994,7 @@ Partial Public Class MainForm1
             Einstellungslink5.MdiParent = Me
             Einstellung(5) = True
             Einstellungslink5.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Einstellungslink6" Then
             Me.Cursor = Cursors.WaitCursor
@@ -998,7 +1003,7 @@ Partial Public Class MainForm1
             Einstellungslink6.MdiParent = Me
             Einstellung(6) = True
             Einstellungslink6.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Einstellungslink7" Then
             Me.Cursor = Cursors.WaitCursor
@@ -1007,7 +1012,7 @@ Partial Public Class MainForm1
             Einstellungslink7.MdiParent = Me
             Einstellung(7) = True
             Einstellungslink7.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Einstellungslink8" Then
             Me.Cursor = Cursors.WaitCursor
@@ -1016,7 +1021,7 @@ Partial Public Class MainForm1
             Einstellungslink8.MdiParent = Me
             Einstellung(8) = True
             Einstellungslink8.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Einstellungslink9" Then
             Me.Cursor = Cursors.WaitCursor
@@ -1025,7 +1030,7 @@ Partial Public Class MainForm1
             Einstellungslink9.MdiParent = Me
             Einstellung(9) = True
             Einstellungslink9.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Einstellungslink10" Then
             Me.Cursor = Cursors.WaitCursor
@@ -1034,7 +1039,7 @@ Partial Public Class MainForm1
             Einstellungslink10.MdiParent = Me
             Einstellung(10) = True
             Einstellungslink10.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Einstellungslink11" Then
             Me.Cursor = Cursors.WaitCursor
@@ -1043,7 +1048,7 @@ Partial Public Class MainForm1
             Einstellungslink11.MdiParent = Me
             Einstellung(11) = True
             Einstellungslink11.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Einstellungslink12" Then
             Me.Cursor = Cursors.WaitCursor
@@ -1052,7 +1057,7 @@ Partial Public Class MainForm1
             Einstellungslink12.MdiParent = Me
             Einstellung(12) = True
             Einstellungslink12.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Einstellungslink13" Then
             Me.Cursor = Cursors.WaitCursor
@@ -1061,7 +1066,7 @@ Partial Public Class MainForm1
             Einstellungslink13.MdiParent = Me
             Einstellung(13) = True
             Einstellungslink13.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Einstellungslink14" Then
             Me.Cursor = Cursors.WaitCursor
@@ -1070,7 +1075,7 @@ Partial Public Class MainForm1
             Einstellungslink14.MdiParent = Me
             Einstellung(14) = True
             Einstellungslink14.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Benutzer" Then
             Me.Cursor = Cursors.WaitCursor
@@ -1083,7 +1088,7 @@ Partial Public Class MainForm1
             Benutzer.MdiParent = Me
             Benutzer_open = True
             Benutzer.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "DBTools" Then
             Me.Cursor = Cursors.WaitCursor
@@ -1096,7 +1101,7 @@ Partial Public Class MainForm1
 
             DBTools_open = True
             DBTools.ShowDialog()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         ElseIf e.Node.Name = "Tabellenmanager" Then
             Me.Cursor = Cursors.WaitCursor
@@ -1109,7 +1114,7 @@ Partial Public Class MainForm1
             Tabellenmanager.MdiParent = Me
             Tabellenmanager_open = True
             Tabellenmanager.Show()
-            RadTreeView1.Nodes(4).Selected = True
+            RadTreeView1.Nodes(5).Selected = True
             Me.Cursor = Cursors.Default
         Else
         End If
@@ -1118,8 +1123,9 @@ Partial Public Class MainForm1
 
     Private Sub RadTreeView1_NodeFormatting(sender As Object, e As TreeNodeFormattingEventArgs) Handles RadTreeView1.NodeFormatting
 
-        Dim fontBold As New Font("Segoe UI Semibold", 10.25)
-        Dim fontNormal As New Font("Segoe UI", 10.25)
+        Static fontBold As New Font("Segoe UI Semibold", 10.25)
+        Static fontNormal As New Font("Segoe UI", 10.25)
+        Static aktualisiert As Boolean
 
         If e.Node.Name = "Auswertungen" Then
             e.NodeElement.ContentElement.Font = fontBold
@@ -1519,7 +1525,10 @@ Partial Public Class MainForm1
                     e.Node.Visible = False
                 End If
             Else
-                RadTreeView1.Refresh()
+                If Not aktualisiert Then
+                    aktualisiert = True
+                    RadTreeView1.Refresh()
+                End If
             End If
         End If
 
