@@ -81,7 +81,6 @@ Public Class Passwort
 
         Else
 
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             oConnection = New MySqlConnection(Replace(Replace(Replace(Replace(My.Settings.PELDATECConnectionString1, "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
             Dim oCommand As MySqlCommand = New MySqlCommand("SELECT * FROM Benutzerverwaltung WHERE UPPER(Benutzername) = :Benutzername AND UPPER(Passwort) = :AltesPasswort AND LKZ='N'", oConnection)
             oCommand.Parameters.AddWithValue("Benutzername", UCase(LoginForm1.VTextBox1.Text))
@@ -104,6 +103,8 @@ Public Class Passwort
                     oCommand.ExecuteNonQuery()
                 Catch ex As MySqlException
                     Telerik.WinControls.RadMessageBox.Show("Fehler " & ex.ErrorCode & ": " & ex.Message & " SQL: " & UpdateString, "Information")
+                    oConnection.Close()
+                    Exit Sub
                 End Try
                 oCommand = Nothing
                 oConnection.Close()
@@ -115,8 +116,11 @@ Public Class Passwort
 
                 Telerik.WinControls.RadMessageBox.Show("Das Kennwort wurde geändert!", "Information")
 
+                Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 Me.Close()
             Else
+                oDataReader.Close()
+                oConnection.Close()
                 Telerik.WinControls.RadMessageBox.Show("Das alte Kennwort stimmt nicht mit dem Benutzernamen überein!", "Information")
                 Exit Sub
             End If
