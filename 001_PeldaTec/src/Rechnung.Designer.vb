@@ -763,8 +763,12 @@ Public Class Rechnung
         AktBuchName = ""
         Con_DB = Nothing
         Con_DB = New Devart.Data.MySql.MySqlConnection(Replace(Replace(Replace(Replace(My.Settings.PELDATECConnectionString1, "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
-        Con_DB.Open()
-        oDBClasses.Load_TabledataMySql(Str_SQL, RE_Table, Con_DB, AktBuchName)
+        Try
+            Con_DB.Open()
+            oDBClasses.Load_TabledataMySql(Str_SQL, RE_Table, Nothing, AktBuchName)
+        Finally
+            Con_DB.Dispose()
+        End Try
         Dim MWST7 As Double = 0
         Dim MWST19 As Double = 0
         Dim Gesamtsumme As Double = 0
