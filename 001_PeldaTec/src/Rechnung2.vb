@@ -96,7 +96,11 @@ Public Class Rechnung2
         ' password from the login form.
         mysqlConWS2016 = New Devart.Data.MySql.MySqlConnection(Replace(Replace(Replace(Replace(My.Settings.PELDATECConnectionString1, "XXX", My.Forms.LoginForm1.Servername), "YYY", My.Forms.LoginForm1.DBPeldaTecName), "ZZZ", My.Forms.LoginForm1.Port), "PPP", My.Forms.LoginForm1.PWRenverelMgtuser))
         mysqlConWS2016.Open()
-        oDBClasses.Load_TabledataMySql(strSQL2, dataTable, mysqlConWS2016, strWHR)
+        Try
+            oDBClasses.Load_TabledataMySql(strSQL2, dataTable, Nothing, strWHR)
+        Finally
+            mysqlConWS2016.Dispose()
+        End Try
 
         'Summe
         mwst7_ges = 0
