@@ -216,6 +216,8 @@ Public Class RechnungenASH_Report
 
             ' Send our message
             smtpClient.Send(mailMsg)
+            mailMsg.Dispose()
+            smtpClient.Dispose()
 
 
             m = New MemoryStream()
@@ -266,6 +268,8 @@ Public Class RechnungenASH_Report
 
             ' Send our message
             smtpClient.Send(mailMsg)
+            mailMsg.Dispose()
+            smtpClient.Dispose()
 
             MessageBox.Show("Ihre Mail wurde versendet!")
 
@@ -448,7 +452,7 @@ Public Class RechnungenASH_Report
                 ' The name is cut down to the last path segment without ".pdf", then a timestamp
                 ' is added. Under a German culture this gives "Rechnung_ASH_R123
                 ' vom_ddMMyyyy_HHmmss.pdf".
-                strFile = Replace(Replace(strarrFile(strarrFile.length - 2), ".PDF", ""), ".pdf", "") _
+                strFile = strFile & Replace(Replace(strarrFile(strarrFile.length - 2), ".PDF", ""), ".pdf", "") _
                     & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".pdf"
             End If
 
