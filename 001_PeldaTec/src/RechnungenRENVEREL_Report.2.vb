@@ -238,7 +238,7 @@ Partial Public Class RechnungenRENVEREL_Report
                 "Rechnungen.KontaktID = Kontaktliste.ID " &
                 "INNER Join Sonstigedaten On " &
                 "Rechnungen.KontaktID = Sonstigedaten.KontaktID " &
-                "Where Rechnungen.ANR = :ANR and Rechnungen.`Artikel-Nr` <> '9999999' Order By Rechnungen.PosNR"
+                "Where Rechnungen.ANR = :ANR and Rechnungen.ANR <> '0' and Rechnungen.`Artikel-Nr` <> '9999999' Order By Rechnungen.PosNR"
 
             End If
         End If
@@ -401,9 +401,9 @@ Partial Public Class RechnungenRENVEREL_Report
             b = JNInputBox.ShowDialog(INPUT_TITLE, Msg1, "", Value, True)
 
             Value1 = Value
-            ' Only an answer of exactly "N" keeps the number at "0". Every other answer goes on to
-            ' create a new number.
-            If Value1 = "N" Then
+            ' A cancelled dialog, an empty answer or an answer of "N" in either case keeps the
+            ' number at "0". Every other answer goes on to create a new number.
+            If b = DialogResult.Cancel OrElse Trim(Value1) = "" OrElse UCase(Trim(Value1)) = "N" Then
                 ANRneu = "0"
             Else
                 ' AngebotsNr eintragen
