@@ -94,13 +94,15 @@ Partial Public Class RechnungenRENVEREL_Report
         If BlockNormalInvoiceTestTransport() Then
             Exit Sub
         End If
+        Dim mailMessage As MailMessage = Nothing
+        Dim client As SmtpClient = Nothing
         Try
             Dim pdfBytes As [Byte]() = RenderPdfDocument(report)
             Dim memoryStream As New MemoryStream(pdfBytes, 0, pdfBytes.Length)
 
             memoryStream.Position = 0
 
-            Dim mailMessage As New MailMessage()
+            mailMessage = New MailMessage()
             mailMessage.From = New MailAddress(Trim(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'smtpfrom'", "Alias_Inhalt")), String.Empty, Encoding.UTF8)
             mailMessage.To.Add(New MailAddress(an))
             mailMessage.BodyEncoding = Encoding.UTF8
@@ -115,7 +117,7 @@ Partial Public Class RechnungenRENVEREL_Report
             mailMessage.Body = body
             mailMessage.IsBodyHtml = True
             mailMessage.Priority = MailPriority.Normal
-            Dim client As New SmtpClient()
+            client = New SmtpClient()
             client.UseDefaultCredentials = False
             client.Credentials = New NetworkCredential(Trim(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'smtpuser'", "Alias_Inhalt")), Trim(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'smtppass'", "Alias_Inhalt"))) 'Muss so eingetragen werden wie beim Provider
             client.Port = 587 'Andere Ports, wie zum Beispiel Port 25, sind auch möglich. Ggf. Rücksprache mit Host
@@ -126,6 +128,8 @@ Partial Public Class RechnungenRENVEREL_Report
             '----------Buchhaltungskopie
             If AllowSpecialCustomerOutput() = False Then Exit Sub
             client.Send(mailMessage)
+            mailMessage.Dispose()
+            client.Dispose()
 
             ' The copy is built from the same PDF bytes on a new stream, with its own message and
             ' client.
@@ -158,6 +162,9 @@ Partial Public Class RechnungenRENVEREL_Report
             ' error here does not mean nothing went out.
             MessageBox.Show("Fehler bei Mailversand: " & ex.Message)
 
+        Finally
+            If mailMessage IsNot Nothing Then mailMessage.Dispose()
+            If client IsNot Nothing Then client.Dispose()
         End Try
     End Sub
 
@@ -417,6 +424,7 @@ Partial Public Class RechnungenRENVEREL_Report
         ReportViewer1.ReportSource = oDBClasses.CreateReportSource(report6a)
         ReportViewer1.RefreshReport()
         MainForm1.LSDruck = False
+        Me.Cursor = Cursors.Default
     End Sub
 
 End Class
