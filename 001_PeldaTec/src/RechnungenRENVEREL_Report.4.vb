@@ -84,9 +84,10 @@ Partial Public Class RechnungenRENVEREL_Report
             End If
             PfadDatei = saveDialog.FileName
             ' FileMode.Create overwrites an existing file with the same name without asking.
-            Dim fs As New FileStream(PfadDatei, FileMode.Create)
-            fs.Write(Rechnung, 0, Rechnung.Length)
-            fs.Close()
+            Using fs As New FileStream(PfadDatei, FileMode.Create)
+                fs.Write(Rechnung, 0, Rechnung.Length)
+                fs.Close()
+            End Using
         End If
         Me.Cursor = Cursors.Default
 
@@ -453,7 +454,7 @@ Partial Public Class RechnungenRENVEREL_Report
             Dim invoice As InvoiceSnapshot
             Try
                 options = ReadInvoiceTestMapping(data)
-                normalInvoicePdfOnly = (If(options.PdfOnlyTest, 0, 0)) <> 0
+                normalInvoicePdfOnly = (If(options.PdfOnlyTest, 1, 0)) <> 0
                 invoice = New RenverelInvoiceMapper().Create(data, options)
                 ' An empty Buyers table raises an exception that neither inner handler catches, so
                 ' the outer handler reports it.
