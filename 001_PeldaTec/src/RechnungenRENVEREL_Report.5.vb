@@ -491,6 +491,7 @@ Partial Public Class RechnungenRENVEREL_Report
             UseWaitCursor = previousUseWaitCursor
             [Cursor] = previousCursor
             ReportViewer1.Cursor = viewerPreviousCursor
+            Interlocked.Exchange(invoiceViewerExportPending, 0)
         End Try
     End Sub
     ''' <summary>
