@@ -407,6 +407,7 @@ Partial Public Class RechnungenRENVEREL_Report
             UseWaitCursor = oldWaitCursor
             Cursor = oldCursor
             ReportViewer1.Cursor = oldViewerCursor
+            Threading.Interlocked.Exchange(invoiceViewerExportPending, 0)
         End Try
     End Sub
 
