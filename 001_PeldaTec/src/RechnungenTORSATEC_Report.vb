@@ -132,6 +132,8 @@ Public Class RechnungenTORSATEC_Report
             ' later connection the application opens.
             System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
             smptclient.Send(message)
+            message.Dispose()
+            smptclient.Dispose()
 
             ' The copy gets a new stream and message over the same rendered bytes, because the
             ' first attachment's stream was read by the first Send.
@@ -162,6 +164,8 @@ Public Class RechnungenTORSATEC_Report
             smptclient.EnableSsl = True
             System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
             smptclient.Send(message)
+            message.Dispose()
+            smptclient.Dispose()
             MessageBox.Show("Ihre Mail wurde versendet!")
         Catch ex As Exception
             MessageBox.Show("Fehler bei Mailversand: " & ex.Message)
@@ -340,6 +344,7 @@ Public Class RechnungenTORSATEC_Report
                 ' distinct to the second.
                 filename = Replace(Replace(arr(arr.length - 2), ".PDF", ""), ".pdf", "") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".pdf"
             End If
+            filename = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\PeldaTec\tmp\" & filename
             Dim fs1 As New System.IO.FileStream(filename, (System.IO.FileMode.Create))
             fs1.Write(lRenderingResult.DocumentBytes, 0, lRenderingResult.DocumentBytes.Length)
             fs1.Close()
