@@ -130,6 +130,8 @@ Public Class RechnungenVA_Report
             ' app also use it.
             System.Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
             smtp.Send(message)
+            message.Dispose()
+            smtp.Dispose()
 
             'Senden Kopie an den Absender
 
@@ -163,6 +165,8 @@ Public Class RechnungenVA_Report
             smtp.EnableSsl = True
             System.Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
             smtp.Send(message)
+            message.Dispose()
+            smtp.Dispose()
 
 
             ' This is shown only after both the mail to the contact and the copy to the office
