@@ -13,6 +13,7 @@ Public Class Rechnungserfassung
     Dim dataTable1 As New DataTable
     Dim cbldr1 As New MySqlCommandBuilder
     Dim defaultdata(50, 2) As String
+    Dim datumAlt As Date
     Public ID As Integer,RID As Integer, Textfeld As String, Textfeld1 As String
 
     Public Sub New()
@@ -30,6 +31,7 @@ Public Class Rechnungserfassung
         Dim Ansp As String
         Dim fntSize11 As New Font("Segoe UI Semibold", 11.25)
         RadDateTimePicker1.Value = Now
+        datumAlt = RadDateTimePicker1.Value.Date
         For i As Integer = 0 To 50
             For y As Integer = 0 To 2
                 defaultdata(i, y) = ""
@@ -452,6 +454,10 @@ Public Class Rechnungserfassung
             optart = retail
         End If
 
+        If Not IsNumeric(Trim(Menge.Text)) Then
+            RadMessageBox.Show("Bitte eine gültige Menge eingeben!", "Information")
+            Exit Sub
+        End If
         anzahl = Trim(Menge.Text)
         netto = optart * anzahl
         brutto = netto + (netto * mwst / 100)
@@ -590,6 +596,7 @@ Auswahl:
  
     Private Sub DataGridView1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
         If e.KeyData = (Keys.Control Or Keys.V) Then   'Einsetzen an markierter Stelle
+            If DataGridView1.CurrentRow IsNot Nothing Then RID = DataGridView1.CurrentRow.Index
             Call Hinzu(sender, e, True)
         End If
     End Sub
@@ -642,6 +649,7 @@ Auswahl:
     Private Sub RadDateTimePicker1_ValueChanged(sender As Object, e As EventArgs) Handles RadDateTimePicker1.LostFocus
         Dim sql As String, mgs As String
         Dim valid As String
+        If RadDateTimePicker1.Value.Date = datumAlt Then Exit Sub
         RadLabel10.Text = RadDateTimePicker1.Value.Date
         If Len(RadLabel10.Text) > 10 Then
             RadLabel10.Text = Strings.Left(RadLabel10.Text, 10)
@@ -667,6 +675,7 @@ Auswahl:
         If mgs <> "" Then
             RadMessageBox.Show(mgs, "Information")
         Else
+            datumAlt = RadDateTimePicker1.Value.Date
             RadMessageBox.Show("Das Datum wurde geändert!", "Information")
             DataGridView1.Refresh()
         End If
@@ -732,6 +741,13 @@ Auswahl:
 
     Private Sub Rechnungserfassung_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Dispose()
+    End Sub
+
+    Private Sub Rechnungserfassung_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        If oleConn1 IsNot Nothing Then
+            oleConn1.Dispose()
+            oleConn1 = Nothing
+        End If
     End Sub
 
     ''' <summary>Every cell gets 5 pixels of padding left and right, set on each formatting pass.</summary>
