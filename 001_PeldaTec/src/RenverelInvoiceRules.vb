@@ -92,8 +92,12 @@ Public NotInheritable Class RenverelInvoiceRules
         If invoice.ServiceDate.HasValue Then Return
         Dim serviceDates As New List(Of Date)
         Dim invalid = False
+        Dim previousLineMentionsAgreement As Boolean
         For Each rawLine As String In (If(positionText, "")).Replace(Chr(13) & Chr(10), vbLf).Split(CChar(vbLf))
-            If Regex.IsMatch(rawLine, "\b(Vertrag|Angebot|Auftrag|Bestellung|Rechnungsdatum)\b", RegexOptions.IgnoreCase) AndAlso Not Regex.IsMatch(rawLine, "\bLeistungsdatum\b", RegexOptions.IgnoreCase) Then Continue For
+            Dim mentionsAgreement As Boolean = Regex.IsMatch(rawLine, "\b(\p{L}*vertrag|Angebot|Auftrag|Bestellung|Rechnungsdatum)\b|\bAB\s*\d+", RegexOptions.IgnoreCase Or RegexOptions.CultureInvariant)
+            Dim continuesAgreement As Boolean = previousLineMentionsAgreement AndAlso Regex.IsMatch(rawLine, "^\s*(?:vom|v\.)\s*\d", RegexOptions.IgnoreCase Or RegexOptions.CultureInvariant)
+            previousLineMentionsAgreement = mentionsAgreement
+            If (mentionsAgreement OrElse continuesAgreement) AndAlso Not Regex.IsMatch(rawLine, "\bLeistungsdatum\b", RegexOptions.IgnoreCase) Then Continue For
             ' The lookarounds skip matches that are part of longer dotted numbers, such as
             ' "1.12.03.2024" or "01.02.2024.5".
             For Each hit As Match In Regex.Matches(rawLine, "(?<![\d.])(?<day>\d{1,2})\.(?<month>\d{1,2})\.(?<year>\d{4}|\d{2})(?!\d|\.\d)")
