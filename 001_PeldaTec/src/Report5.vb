@@ -1580,8 +1580,12 @@ Public Class Report5
         Eintrag = ""
         Dim connection As MySqlConnection = Nothing
         connection = New Devart.Data.MySql.MySqlConnection(Replace(Replace(Replace(Replace(My.Settings.PELDATECConnectionString1, "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
-        connection.Open()
-        oDBClasses.Load_TabledataMySql(querystring, TZeiten, connection, Eintrag)
+        Try
+            connection.Open()
+            oDBClasses.Load_TabledataMySql(querystring, TZeiten, Nothing, Eintrag)
+        Finally
+            connection.Dispose()
+        End Try
 
         Dim SummeNetto As Double
         Dim SummenMwSt As Double
@@ -1605,6 +1609,10 @@ Public Class Report5
         Formatierung.CurrencyDecimalSeparator = ","
         subTotalTextBox.Value = SummeNetto.ToString("C", Formatierung)
         TextBox7.Value = SummenMwSt.ToString("C", Formatierung)
+        If SummenMwst7 <> 0 Then
+            TextBox8.Value = "+ 7% MwSt. " & vbCrLf & "+ 19% MwSt. "
+            TextBox7.Value = SummenMwst7.ToString("C", Formatierung) & vbCrLf & SummenMwSt.ToString("C", Formatierung)
+        End If
         totalTextBox.Value = (SummeNetto + SummenMwst7 + SummenMwSt).ToString("C", Formatierung)
         If MainForm1.groupfooter = True Then
             Me.groupFooterSection.Visible = False
