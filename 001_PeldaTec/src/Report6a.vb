@@ -125,7 +125,7 @@ Public Class Report6a
 
         ' The XXX, YYY, ZZZ and PPP placeholders in the stored connection string are replaced with
         ' the server, database, port and password from the login form. This connection is opened
-        ' before it is passed to the table loader.
+        ' before the table loader runs and closed after it.
         CSQL = New Devart.Data.MySql.MySqlConnection(Replace(Replace(Replace(Replace(My.MySettings.Default.PELDATECConnectionString2, "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
         CSQL.Open()
 
@@ -150,7 +150,12 @@ Public Class Report6a
         If kontaktid_bank <> "" And kontaktid_sons = "" Then
             selectCommand = ("Select Rechnungen.RENR, Rechnungen.PosNR, Case When Rechnungen.`Artikel-Nr` = '0' then '' else Replace(Rechnungen.`Artikel-Nr`,'9999999','') end as `Artikel-Nr`, Rechnungen.Datum, Case when Artikeltext2 <> '' AND Left(Rechnungen.Artikeltext,2) <> 'x ' then CONCAT_WS(' ',Rechnungen.Artikeltext, LTRIM_ORACLE(Rechnungen.Artikeltext2)) when Artikeltext2 <> '' AND Left(Rechnungen.Artikeltext,2) = 'x ' then CONCAT_WS(' ',Rechnungen.Anzahl,Rechnungen.Artikeltext,LTRIM_ORACLE(Rechnungen.Artikeltext2)) when Artikeltext2 = '' AND Left(Rechnungen.Artikeltext,2) = 'x ' then CONCAT_WS(' ',Rechnungen.Anzahl,Rechnungen.Artikeltext) else  Rechnungen.Artikeltext end as Artikeltext1, (CASE Rechnungen.Einzelpreis WHEN 0.0 THEN NULL ELSE Rechnungen.Anzahl END) AS Anzahl, (CASE Rechnungen.Einzelpreis WHEN 0.0 THEN Null ELSE Rechnungen.Einzelpreis END) AS Einzelpreis, Rechnungen.MWST,(CASE Rechnungen.Einzelpreis WHEN 0.0 THEN 0.0 ELSE Rechnungen.Nettobetrag END) AS Nettobetrag, (CASE Rechnungen.Einzelpreis WHEN 0.0 THEN 0.0 ELSE Rechnungen.Bruttobetrag END) AS Bruttobetrag, Rechnungen.KontaktID, Kontaktliste.Anr_Titel, Kontaktliste.Vorname, Kontaktliste.Name, Kontaktliste.Firma, Kontaktliste.Firma_Zusatz, Kontaktliste.Adresse, Kontaktliste.Adresse_Zusatz,Kontaktliste.PLZ, Kontaktliste.Ort, Kontaktliste.Land, Bankdaten.Zahlungsweise From Rechnungen INNER Join Kontaktliste On Rechnungen.KontaktID = Kontaktliste.ID INNER Join Bankdaten On Rechnungen.KontaktID = Bankdaten.KontaktID Where Rechnungen.RENR = '" & reNrSql & "'  Order By Rechnungen.PosNR")
         End If
-        oDBClasses.Load_TabledataMySql(selectCommand, dt2, CSQL, filter)
+        Try
+            oDBClasses.Load_TabledataMySql(selectCommand, dt2, Nothing, filter)
+        Finally
+            CSQL.Close()
+            CSQL.Dispose()
+        End Try
 
         ' NetAmount is not reset here. It starts at zero only because it is a fresh local.
         total = 0
