@@ -133,6 +133,7 @@ Public Class SerAuswahl
         DFilter = templateServiceresult
 
         If DFilter = "" Then Exit Sub
+        If oleConn1 IsNot Nothing Then oleConn1.Close()
         oleConn1 = Nothing
 
         oleConn1 = New MySqlConnection(Replace(Replace(Replace(Replace(My.Settings.PELDATECConnectionString1, "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
@@ -162,7 +163,7 @@ Public Class SerAuswahl
             fil = fil & Trim(DFIlterTable.Rows(jk)("KontaktID").ToString) & ","
         Next
 
-        fil = fil & ")" & MainForm1.DFilter1
+        fil = Strings.Left(fil, Len(fil) - 1) & ")" & MainForm1.DFilter1
 
         oleConn1.Close()
         Me.SpenderauswahlBindingSource.Filter = fil
@@ -348,6 +349,7 @@ Public Class SerAuswahl
         Next
         fil1 = fil1 & ")"
         fil1 = Replace(fil1, ",)", "")
+        If fil1 = ")" Then fil1 = "NULL"
 
         sabfrage = "SELECT Anr_Titel as Anrede,Vorname,Name,Adresse,Adresse_Zusatz as `Adr-Zusatz`,PLZ,Ort,Land,Email from Kontaktliste WHERE ID IN (" & fil1 & ") "
         If UCase(MainForm1.Bereich) <> "ALLGEMEIN" And MainForm1.Lizname = "TORSATEC" Then sabfrage = "SELECT Anr_Titel as Anrede,Vorname,Name,Adresse,Adresse_Zusatz as `Adr-Zusatz`,PLZ,Ort,Land,Email from Kontaktliste WHERE ID IN (" & fil1 & ") And id IN (SELECT KontaktID FROM sonstigedaten WHERE (UPPER(sonstigedaten.Landesverband)=UPPER('" & SqlText(Trim(UCase(MainForm1.Bereich))) & "') OR Upper(sonstigedaten.Arbeitskreis)=UPPER('" & SqlText(Trim(UCase(MainForm1.Bereich))) & "')))"
@@ -394,6 +396,7 @@ Public Class SerAuswahl
         Next
         fil1 = fil1 & ")"
         fil1 = Replace(fil1, ",)", "")
+        If fil1 = ")" Then fil1 = "NULL"
 
         sabfrage = "SELECT ID,Anr_Titel as Anrede,Vorname,Name,Adresse,Adresse_Zusatz as `Adr-Zusatz`,PLZ,Ort,Land,Email from Kontaktliste WHERE ID IN (" & fil1 & ")"
         If UCase(MainForm1.Bereich) <> "ALLGEMEIN" And MainForm1.Lizname = "TORSATEC" Then sabfrage = "SELECT ID,Anr_Titel as Anrede,Vorname,Name,Adresse,Adresse_Zusatz as `Adr-Zusatz`,PLZ,Ort,Land,Email from Kontaktliste WHERE ID IN (" & fil1 & ") And id IN (SELECT KontaktID FROM sonstigedaten WHERE (UPPER(sonstigedaten.Landesverband)=UPPER('" & SqlText(Trim(UCase(MainForm1.Bereich))) & "') OR Upper(sonstigedaten.Arbeitskreis)=UPPER('" & SqlText(Trim(UCase(MainForm1.Bereich))) & "')))"
