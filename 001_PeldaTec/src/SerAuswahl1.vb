@@ -174,6 +174,7 @@ Public Class SerAuswahl1
 
         DFilter = Hilfsstring
         If Hilfsstring = "" Then Exit Sub
+        If oleConn1 IsNot Nothing Then oleConn1.Close()
 
         ' Öffnen der Connection 
         oleConn1 = Nothing
@@ -194,6 +195,7 @@ Public Class SerAuswahl1
         If dtaZ.Rows.Count = 0 Then
             RadMessageBox.Show("Abfrage ergibt 0 Datensätze. Korrigieren Sie die Auswahl!", "Information")
             DFilter = ""
+            oleConn1.Close()
             Exit Sub
         End If
 
@@ -202,7 +204,7 @@ Public Class SerAuswahl1
         For jk = 0 To dtaZ.Rows.Count - 1
             fil += Trim(dtaZ.Rows(jk).Item("KontaktID").ToString) + ","
         Next
-        fil += ")" + MainForm1.DFilter1
+        fil = fil.TrimEnd(","c) + ")" + MainForm1.DFilter1
 
         oleConn1.Close()
 
@@ -411,6 +413,7 @@ Public Class SerAuswahl1
             End If
         Next
 
+        If li = "" Then li = " NULL,"
         li = li + ")"
         li = Replace(li, ",)", "")
 
