@@ -127,7 +127,11 @@ Public Class SerAuswahl2
         Dim strSQL As String = "Select KontaktID from Spenden WHERE " & Replace(DFilter, "ID IN", "KontaktID IN") & " Union Select KontaktID from Spenden WHERE " & Replace(DFilter, "ID IN", "KontaktID IN")
         Dim oleAdp0 As New MySqlDataAdapter(strSQL, oleConn1.ConnectionString)
         Dim DsSet0 As New DataSet
-        oleAdp0.Fill(DsSet0)
+        Try
+            oleAdp0.Fill(DsSet0)
+        Finally
+            oleConn1.Close()
+        End Try
         Dim DataTable0 As New DataTable
         DataTable0 = DsSet0.Tables(0)
         If DataTable0.Rows.Count = 0 Then
@@ -142,7 +146,7 @@ Public Class SerAuswahl2
         Next
 
 
-        fil = fil & ")" & MainForm1.DFilter1
+        fil = fil.TrimEnd(","c) & ")" & MainForm1.DFilter1
         oleConn1.Close()
 
         AllespenderauswahlBindingSource1.Filter = fil
@@ -312,6 +316,7 @@ Public Class SerAuswahl2
 
         fil = fil & ")"
         fil = Replace(fil, ",)", "")
+        If fil = ")" Then fil = "NULL"
         strSQL = "SELECT Anr_Titel as Anrede,Vorname,Name,Firma,Firma_Zusatz,Adresse,Adresse_Zusatz as `Adr-Zusatz`,PLZ,Ort,Land,Email from Kontaktliste WHERE ID IN (" & fil & ") "
         If UCase(MainForm1.Bereich) <> "ALLGEMEIN" And MainForm1.Lizname = "TORSATEC" Then strSQL = "SELECT Anr_Titel as Anrede,Vorname,Name,Firma,Firma_Zusatz,Adresse,Adresse_Zusatz as `Adr-Zusatz`,PLZ,Ort,Land,Email from Kontaktliste WHERE ID IN (" & fil & ") And id IN (SELECT KontaktID FROM sonstigedaten WHERE (UPPER(sonstigedaten.Landesverband)=UPPER('" & Replace(Trim(UCase(MainForm1.Bereich)), "'", "''") & "') OR Upper(sonstigedaten.Arbeitskreis)=UPPER('" & Replace(Trim(UCase(MainForm1.Bereich)), "'", "''") & "')))"
 
@@ -390,6 +395,9 @@ Public Class SerAuswahl2
             RadGridView10a.TitleText = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt") & "-Alle: Spenden(r) (" & RadGridView10a.RowCount.ToString & ")"
             RadGridView10a.Refresh()
 
+        Else
+            AllespenderauswahlBindingSource1.Filter = fil
+            RadGridView10a.TitleText = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt") & "-Alle: Spenden(r) (" & RadGridView10a.RowCount.ToString & ")"
         End If
         Dim KontaktNr2 As Integer = 0
         Dim fil2 As String
