@@ -177,6 +177,7 @@ Public Class SerAuswahlGesamt
         ' 7", ready for an SQL IN list.
         filListe = filListe + ")"
         filListe = Replace(filListe, ",)", "")
+        If filListe = ")" Then filListe = "NULL"
         ' The comma list of distinct KontaktNr values is handed to SerWordForm1 through
         ' MainForm1.fil1.
         MainForm1.fil1 = filListe
@@ -215,7 +216,7 @@ GetKtoNrC:
         Dim id As String = oDBClasses.feldreadMySQL("Benutzerfilter", "Filtername", "'" + SqlText(Modul + " - " + kkM) + "'", "id")
         Select Case id
             Case Is = ""
-                Dim sql = "INSERT Benutzerfilter (Filtername,Filter,Status) VALUES('" & SqlText(Modul & " - " & kkM) & "','" & Replace(filter52, "'", "''") & "','aktiv')"
+                Dim sql = "INSERT Benutzerfilter (Filtername,Filter,Status) VALUES('" & SqlText(Modul & " - " & kkM) & "','" & SqlText(filter52) & "','aktiv')"
                 ' Non-empty text returned by ExecSQLSQLMySql is treated as an error message and
                 ' shown, and the save stops.
                 filte6 = oDBClasses.ExecSQLSQLMySql(sql)
@@ -304,6 +305,7 @@ GetKtoNrC:
         Next
         fil = fil + ")"
         fil = Replace(fil, ",)", "")
+        If fil = ")" Then fil = "NULL"
         ' KontaktNr values from the main grid are matched against Kontaktliste.id. They are
         ' inserted unquoted, and each one passed CInt in the loop above.
         strSQL52MySQL = "SELECT Anr_Titel as Anrede,Vorname,Name,Firma,Firma_Zusatz,Adresse,Adresse_Zusatz as `Adr-Zusatz`,PLZ,Ort,Land,Email from Kontaktliste WHERE id IN (" + fil + ") "
@@ -351,6 +353,7 @@ GetKtoNrC:
         Next
         fil = fil + ")"
         fil = Replace(fil, ",)", "")
+        If fil = ")" Then fil = "NULL"
         ' Unlike the Excel address list, the CSV address list includes the id column.
         strSQL52MySQL = "SELECT id,Anr_Titel as Anrede,Vorname,Name,Firma,Firma_Zusatz,Adresse,Adresse_Zusatz as `Adr-Zusatz`,PLZ,Ort,Land,Email from Kontaktliste WHERE id IN (" + fil + ") "
         If UCase(MainForm1.Bereich) <> "ALLGEMEIN" And MainForm1.Lizname = "TORSATEC" Then
