@@ -200,7 +200,7 @@ Public Class SerAuswahlPers
                 Filt = oDBClasses.feldreadMySQL("Benutzerfilter", "Filtername", "'" + sName + "'", "id") 'Gibt es den Eintrag mit diesem Namen schon?
                 If Filt = "" Then
                     Dim sSQL1 As String
-                    sSQL1 = "INSERT Benutzerfilter (Filtername,Filter,Status) VALUES(" + "'" + sName + "','" + Replace(sFilter, "'", "''") + "','aktiv')"
+                    sSQL1 = "INSERT Benutzerfilter (Filtername,Filter,Status) VALUES(" + "'" + sName + "','" + Replace(Replace(sFilter, "\", "\\"), "'", "''") + "','aktiv')"
                     ostr = oDBClasses.ExecSQLSQLMySql(sSQL1)
                     ' A non-empty result is shown as the error text. In either case the loop ends.
                     If ostr <> "" Then
@@ -281,6 +281,7 @@ Public Class SerAuswahlPers
         Next
         oIDFilter += ")"
         oIDFilter = Replace(oIDFilter, ",)", "")
+        If oIDFilter = ")" Then oIDFilter = "NULL"
 
         Dim sSQL As String = "SELECT Anr_Titel as Anrede,Vorname,Name,Firma,Firma_Zusatz,Adresse,Adresse_Zusatz as `Adr-Zusatz`,PLZ,Ort,Land,Email from Kontaktliste" + _
         " WHERE ID IN (" + oIDFilter + ") "
@@ -318,6 +319,7 @@ Public Class SerAuswahlPers
         Next
         oIDFilter += ")"
         oIDFilter = Replace(oIDFilter, ",)", "")
+        If oIDFilter = ")" Then oIDFilter = "NULL"
 
         ' Unlike the XLSX address export, this one includes the ID column.
         Dim sSQL As String = "SELECT ID,Anr_Titel as Anrede,Vorname,Name,Firma,Firma_Zusatz,Adresse,Adresse_Zusatz as `Adr-Zusatz`,PLZ,Ort,Land,Email from Kontaktliste" + _
@@ -346,6 +348,11 @@ Public Class SerAuswahlPers
                 PersonalauswahlBindingSource1.Filter = RadGridView10a.FilterDescriptors.Expression
             End If
             RadGridView10a.MasterTemplate.CaseSensitive = False
+            RadGridView10a.DataSource = PersonalauswahlBindingSource1
+            RadGridView10a.TitleText = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt") + "-Alle: Person(en) (" + RadGridView10a.RowCount.ToString + ")"
+            RadGridView10a.Refresh()
+        ElseIf PersonalauswahlBindingSource1.Filter <> fil Then
+            PersonalauswahlBindingSource1.Filter = fil
             RadGridView10a.DataSource = PersonalauswahlBindingSource1
             RadGridView10a.TitleText = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt") + "-Alle: Person(en) (" + RadGridView10a.RowCount.ToString + ")"
             RadGridView10a.Refresh()
