@@ -323,7 +323,7 @@ Public Class SerWordForm1
 
     Private Function CreateFloatingImageBlock(ByVal fdatei As String) As FloatingImageBlock
         fdatei = Replace(UCase(fdatei), ".DOCX", ".JPG")
-        Dim imageStream As Stream = New FileStream(fdatei, FileMode.Open)
+        Dim imageStream As Stream = New MemoryStream(File.ReadAllBytes(fdatei))
         ' The image is stretched to the default page size and placed 120 units from the left edge
         ' of the page.
         Dim size As New Telerik.WinControls.RichTextEditor.UI.Size(RadRichTextEditor1.Document.SectionDefaultPageSize.Width, RadRichTextEditor1.Document.SectionDefaultPageSize.Height)
@@ -443,7 +443,7 @@ Public Class SerWordForm1
         result = MySave.ShowDialog()
         If result = DialogResult.OK Then
             fileName = MySave.FileName
-            Using output As Stream = File.OpenWrite(fileName)
+            Using output As Stream = File.Create(fileName)
                 Dim document As RadDocument = RadRichTextEditor1.Document
                 provider.Export(document, output)
             End Using
