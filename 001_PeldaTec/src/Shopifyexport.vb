@@ -169,9 +169,9 @@ Public Class Shopifyexport
                 ' Double quotes become single quotes. This includes the href quotes built in the
                 ' SQL, so the HTML attributes end up single-quoted.
                 tmp1 = tmp1 & """" & Replace(Replace(dT1.Rows(i).Item("Body (HTML)").ToString, """", " '"), " Co., Ltd.", " Co. Ltd.") & ""","
-                ' Vendor is written without quotes, so a comma in it would shift every later
-                ' column.
-                tmp1 = tmp1 & Replace(dT1.Rows(i).Item("Vendor").ToString, " Co., Ltd.", " Co. Ltd.") & ","
+                ' Vendor is quoted, with inner double quotes doubled, so a comma in it stays in
+                ' this column.
+                tmp1 = tmp1 & """" & Replace(Replace(dT1.Rows(i).Item("Vendor").ToString, " Co., Ltd.", " Co. Ltd."), """", """""") & ""","
                 ' Maps the group to a Shopify product category id. Types not listed keep the SQL
                 ' default.
                 If (UCase(dT1.Rows(i).Item("Type").ToString) = UCase("ALL-IN-ONE")) Then
@@ -328,7 +328,7 @@ Public Class Shopifyexport
                     Dim retPos As Integer
                     Dim knddaten As String = dT1.Rows(i).Item("ImagesNN").ToString
                     Dim arrJ As Object
-                    arrJ = Split(knddaten, "|")
+                    arrJ = knddaten.Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
                     For retPos = 0 To arrJ.length - 1
                         imgz = imgz + 1
                         ' An image row carries only Handle, Image Src and Image Position. Shopify
@@ -410,8 +410,10 @@ Public Class Shopifyexport
             ' Reached only when image columns were left out, which is the layout ImporttoMaria's
             ' indexes expect.
             ImporttoMaria(sdatei1 & ".csv")
-            VTextBox1.Text = VTextBox1.Text & vbCrLf & "Exportdatei " & sdatei1 & ".csv erstellt!" & vbCrLf & "Updatedatei " & sdatei5 & ".csv erstellt!" & vbCrLf & "- ShopifySyn-Tabelle erstellt - Starten Sie die Shopify-API zum Update der Produkte - " & vbCrLf & " *** ENDE " & Now() & " ***"
-            VTextBox1.Refresh()
+            If result = "" Then
+                VTextBox1.Text = VTextBox1.Text & vbCrLf & "Exportdatei " & sdatei1 & ".csv erstellt!" & vbCrLf & "Updatedatei " & sdatei5 & ".csv erstellt!" & vbCrLf & "- ShopifySyn-Tabelle erstellt - Starten Sie die Shopify-API zum Update der Produkte - " & vbCrLf & " *** ENDE " & Now() & " ***"
+                VTextBox1.Refresh()
+            End If
         End If
         Me.Cursor = Cursors.Default
 
@@ -459,8 +461,9 @@ Public Class Shopifyexport
         End If
         ' Kept so the progress line replaces the previous one instead of piling up.
         Dim prozess1 As String = VTextBox1.Text
+        Dim sr As System.IO.StreamReader = Nothing
         Try
-            Dim sr As New System.IO.StreamReader(fname, System.Text.Encoding.UTF8)
+            sr = New System.IO.StreamReader(fname, System.Text.Encoding.UTF8)
             Dim recCount As Integer = 0
             Dim recCount1 As Integer = 0
             Dim dtmp As List(Of String)
@@ -515,7 +518,10 @@ Public Class Shopifyexport
             End While
 
             sr.Close()
+            result = ""
         Catch e As Exception
+            If sr IsNot Nothing Then sr.Close()
+            result = e.ToString
             ' This replaces the whole log text instead of appending to it.
             VTextBox1.Text = "*** Fehler beim Import von Shopify-Importdatei " & e.ToString & vbCrLf
             VTextBox1.Refresh()
