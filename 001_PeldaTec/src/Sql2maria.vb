@@ -117,8 +117,9 @@ Public Class Sql2maria
                 values = values + ") "
                 Dim myexeclsql As String = strsql + values
 
-                Result = Result + oDBClasses.ExecSQLSQLMySql(myexeclsql)
-                If Result <> "" Then
+                Dim RowResult As String = oDBClasses.ExecSQLSQLMySql(myexeclsql)
+                Result = Result + RowResult
+                If RowResult <> "" Then
                     Result = Result + vbNewLine
                 Else
 
@@ -126,7 +127,7 @@ Public Class Sql2maria
 
             Next
         Catch ex As Exception
-            Result = "Importergebnis: " + ex.ToString
+            Result = Result + "Fehler bei Datensatz-Nr. " & Counter & ": " + ex.ToString
         End Try
 
         RadTextBox2.Text = "Datensätze bearbeitet: " & Counter & vbNewLine & "Importergebnis: " & Result & vbNewLine & "*** Import beendet ***"
@@ -194,6 +195,7 @@ Public Class Sql2maria
                             cbldr As SqlClient.SqlCommandBuilder, ByRef bSource As BindingSource)
         oleConn2 = New SqlClient.SqlConnection(Replace(Replace(Replace(Replace(Replace(My.MySettings.Default.PELDATECConnectionStringSQL, "XXX", MSSQLDBServer.Text), "ZZZ", Port.Text), "YYY", Admin.Text), "PPP", AdminPW.Text), "CCC", DBPeldaTecName.Text))
         oleConn2.Open()
+        Try
         dtCmd = New SqlClient.SqlDataAdapter(strSQL, oleConn2.ConnectionString)
         cbldr = New SqlClient.SqlCommandBuilder(dtCmd)
         cbldr.RefreshSchema()
@@ -212,7 +214,9 @@ Public Class Sql2maria
 
         DataGridView1.DataSource = bSource
 
-        oleConn2.Close()
+        Finally
+            oleConn2.Close()
+        End Try
     End Sub
 
     Private Sub Sql2maria_Load(sender As Object, e As EventArgs) Handles MyBase.Load
