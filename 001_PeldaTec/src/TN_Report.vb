@@ -102,6 +102,8 @@ Public Class TN_Report
             ' client.
             Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
             smtp.Send(message)
+            message.Dispose()
+            smtp.Dispose()
 
             ' The copy gets its own stream at position zero, so its attachment is read from the
             ' start.
@@ -133,6 +135,8 @@ Public Class TN_Report
 
             Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
             smtp.Send(message)
+            message.Dispose()
+            smtp.Dispose()
 
             ' Shown only after both sends. If the copy fails, the error appears although the
             ' participant mail has already gone out.
@@ -265,9 +269,8 @@ Public Class TN_Report
                 Dim names As Object
                 names = zielpfad.Split("\")
                 ' The element before the trailing backslash is the file name. A timestamp stripped
-                ' of spaces, dots and colons is added. No folder remains, so the file lands in the
-                ' current working directory.
-                strFileName = Replace(Replace(names(names.length - 2), ".PDF", ""), ".pdf", "") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".pdf"
+                ' of spaces, dots and colons is added. The file is placed in the local temp folder.
+                strFileName = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\PeldaTec\tmp\" & Replace(Replace(names(names.length - 2), ".PDF", ""), ".pdf", "") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".pdf"
             End If
 
             Dim fs As New FileStream(strFileName, FileMode.Create)
