@@ -253,9 +253,10 @@ Public Class TextProcessingTests
         ShowMainWindow()
         Config("Textverarbeitungslink3", Path.Combine(_folder, "vorlagen", "Fehlt.docx"))
         Dim script As New LetterScript()
-        ' The letter window closes itself on the missing file before it is shown; the refusal to show
-        ' it is what the program's error handler then reports.
-        script.Run(Sub() Assert.Throws(Of ObjectDisposedException)(Sub() ClickNode("Textverarbeitungslink3")))
+        ' The letter window closes itself on the missing file as soon as it is shown.
+        script.Run(Sub() ClickNode("Textverarbeitungslink3"))
+        Application.DoEvents()
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is PeldaTec.WordForm1)
         Assert.Contains(script.Shown, Function(t) t.EndsWith("Fehlt.docx nicht vorhanden!"))
         Assert.True(DirectCast(_main, Form).Enabled)
     End Sub

@@ -81,7 +81,7 @@ Public Class WordForm1
             If MainForm1.docpath <> "" Then
                 If Not File.Exists(MainForm1.docpath) Then
                     RadMessageBox.Show("Datei " & MainForm1.docpath & " nicht vorhanden!", "Information")
-                    Me.Close()
+                    AddHandler Me.Load, Sub() BeginInvoke(New MethodInvoker(AddressOf Close))
                     Exit Sub
                 End If
             End If
@@ -105,7 +105,7 @@ Public Class WordForm1
                 MainForm1.Vorlagenname = Vorlageninput
                 If MainForm1.Vorlagenname = "" Then
                     RadMessageBox.Show("Keine Vorlage ausgewählt!", "Information")
-                    Exit Sub
+                    GoTo Ansicht
                 End If
                 Dim Vorlagenpfad As String = ""
                 oDBClasses.LoadDocFromDb(Vorlagenpfad, MainForm1.Vorlagenname)
@@ -253,6 +253,7 @@ Public Class WordForm1
                 RadRichTextEditor1.LayoutMode = DocumentLayoutMode.Paged
             End If
         End If
+Ansicht:
         RadRichTextEditor1.Document.LayoutMode = DocumentLayoutMode.Paged
         If Trim(UCase(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Lizenz'", "Alias_Inhalt"))) <> "ZFPF" Then
             RadRichTextEditor1.ScaleFactor = New SizeF(1.25F, 1.25F)
@@ -272,7 +273,7 @@ Public Class WordForm1
     ''' </summary>
     Private Function CreateFloatingImageBlock(ByVal fdatei As String) As FloatingImageBlock
         fdatei = Replace(UCase(fdatei), ".DOCX", ".JPG")
-        Dim stream As Stream = New FileStream(fdatei, FileMode.Open)
+        Dim stream As Stream = New MemoryStream(File.ReadAllBytes(fdatei))
         Dim containedSize As New Telerik.WinControls.RichTextEditor.UI.Size(RadRichTextEditor1.Document.SectionDefaultPageSize.Width, RadRichTextEditor1.Document.SectionDefaultPageSize.Height)
         Dim imageInline As New ImageInline(stream, containedSize, "jpg")
         Dim floatingImageBlock As New FloatingImageBlock()
@@ -401,7 +402,7 @@ Public Class WordForm1
             Dim bDialogResult As DialogResult = SaveFileDialog1.ShowDialog()
             If bDialogResult = System.Windows.Forms.DialogResult.OK Then
                 fileName = SaveFileDialog1.FileName
-                fileName = Replace(fileName, ".docx", "_" & YearMonthDay & ".docx")
+                fileName = Replace(fileName, ".docx", "_" & YearMonthDay & ".docx", Compare:=CompareMethod.Text)
                 Using output As Stream = System.IO.File.OpenWrite(fileName)
                     Dim document__1 As Telerik.WinForms.Documents.Model.RadDocument = RadRichTextEditor1.Document
                     importFormat.Export(document__1, output)
@@ -421,14 +422,14 @@ Public Class WordForm1
                     Dim exportFormat_Pdf As New Telerik.Windows.Documents.Flow.FormatProviders.Pdf.PdfFormatProvider()
                     ' The PDF sits next to the Word file, e.g. Brief_ddMMyyyy_HHmmss.docx becomes
                     ' Brief_ddMMyyyy_HHmmss_<Loginname>.pdf.
-                    fileName = Replace(fileName, ".docx", "_" & MainForm1.Loginname & ".pdf")
+                    fileName = Replace(fileName, ".docx", "_" & MainForm1.Loginname & ".pdf", Compare:=CompareMethod.Text)
                     Using output As Stream = System.IO.File.OpenWrite(fileName)
                         exportFormat_Pdf.Export(doc, output, TimeSpan.FromSeconds(10))
                     End Using
                 Else
                     Dim document As Spire.Doc.Document = New Spire.Doc.Document()
                     document.LoadFromFile(fileName)
-                    fileName = Replace(fileName, ".docx", "_" & MainForm1.Loginname & ".pdf")
+                    fileName = Replace(fileName, ".docx", "_" & MainForm1.Loginname & ".pdf", Compare:=CompareMethod.Text)
                     document.SaveToFile(fileName, Spire.Doc.FileFormat.PDF)
                 End If
                 RadMessageBox.Show("Dokument beim Kontakt " & Uhrzeit & " unter 'Anlagen' gespeichert", "Information")
@@ -484,6 +485,6 @@ Public Class WordForm1
 
     Private Sub WordForm1_Activated(sender As Object, e As EventArgs) Handles Me.Activated
 
-        Me.Cursor = Cursors.WaitCursor
+        Me.Cursor = Cursors.Default
     End Sub
 End Class
