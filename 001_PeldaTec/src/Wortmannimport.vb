@@ -15,6 +15,7 @@ Public Class Wortmannimport
 
     Dim i As Integer
     Dim erg1 As String
+    Dim importFehler As Boolean
 
 
     Dim request As System.Net.FtpWebRequest
@@ -31,6 +32,7 @@ Public Class Wortmannimport
 
     Private Sub Datenimport_Load()
 
+        importFehler = False
         VTextBox1.Text = "*** Info: Import wurde gestartet ..." & vbNewLine
         VTextBox1.Text = VTextBox1.Text & "*** START " & Now & " ***" & vbNewLine
         VTextBox1.Visible = 1
@@ -157,6 +159,12 @@ Public Class Wortmannimport
 
                 If FileListWort.Item(i) = "content.csv" Then
                     Call Content()
+                    If importFehler Then
+                        Cursor = Cursors.Default
+                        VTextBox1.Text = VTextBox1.Text & "*** ABBRUCH " & Now & " ***" & vbNewLine
+                        VTextBox1.Refresh()
+                        Exit Sub
+                    End If
                     If InStr(erg1, "226 ") > 0 Then
                         VTextBox1.Text = VTextBox1.Text & "*** Download und Verarbeitung der Artikelbeschreibungen " & FileListWort.Item(i) & " erfolgreich! ***" & vbNewLine
                     Else
@@ -166,6 +174,12 @@ Public Class Wortmannimport
 
                 If FileListWort.Item(i) = "productcatalog.csv" Then
                     Call Wortmann()
+                    If importFehler Then
+                        Cursor = Cursors.Default
+                        VTextBox1.Text = VTextBox1.Text & "*** ABBRUCH " & Now & " ***" & vbNewLine
+                        VTextBox1.Refresh()
+                        Exit Sub
+                    End If
                     If InStr(erg1, "226 ") > 0 Then
                         VTextBox1.Text = VTextBox1.Text & "*** Download und Verarbeitung der Preisliste " & FileListWort.Item(i) & " erfolgreich! ***" & vbNewLine
                     Else
@@ -252,7 +266,7 @@ Public Class Wortmannimport
 
             strSQLTemp = "INSERT into Artikel (Tech_Daten,Lager,Artikelname,Artikelname_2,ArtNr,Einheit,`EK-Preis`,`VK-Preis_MGL`,`VK-Preis`,Produktgruppe,Hersteller,MWST,Letzte_Aenderung) " _
             & "SELECT TECH_DATEN,0,RTRIM_ORACLE(LTRIM_ORACLE(Substring(ARTBEZ,1,100))), case when LTRIM_ORACLE(RTRIM_ORACLE(Substring(ARTBEZ,101,200))) <> '' then SUBSTRING(Concat(Concat(LTRIM_ORACLE(RTRIM_ORACLE(Substring(ARTBEZ,101,200))),' '),LTRIM_ORACLE(RTRIM_ORACLE(Tech_Daten))),1,100) ELSE SUBSTRING((LTRIM_ORACLE(RTRIM_ORACLE(Tech_Daten))),1,100) end," _
-            & "Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(ARTNR,'PRO',''),'WOUK',''),'WOES',''),'WO',''),'DEMO',''),'WOCH',''),'CH',''),'E',''),'U',''),'B',''),'C',''),'AKTION',''),'C12',''),'C24',''),'C36',''),'WT',''), 'STCK', CAST(EKPREIS AS DECIMAL(20,4)),CAST(VK5 AS DECIMAL(20,3)),CAST(VK5 AS DECIMAL(20,2)),Left(GRUPPE3,30),left(HERSTELLER,50)," _
+            & "Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(ARTNR,'PRO',''),'WOUK',''),'WOES',''),'WOCH',''),'WO',''),'DEMO',''),'C12',''),'C24',''),'C36',''),'CH',''),'AKTION',''),'E',''),'U',''),'B',''),'C',''),'WT',''), 'STCK', CAST(EKPREIS AS DECIMAL(20,4)),CAST(VK5 AS DECIMAL(20,3)),CAST(VK5 AS DECIMAL(20,2)),Left(GRUPPE3,30),left(HERSTELLER,50)," _
             & Replace(Trim(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'MWST19'", "Alias_Inhalt")), ",", ".") & ",CURRENT_DATE() " _
             & "FROM Artikelimport where id > 0 and GRUPPE1 <> 'Schulungen' and Lager > 0"
             result = oDBClasses.ExecSQLSQLMySql(strSQLTemp)
@@ -289,10 +303,11 @@ Public Class Wortmannimport
         Dim strGroups As String
 
         SQL = VTextBox1.Text
+        Dim reader As StreamReader = Nothing
 
         Try
             'https://www.wortmann.de/content/files/images/ProductImages/small/item92140380012.jpg
-            Dim reader As New StreamReader(Replace(ConfigurationManager.AppSettings("Exportpfad"), "\", "/") & "Wortmann/productcatalog.csv", System.Text.Encoding.UTF8)
+            reader = New StreamReader(Replace(ConfigurationManager.AppSettings("Exportpfad"), "\", "/") & "Wortmann/productcatalog.csv", System.Text.Encoding.UTF8)
             Dim iSd As Integer
             Dim li As List(Of String)
             Dim eig, Image1, Image2, Images, FIDNr As String
@@ -468,7 +483,7 @@ Public Class Wortmannimport
 
                     SQLArtikel = "INSERT INTO Artikelimport (TECH_DATEN, ARTBEZ, ARTNR, VK1, VK2, EKPREIS, VK3, VK4, VK5, WARENGR, GRUPPE1, HERSTELLER, GRUPPE2, GRUPPE3, LAGER, EAN, BILD, IMAGES, ZUBEHOERNR) VALUES(" _
                             & "(Select TECH_DATEN from content where ARTNR='" & SqlText(Strings.Left(field(3), 15)) & "')," _
-                            & "'" & SqlText(Replace(Strings.Left(field(2), 200), "'", "")) & "','" & SqlText(Strings.Left(field(3), 15)) & "',0,0," & SqlNumber(Replace(field(6), ",", ".")) & "," & Replace(RTrim(LTrim(VKWort.ToString())), ",", ".") & "," & Replace(RTrim(LTrim(VK3.ToString())), ",", ".") & "," & Replace(RTrim(LTrim(EKWort.ToString())), ",", ".") & ",'" & SqlText(field(10)) & "','" & SqlText(field(11)) & "','" & SqlText(field(12)) & "','" & SqlText(CStr(i2(0))) & "','" & SqlText(CStr(i2(1))) & "'," & SqlNumber(li(13).ToString()) & "," & SqlNumber(strGroups) & ",'" & SqlText(Image1) & "','" & SqlText(Image2) & "','" & SqlText(li(27).ToString()) & "')"
+                            & "'" & SqlText(Replace(Strings.Left(field(2), 200), "'", "")) & "','" & SqlText(Strings.Left(field(3), 15)) & "',0,0," & SqlNumber(Replace(Replace(field(6), ".", ""), ",", ".")) & "," & Replace(RTrim(LTrim(VKWort.ToString())), ",", ".") & "," & Replace(RTrim(LTrim(VK3.ToString())), ",", ".") & "," & Replace(RTrim(LTrim(EKWort.ToString())), ",", ".") & ",'" & SqlText(field(10)) & "','" & SqlText(field(11)) & "','" & SqlText(field(12)) & "','" & SqlText(CStr(i2(0))) & "','" & SqlText(CStr(i2(1))) & "'," & SqlNumber(li(13).ToString()) & "," & SqlNumber(strGroups) & ",'" & SqlText(Image1) & "','" & SqlText(Image2) & "','" & SqlText(li(27).ToString()) & "')"
 
 
                     result = oDBClasses.ExecSQLSQLMySql(SQLArtikel)
@@ -489,6 +504,8 @@ Public Class Wortmannimport
             reader.Close()
 
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
+            importFehler = True
             VTextBox1.Text = SQL & "*** Fehler beim Import von WO-Artikeldatensatz " & iRs & vbNewLine & ex.ToString() & vbNewLine
             VTextBox1.Refresh()
             System.Windows.Forms.Application.DoEvents()
@@ -506,9 +523,10 @@ Public Class Wortmannimport
         Dim i1 As String
 
         SQL = VTextBox1.Text
+        Dim reader As StreamReader = Nothing
 
         Try
-            Dim reader As New StreamReader(Replace(ConfigurationManager.AppSettings("Exportpfad"), "\", "/") & "Wortmann/content.csv", System.Text.Encoding.UTF8)
+            reader = New StreamReader(Replace(ConfigurationManager.AppSettings("Exportpfad"), "\", "/") & "Wortmann/content.csv", System.Text.Encoding.UTF8)
 
             Dim isc As Integer
             Dim li As List(Of String)
@@ -559,6 +577,8 @@ Public Class Wortmannimport
 
 
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
+            importFehler = True
             VTextBox1.Text = SQL & "*** Fehler beim Import von WO-Artikelbeschreibung " & ir & vbNewLine & ex.ToString() & vbNewLine
             VTextBox1.Refresh()
             System.Windows.Forms.Application.DoEvents()
@@ -597,7 +617,12 @@ Public Class Wortmannimport
     End Function
 
     Private Sub RadButton1_Click(sender As Object, e As EventArgs) Handles RadButton1.Click
-        Call Datenimport_Load()
+        RadButton1.Enabled = False
+        Try
+            Call Datenimport_Load()
+        Finally
+            RadButton1.Enabled = True
+        End Try
     End Sub
 
     Public Function ListRemoteFiles(ByVal ftpAddress As String, ByVal ftpUser As String, ByVal ftpPassword As String, ByRef ExceptionInfo As System.Exception) As List(Of String)
