@@ -272,9 +272,9 @@ Public Class AN_Report
                 ' The trailing backslash makes the second-to-last element the file name. The .pdf
                 ' or .PDF ending is stripped and a timestamp added with spaces, dots and colons
                 ' replaced.
-                namepdf = Replace(Replace(splitpath(splitpath.length - 2), ".PDF", ""), ".pdf", "") + "_" + Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", "") + ".pdf"
+                namepdf = mydocpath + Replace(Replace(splitpath(splitpath.length - 2), ".PDF", ""), ".pdf", "") + "_" + Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", "") + ".pdf"
             End If
-            ' namepdf holds no folder, so the file is created in the current working directory.
+            ' namepdf lies in the local temp folder.
             Dim stream As New System.IO.FileStream(namepdf, System.IO.FileMode.Create)
             stream.Write(result.DocumentBytes, 0, result.DocumentBytes.Length)
             stream.Close()
