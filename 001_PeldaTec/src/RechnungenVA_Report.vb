@@ -341,10 +341,9 @@ Public Class RechnungenVA_Report
                 Dim docPosTmp_Split() As String = docPosTmp1.Split("\")
 
 
-                ' fitText is a bare file name with a timestamp, so it resolves against the current
-                ' working directory. Spaces in the timestamp become "_", and dots and colons are
-                ' dropped.
-                fitText = Replace(Replace(docPosTmp_Split(docPosTmp_Split.Length - 2), ".PDF", ""), ".pdf", "") &
+                ' fitText is the file name with a timestamp in the local temp folder. Spaces in the
+                ' timestamp become "_", and dots and colons are dropped.
+                fitText = System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\PeldaTec\tmp\" & Replace(Replace(docPosTmp_Split(docPosTmp_Split.Length - 2), ".PDF", ""), ".pdf", "") &
                 "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".pdf"
 
 
