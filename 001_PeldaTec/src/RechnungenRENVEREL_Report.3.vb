@@ -383,11 +383,11 @@ Partial Public Class RechnungenRENVEREL_Report
             If ReportPath <> "" Then
                 ReportPath = ReportPath & "\"
                 list = ReportPath.Split("\")
-                FileName = Replace(Replace(list(list.length - 2), ".PDF", ""), ".pdf", "") & "_" & Replace(Replace(Replace(Now().ToString, " ", "_"), ".", ""), ":", "") & ".pdf"
+                FileName = System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData) & "\PeldaTec\tmp\" & Replace(Replace(list(list.length - 2), ".PDF", ""), ".pdf", "") & "_" & Replace(Replace(Replace(Now().ToString, " ", "_"), ".", ""), ":", "") & ".pdf"
             End If
 
-            ' FileName has no folder, so the temporary PDF is written to the current working
-            ' directory, not to ReportPath. ReportPath only supplies the name.
+            ' The temporary PDF is written to the local temp folder. ReportPath only supplies the
+            ' name.
             Dim fs As New FileStream(FileName, FileMode.Create)
             fs.Write(pdfBytes, 0, pdfBytes.Length)
             fs.Close()
