@@ -1573,7 +1573,7 @@ Public Class Report5
              "(CASE Rechnungen.Einzelpreis WHEN 0.0 THEN 0.0 ELSE Rechnungen.Bruttobetrag END) AS Bruttobetrag, " & _
              "Rechnungen.KontaktID, Kontaktliste.Anr_Titel, Kontaktliste.Vorname, Kontaktliste.Name, Kontaktliste.Firma, Kontaktliste.Firma_Zusatz, Kontaktliste.Adresse, Kontaktliste.Adresse_Zusatz," & _
            "Kontaktliste.PLZ, Kontaktliste.Ort, Kontaktliste.Land, Sonstigedaten.`Adresse Zusatz2` " & _
-            "From Rechnungen INNER Join Kontaktliste On Rechnungen.KontaktID = Kontaktliste.ID INNER Join Sonstigedaten On Rechnungen.KontaktID = Sonstigedaten.KontaktID Where Rechnungen.ANR = '" & MainForm1.AktANr & "' and Rechnungen.`Artikel-Nr` <> '9999999' Order By Rechnungen.PosNR"
+            "From Rechnungen INNER Join Kontaktliste On Rechnungen.KontaktID = Kontaktliste.ID INNER Join Sonstigedaten On Rechnungen.KontaktID = Sonstigedaten.KontaktID Where Rechnungen.ANR = '" & MainForm1.AktANr & "' and Rechnungen.ANR <> '0' and Rechnungen.`Artikel-Nr` <> '9999999' Order By Rechnungen.PosNR"
         End If
         dataSource1.SelectCommand = querystring
         Dim Eintrag As String
@@ -1644,7 +1644,7 @@ Public Class Report5
             antwort = ""
             RNrCheck = JNInputBox.ShowDialog("Angebotsnummer erzeugen", "Soll aus der Rechnung ein Angebot gemacht werden?", "", antwort, True)
             Select Case antwort
-                Case "N"
+                Case "N", ""
                     ANRneu = "0"
                     Exit Function
             End Select
