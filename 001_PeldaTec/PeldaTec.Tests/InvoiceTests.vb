@@ -533,6 +533,50 @@ Public Class InvoiceTests
             kontakte.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub A_quote_declined_for_an_invoice_shows_no_positions_of_other_invoices()
+        Dim id = NewContact("Angebot-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        NewInvoice(id, "26080011", "0", "Dach")
+        Dim other = NewContact("Fremd-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        NewInvoice(other, "26080012", "0", "Keller")
+        _main.Lizname = "RENVEREL"
+        _main.KontaktNr = id
+        _main.AktReNr = "26080011"
+        _main.AktANr = "0"
+        _main.LPrint = True
+        Dim window = DatabaseTestUi.DefaultForm("RechnungenRENVEREL_Report")
+        Dim data As DataTable = Nothing
+        Dim script As New InvoiceScript()
+        script.Answers.Enqueue("N")
+        script.Run(Sub() data = window.GetData())
+        Assert.Contains(script.Shown, Function(t) t.Contains("Soll aus der Rechnung ein Angebot gemacht werden?"))
+        Assert.DoesNotContain(data.Rows.Cast(Of DataRow)(), Function(r) Convert.ToString(r("KontaktID"), CultureInfo.InvariantCulture) = other)
+        Assert.Equal(_counters(1), Scalar("SELECT ANR FROM Verwaltung WHERE id=1"))
+    End Sub
+
+    <Fact>
+    Public Sub The_RENVEREL_invoice_print_shows_the_7_percent_tax_its_total_holds()
+        Dim id = NewContact("Steuer-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        NewInvoice(id, "26080021", "0", "Buecher")
+        _main.Lizname = "RENVEREL"
+        _main.KontaktNr = id
+        _main.AktReNr = "26080021"
+        _main.AktANr = "0"
+        _main.RPrint = True
+        Using report As New PeldaTec.Report5()
+            report.DataSource = New Telerik.Reporting.ObjectDataSource With {
+                .DataSource = Rows("SELECT *, Artikeltext AS Artikeltext1 FROM Rechnungen WHERE RENR=@p0 ORDER BY PosNR", "26080021")}
+            Dim pdf = New Telerik.Reporting.Processing.ReportProcessor().RenderReport("PDF", New Telerik.Reporting.InstanceReportSource With {.ReportDocument = report}, Nothing)
+            Using document = PdfDocument.Open(pdf.DocumentBytes)
+                Dim text = String.Join(" ", document.GetPages().Select(Function(pg) pg.Text))
+                ' Net 250,00 plus 7 % of 50,00 and 19 % of 200,00 gives 291,50; both taxes are printed.
+                Assert.Contains("291,50", text)
+                Assert.Contains("38,00", text)
+                Assert.Contains("3,50", text)
+            End Using
+        End Using
+    End Sub
 End Class
 
 ''' <summary>
