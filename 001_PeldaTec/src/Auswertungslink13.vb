@@ -165,6 +165,7 @@ Public Class Auswertungslink13
             ' This reuses the connection opened during Load.
             oDBClasses.Load_RadDatagridMySql(strSQL, RadGridView22, oDataTable, oDataSet, oleConn1, oDataAdapt, selString,
                                        oOleDBCommandBuilder, SpendenstatistikBindingSource)
+            RadGridView22.TitleText = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink13'", "Alias_Inhalt") & " (" & RadGridView22.RowCount.ToString & ")"
             RadGridView22.Refresh()
         End If
 
