@@ -287,9 +287,9 @@ Public Class Einstellungslink11
             Dim RowindexNeu As Integer
             Dim strSQL As String
 
-            ' The row count before the insert is passed as the index of the row to make current.
-            ' With 5 rows, index 5 is selected, the sixth row after the reload.
-            RowindexNeu = RadGridView13.RowCount.ToString()
+            ' The reload sorts by BundleNr, so the new record with its empty number comes first;
+            ' index 0 is passed as the row to make current.
+            RowindexNeu = 0
 
             ' The new bundle row starts with an empty bundle number and article and the status
             ' 'aktiv'; it is filled in afterwards through the edit dialog.
