@@ -245,4 +245,38 @@ Public Class DatabaseTests
         Assert.StartsWith("Fehler 1146: ", result)
         Assert.Contains("gibtsnicht", result, StringComparison.OrdinalIgnoreCase)
     End Sub
+
+    <Fact>
+    Public Sub Datenbank_initialisieren_under_another_name_builds_the_views_on_that_databases_tables()
+        Dim keys = {"Servername", "Port", "DBPeldaTecName", "PWRenverelMgtuser", "Programmversion"}
+        Dim before = keys.ToDictionary(Function(k) k, Function(k) _db.IniRead("Konfiguration", k))
+        Dim login = DatabaseTestUi.DefaultForm("LoginForm1")
+        Dim other = "PELDATEC_ZWEI"
+        ' A contact that only the first database holds.
+        Dim only = "Nur PELDATEC " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Assert.Equal("", _db.ExecSQLSQLMySql("INSERT Kontaktliste (Name, Status) VALUES ('" & only & "', 'aktiv')"))
+        Try
+            Dim settings As New PeldaTec.Einstellungen()
+            DatabaseTestUi.Part(settings, "MariaDBServer").Text = login.Servername
+            DatabaseTestUi.Part(settings, "MariaPort").Text = login.Port
+            DatabaseTestUi.Part(settings, "Admin").Text = "root"
+            DatabaseTestUi.Part(settings, "AdminPW").Text = "peldatec"
+            DatabaseTestUi.Part(settings, "DBPeldaTecName").Text = other
+            DatabaseTestUi.Part(settings, "PWRenverelMgtuser").Text = login.PWRenverelMgtuser
+            Dim shown = DatabaseTestUi.WithDialogsClosed(Sub() DatabaseTestUi.Invoke(settings, "RadButton1_Click", Nothing, EventArgs.Empty))
+            Assert.Contains(shown, Function(t) t.Contains("wurde für den App-Benutzer 'BDPMGTUSER'"))
+            Dim table As DataTable = Nothing, connection As Devart.Data.MySql.MySqlConnection = Nothing, count As String = ""
+            _db.Load_TabledataMySql("SELECT Kontaktname FROM " & other & ".Kontaktsuche", table, connection, count)
+            Dim listed = table.Rows.Cast(Of DataRow)().Select(Function(r) Convert.ToString(r(0))).ToList()
+            _db.Load_TabledataMySql("SELECT id FROM " & other & ".Kontaktliste WHERE Status IN ('aktiv','gesperrt')", table, connection, count)
+            Assert.Equal(table.Rows.Count, listed.Count)
+            Assert.DoesNotContain(listed, Function(n) n.Contains(only))
+        Finally
+            For Each k In keys
+                _db.IniWrite("Konfiguration", k, before(k))
+            Next
+            _db.ExecSQLSQLMySql("DELETE FROM Kontaktliste WHERE Name='" & only & "'")
+            _db.ExecSQLSQLMySql("DROP DATABASE IF EXISTS " & other)
+        End Try
+    End Sub
 End Class

@@ -703,4 +703,22 @@ Public Class EvaluationsTests
         Assert.Equal(forAll.Select(Function(c) c.ToUpperInvariant()).OrderBy(Function(c) c), visible.Select(Function(c) c.Name.ToUpperInvariant()).OrderBy(Function(c) c))
     End Sub
 
+    <Fact>
+    Public Sub The_sum_rows_of_the_amount_lists_show_the_total_of_the_amounts_listed()
+        Member("Summe " & _tag, 60D, New Date(2026, 1, 15), Date.Today.AddMonths(1), "Lastschrift", Nothing)
+        ' Node and the column its sum rows add up.
+        For Each e In {New Object() {5, "Beitrag"}, New Object() {6, "Umsatz"}, New Object() {12, "Betrag"}, New Object() {17, "Betrag"}}
+            Dim list = Open(CInt(e(0)))
+            Dim column = Grid(list).Columns(CStr(e(1)))
+            Dim shown = RowsOf(list)
+            Dim total = shown.Sum(Function(r) If(r(column.Name) = "", 0D, Decimal.Parse(r(column.Name), CultureInfo.InvariantCulture)))
+            Dim inner = DatabaseTestUi.AllControls(Grid(list)).OfType(Of DataGridView)().Single()
+            Dim cell = inner.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.HeaderText = column.HeaderText).Index
+            Dim texts = inner.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(cell).Value)).ToList()
+            ' One sum row above the rows and one below them.
+            Assert.Equal(String.Format("{0:C2}", total), texts.Last())
+            Assert.Contains(String.Format("{0:C2}", total), texts.Take(texts.Count - 1 - shown.Count))
+        Next
+    End Sub
+
 End Class
