@@ -79,7 +79,7 @@ Public Class Auswertungslink11
         ' The configured path and name are joined directly, so docpath must end with a path
         ' separator. Slashes and dots in the alias become underscores, and in the timestamp spaces
         ' become underscores while dots and colons are dropped, e.g. "13:45:10" gives "134510".
-        Dim fileName As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink11'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        Dim fileName As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink11'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
         Dim exporter As New GridViewSpreadStreamExport(RadGridView20)
         exporter.ExportVisualSettings = True
         exporter.RunExport(fileName, New SpreadStreamExportRenderer())
@@ -97,7 +97,7 @@ Public Class Auswertungslink11
         If Not Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         ' No extension here, because the export appends FileExtension, which is why the message
         ' adds ".csv".
-        fileName = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink11'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        fileName = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink11'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         ' The total rows are left out so the CSV holds only data lines.
         csvExport.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
         csvExport.FileExtension = "csv"
