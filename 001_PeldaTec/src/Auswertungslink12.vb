@@ -117,13 +117,13 @@ Public Class Auswertungslink12
                                                           "_"),
                                                   ".",
                                                   "_") & "_" &
-                                                  Replace(Replace(Replace(Now.ToString(),
+                                                  Replace(Replace(Replace(Replace(Now.ToString(),
                                                                           " ",
                                                                           "_"),
                                                                   ".",
                                                                   ""),
                                                           ":",
-                                                          "") & ".xlsx"
+                                                          ""), "/", "") & ".xlsx"
         Dim exporter = New GridViewSpreadStreamExport(RadGridView21)
         exporter.ExportVisualSettings = True
         exporter.RunExport(path, New SpreadStreamExportRenderer())
@@ -169,13 +169,13 @@ Public Class Auswertungslink12
                                                           "_"),
                                                   ".",
                                                   "_") & "_" &
-                                                  Replace(Replace(Replace(Now.ToString(),
+                                                  Replace(Replace(Replace(Replace(Now.ToString(),
                                                                           " ",
                                                                           "_"),
                                                                   ".",
                                                                   ""),
                                                           ":",
-                                                          "")
+                                                          ""), "/", "")
         ' The top and bottom sum rows are left out so the file holds only data rows.
         exportToCSVHolderSorted.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
         exportToCSVHolderSorted.FileExtension = "csv"
