@@ -104,7 +104,7 @@ Public Class Auswertungslink13
 
         ' docpath is joined without a separator, so it must end with one. A time such as 14:05:09
         ' becomes 140509, and '/' and '.' in the alias become '_'.
-        filename = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink13'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".xlsx"
+        filename = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink13'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") + ".xlsx"
         exp = New Telerik.WinControls.Export.GridViewSpreadStreamExport(RadGridView22)
         exp.ExportVisualSettings = True
         expr = New Telerik.WinControls.Export.SpreadStreamExportRenderer
@@ -127,7 +127,7 @@ Public Class Auswertungslink13
 
         ' No extension is added here. FileExtension supplies it, which is why the message appends
         ' ".csv".
-        filename = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink13'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        filename = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink13'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         ' Only the per-year rows go to the CSV, without the top and bottom sum rows.
         exp.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
         exp.FileExtension = "csv"
