@@ -112,7 +112,7 @@ Public Class Auswertungslink14
         ' The export path is joined directly to the name, so it must end with a path separator.
         ' The time part comes from Now.ToString() with spaces turned to "_" and dots and colons
         ' removed. For example, "15.03.2024 14:05:09" becomes "15032024_140509".
-        Dim sFileName As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink14'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", "") & ".xlsx"
+        Dim sFileName As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink14'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
 
         Dim xlsxex As GridViewSpreadStreamExport = New GridViewSpreadStreamExport(RadGridView23)
         xlsxex.ExportVisualSettings = True
@@ -134,7 +134,7 @@ Public Class Auswertungslink14
         End If
 
         ' No extension is added here. FileExtension adds it, which is why the message adds ".csv".
-        sFileName = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink14'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", "")
+        sFileName = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink14'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", ""), "/", "")
 
         ' The sum rows at the top and bottom are not written to the CSV.
         exporter.SummariesExportOption = SummariesOption.DoNotExport
