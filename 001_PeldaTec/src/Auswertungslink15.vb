@@ -224,7 +224,7 @@ Partial Public Class Auswertungslink15
         ' The name is export folder + alias (with "/" and "." turned into "_") + "_" + timestamp.
         ' Now.ToString in dd.MM.yyyy HH:mm:ss form becomes ddMMyyyy_HHmmss. The folder value is
         ' concatenated directly, so it must end with a path separator.
-        strPFad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink15'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        strPFad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink15'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
 
         Dim export As New Telerik.WinControls.Export.GridViewSpreadStreamExport(RadGridView24)
         ' Keeps the two Betrag sum rows set in the designer out of the exported rows.
@@ -247,7 +247,7 @@ Partial Public Class Auswertungslink15
         End If
         ' No extension here: the exporter appends FileExtension, which is why the message below
         ' adds ".csv" itself.
-        strPFad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink15'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        strPFad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink15'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
 
         export.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
         export.FileExtension = "csv"
