@@ -59,7 +59,7 @@ Public Class Auswertungslink17
         ' become "_" so they cannot add folders or a false extension. In the timestamp, spaces
         ' become "_" and dots and colons are dropped: the time 14:07:09 becomes 140709.
         Dim va As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") &
-            Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink17'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+            Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink17'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
         Dim excelExport As GridViewSpreadStreamExport = New GridViewSpreadStreamExport(RadGridView26)
         excelExport.ExportVisualSettings = True
         excelExport.RunExport(va, New SpreadStreamExportRenderer())
@@ -78,7 +78,7 @@ Public Class Auswertungslink17
         ' No extension here, because the exporter appends FileExtension itself; the message
         ' therefore adds ".csv" on its own.
         computerPath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") &
-            Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink17'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+            Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink17'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         export.SummariesExportOption = SummariesOption.ExportAll
         export.FileExtension = "csv"
         export.Encoding = New System.Text.UTF8Encoding
