@@ -52,7 +52,7 @@ Public Class Auswertungslink18
         ' without one. Slashes and dots in the alias become underscores, so "Beiträge 1/2.x" gives
         ' "Beiträge 1_2_x". In the timestamp, spaces become underscores and dots and colons are
         ' dropped.
-        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink18'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".xlsx"
+        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink18'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") + ".xlsx"
 
         Dim exporter As New GridViewSpreadStreamExport(RadGridView27)
         exporter.ExportVisualSettings = True
@@ -70,7 +70,7 @@ Public Class Auswertungslink18
         End If
         ' No extension here: the exporter appends FileExtension, which is why the message adds
         ' ".csv".
-        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink18'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink18'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         ' The CSV holds only data rows, without the fee totals.
         exportToCSV.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
         exportToCSV.FileExtension = "csv"
