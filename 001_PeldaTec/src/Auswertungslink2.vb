@@ -72,7 +72,7 @@ Public Class Auswertungslink2
             System.IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         End If
         Dim docpath As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink2'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" &
-                            Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+                            Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
         Dim exportAsXlsx As New GridViewSpreadStreamExport(RadGridView11)
         exportAsXlsx.ExportVisualSettings = True
         exportAsXlsx.RunExport(docpath, New SpreadStreamExportRenderer())
@@ -88,7 +88,7 @@ Public Class Auswertungslink2
             System.IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         End If
         fileName = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink2'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" &
-                                       Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+                                       Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         exporter.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.ExportAll
         exporter.FileExtension = "csv"
         exporter.Encoding = New System.Text.UTF8Encoding
