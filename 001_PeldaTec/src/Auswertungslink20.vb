@@ -62,7 +62,7 @@ Public Class Auswertungslink20
         ' File name is the export folder plus the alias with "/" and "." turned into "_", then "_"
         ' and the current time with spaces as "_" and dots and colons dropped, so 14:07:09 becomes
         ' 140709. The folder value is joined without a separator, so it must end with one.
-        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink20'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink20'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
         Dim exporter As New Telerik.WinControls.Export.GridViewSpreadStreamExport(RadGridView29)
         ' Carries the grid's visual settings, such as the gray header color, into the workbook.
         exporter.ExportVisualSettings = True
@@ -85,7 +85,7 @@ Public Class Auswertungslink20
 
         ' The path has no extension here; FileExtension adds it, which is why the message appends
         ' ".csv".
-        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink20'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink20'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         ' Includes the top and bottom sum rows in the file.
         exporter.SummariesExportOption = SummariesOption.ExportAll
         exporter.FileExtension = "csv"
