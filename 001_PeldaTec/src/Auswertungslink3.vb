@@ -88,7 +88,7 @@ Public Class Auswertungslink3
         ' in the alias become underscores, so they create no subfolder or extra extension. The
         ' timestamp keeps only its digits and one underscore: spaces become underscores and dots
         ' and colons are dropped, so "dd.MM.yyyy HH:mm:ss" yields "ddMMyyyy_HHmmss".
-        Dim fileNameXLSX As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink3'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        Dim fileNameXLSX As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink3'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
 
         Dim exporter As New Telerik.WinControls.Export.GridViewSpreadStreamExport(RadGridView12)
 
@@ -111,7 +111,7 @@ Public Class Auswertungslink3
 
         ' Built like the XLSX name but without an extension. The exporter adds it from
         ' FileExtension, which is why the message appends ".csv".
-        Dim filenameCSV As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink3'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        Dim filenameCSV As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink3'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         ' Leaves out the top and bottom sum rows, so the file holds only data rows.
         exporter.SummariesExportOption = Export.SummariesOption.DoNotExport
         exporter.FileExtension = "csv"
