@@ -113,7 +113,7 @@ Public Class Auswertungslink5
         ' the current time with spaces as "_" and dots and colons dropped, so "dd.MM.yyyy
         ' HH:mm:ss" becomes "ddMMyyyy_HHmmss". docpath is joined without a separator, so it must
         ' end with one.
-        objFileStream = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink5'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", "") + ".xlsx"
+        objFileStream = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink5'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", ""), "/", "") + ".xlsx"
         exporter = New GridViewSpreadStreamExport(RadGridView14)
         exporter.ExportVisualSettings = True
         renderer = New SpreadStreamExportRenderer()
@@ -130,7 +130,7 @@ Public Class Auswertungslink5
         If System.IO.Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) = False Then
             System.IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         End If
-        objFileStream = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink5'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", "")
+        objFileStream = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink5'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", ""), "/", "")
         ' Summary rows are left out so the CSV holds only member rows.
         objExporter.SummariesExportOption = SummariesOption.DoNotExport
         ' The exporter appends the extension, so the message adds ".csv" itself.
