@@ -57,7 +57,7 @@ Public Class Auswertungslink6
         ' with a backslash. Slashes and dots in the alias become underscores. The timestamp
         ' follows the current culture with spaces, dots and colons stripped, so each export gets a
         ' fresh file name.
-        Dim filePath As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", "") & ".xlsx"
+        Dim filePath As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
 
         ' Der Pfad in dem sich die Excel-Datei befindet
         Dim exporter = New GridViewSpreadStreamExport(RadGridView15)
@@ -80,7 +80,7 @@ Public Class Auswertungslink6
         If Not Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         ' This is the same name as the XLSX export but without an extension. FileExtension is set
         ' to csv, and the message appends ".csv" itself.
-        Dim filePath As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", "")
+        Dim filePath As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", ""), "/", "")
         ' The top total row is left out, so the CSV holds only data rows.
         exporter.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
         exporter.FileExtension = "csv"
