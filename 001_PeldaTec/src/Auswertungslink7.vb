@@ -63,7 +63,7 @@ Public Class Auswertungslink7
         ' The docpath value is joined without a separator, so it must end with one. Slashes and
         ' dots in the alias become "_", and spaces become "_" in the culture-dependent
         ' Now.ToString while dots and colons are removed.
-        Dim dateiname = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink7'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        Dim dateiname = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink7'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
         Dim exportfile = New Telerik.WinControls.Export.GridViewSpreadStreamExport(RadGridView16)
         exportfile.ExportVisualSettings = True
         exportfile.RunExport(dateiname, New Telerik.WinControls.Export.SpreadStreamExportRenderer())
@@ -83,7 +83,7 @@ Public Class Auswertungslink7
         End If
         ' No extension here: the exporter appends FileExtension, so the file ends in ".csv", which
         ' the message below adds to match.
-        Dim dateiname = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink7'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        Dim dateiname = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink7'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         ' The revenue total rows at the top and bottom are left out, so the CSV holds only data
         ' rows.
         exporter.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
