@@ -63,7 +63,7 @@ Public Class Auswertungslink8
         ' The configured export path is joined without a separator, so it must end with one.
         ' Slashes and dots in the alias become underscores. The timestamp follows the current
         ' culture: dd.MM.yyyy HH:mm:ss becomes ddMMyyyy_HHmmss.
-        url = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink8'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        url = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink8'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
 
         Dim Export = New GridViewSpreadStreamExport((Me.RadGridView17))
         Export.ExportVisualSettings = True
@@ -82,7 +82,7 @@ Public Class Auswertungslink8
         If Not System.IO.Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then System.IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         ' The name carries no extension here; the exporter adds it from FileExtension, so the
         ' message appends ".csv" by hand.
-        url = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink8'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        url = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink8'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         ' Unlike the Excel export, the Beitrag sum rows are left out, so the CSV holds only data
         ' rows.
         exporter.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
