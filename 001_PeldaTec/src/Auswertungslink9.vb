@@ -56,7 +56,7 @@ Public Class Auswertungslink9
         ' export folder is joined without a separator, so docpath must end with one.
         Dim Pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(
                oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink9'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" +
-               Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".xlsx"
+               Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") + ".xlsx"
 
         Dim exporter As New GridViewSpreadStreamExport(RadGridView18)
 
@@ -74,7 +74,7 @@ Public Class Auswertungslink9
         ' to match.
         Dim Target = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(
 oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Auswertungslink9'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" +
-Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         ' Writes the top and bottom Beitrag total rows into the file as well.
         ctd.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.ExportAll
         ctd.FileExtension = "csv"
