@@ -25,7 +25,7 @@ Public Class Bankimport
         Try
 
             Dim pathin As String = fileName
-            Dim pathout As String = Replace(System.Configuration.ConfigurationManager.AppSettings("Clientpfad"), "peldatec.ini", "peldatec_tmp") & "_" & Replace(Replace(Replace(Now.ToString(), ".", ""), " ", "_"), ":", "") & ".STA"
+            Dim pathout As String = Replace(System.Configuration.ConfigurationManager.AppSettings("Clientpfad"), "peldatec.ini", "peldatec_tmp") & "_" & Replace(Replace(Replace(Replace(Now.ToString(), ".", ""), " ", "_"), ":", ""), "/", "") & ".STA"
             Dim strSQL As String
             Dim strSQL_K As String = ""
             AntwortDB_Change_Kontakt = ""
@@ -476,7 +476,7 @@ Ende:
         Dim lfd_offen As Integer = 0
 
         pathin = fileName
-        Dim pathout As String = Replace(System.Configuration.ConfigurationManager.AppSettings("Clientpfad"), "peldatec.ini", "peldatec_tmp") & "_" & Replace(Replace(Replace(Now.ToString(), ".", ""), " ", "_"), ":", "") & ".STA"
+        Dim pathout As String = Replace(System.Configuration.ConfigurationManager.AppSettings("Clientpfad"), "peldatec.ini", "peldatec_tmp") & "_" & Replace(Replace(Replace(Replace(Now.ToString(), ".", ""), " ", "_"), ":", ""), "/", "") & ".STA"
         Dim strSQL As String
         Dim Antwort As String = ""
         Dim Antwortlinie As String = ""
