@@ -1588,7 +1588,7 @@ checkende:
 
         filepath = filepath1
         'Now Datetostring umwandeln
-        vglpath = "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        vglpath = "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         If InStr(UCase(filepath), ".JPG") > 0 Then
             filepath = Left(filepath, Len(filepath) - 4) & ".jpg"
         Else
@@ -1831,7 +1831,7 @@ checkende:
         'Temp wird verwendet
         filepath = filepath1
         'Now Datetostring umwandeln
-        vglpath = "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        vglpath = "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         If InStr(UCase(filepath), ".JPG") > 0 Then
             filepath = Left(filepath, Len(filepath) - 4) & ".jpg"
         Else
