@@ -186,7 +186,7 @@ Partial Public Class Einstellungslink10
         ' The folder path is joined with no separator, so docpath must end with one. In the alias,
         ' "/" and "." become "_". In the time stamp, spaces become "_" and dots and colons are
         ' dropped, so 12:07:09 becomes 120709.
-        Dim strDespath As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink10'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        Dim strDespath As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink10'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
         Dim export As New Telerik.WinControls.Export.GridViewSpreadStreamExport(RadGridView12)
         ' if the export options are set to true, the export result will contain 
         ' the visual settings for the Fonts, Colors and Borders
@@ -208,7 +208,7 @@ Partial Public Class Einstellungslink10
 
         ' The name is built the same way as for XLSX but without an extension. FileExtension
         ' supplies "csv", which is why the message appends ".csv".
-        strDespath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink10'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        strDespath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink10'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         export.SummariesExportOption = Export.SummariesOption.ExportAll
         export.FileExtension = "csv"
         export.Encoding = New System.Text.UTF8Encoding
