@@ -206,7 +206,7 @@ Public Class Einstellungslink12
         ' The file name is docpath directly followed by the alias, so docpath must end with a path
         ' separator. In the alias "/" and "." become "_". In the timestamp spaces become "_" and
         ' dots and colons are removed, e.g. "dd.MM.yyyy HH:mm:ss" gives "ddMMyyyy_HHmmss".
-        DateiStr = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink12'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(DateAndTime.Now.ToString, " ", "_"), ".", ""), ":", "") + ".xlsx"
+        DateiStr = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink12'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(DateAndTime.Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") + ".xlsx"
 
         Dim exporter As New Telerik.WinControls.Export.GridViewSpreadStreamExport(RadGridView14)
         exporter.ExportVisualSettings = True
@@ -229,7 +229,7 @@ Public Class Einstellungslink12
 
         ' No extension is added here; the exporter gets FileExtension "csv", and the message adds
         ' ".csv" to match.
-        DateiStr = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink12'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(DateAndTime.Now.ToString, " ", "_"), ".", ""), ":", "")
+        DateiStr = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink12'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(DateAndTime.Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
 
         ' Summary rows are left out of the CSV.
         exporter.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
