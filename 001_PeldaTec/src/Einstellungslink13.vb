@@ -206,7 +206,7 @@ Public Class Einstellungslink13
         ' docpath is joined without a separator, so the configured path must end with a backslash.
         ' In the timestamp, spaces become underscores and dots and colons are removed, so its form
         ' depends on the current culture's date format.
-        fileExportedTo = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink13'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", "") & ".xlsx"
+        fileExportedTo = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink13'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
 
         exporter_XLSX.ExportVisualSettings = True
         exporter_XLSX.RunExport(fileExportedTo, New SpreadStreamExportRenderer())
@@ -229,7 +229,7 @@ Public Class Einstellungslink13
 
         ' The path has no extension here; FileExtension adds "csv", which is why the message
         ' appends ".csv".
-        fileExportedTo = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink13'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", "")
+        fileExportedTo = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink13'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", ""), "/", "")
         exporter_CSV.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
         exporter_CSV.FileExtension = "csv"
         exporter_CSV.Encoding = New System.Text.UTF8Encoding
