@@ -194,7 +194,7 @@ Public Class Einstellungslink14
         End If
         ' In the alias, "/" and "." become "_". In the time stamp, spaces become "_" and "." and
         ' ":" are removed, e.g. "14:03:07" becomes "140307".
-        Dim strPFAD As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink14'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        Dim strPFAD As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink14'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
         Dim gvSpreadExport As GridViewSpreadStreamExport = New GridViewSpreadStreamExport(RadGridView16)
         gvSpreadExport.ExportVisualSettings = True
         gvSpreadExport.RunExport(strPFAD, New SpreadStreamExportRenderer())
@@ -210,7 +210,7 @@ Public Class Einstellungslink14
         End If
         ' No extension is added here. The exporter appends FileExtension, which is why the message
         ' adds ".csv".
-        Dim strPFAD As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink14'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        Dim strPFAD As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink14'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         gridExportCSV.SummariesExportOption = SummariesOption.DoNotExport
         gridExportCSV.FileExtension = "csv"
         gridExportCSV.Encoding = New System.Text.UTF8Encoding
@@ -274,7 +274,7 @@ Public Class Einstellungslink14
                 For iFile = 0 To iFiles - 1
                     strFilena = arrFiles(iFile)
                     Me.Cursor = Cursors.WaitCursor
-                    strDateipfad = "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+                    strDateipfad = "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
                     ' ".DOCX" is tested first because ".DOC" also matches it. Only the case of the
                     ' extension changes, e.g. "C:\a\Plan.DOCX" becomes "C:\a\Plan.docx".
                     If InStr(UCase(strFilena), ".DOCX") > 0 Then
