@@ -113,7 +113,7 @@ Public Class Einstellungslink2
         ' Name is docpath, then the alias with "/" and "." turned into "_", then "_" and the
         ' current time with spaces turned into "_" and dots and colons removed. docpath is joined
         ' without a separator, so it must end with one.
-        exportFile = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink2'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & (Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")) & ".xlsx"
+        exportFile = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink2'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & (Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")) & ".xlsx"
         Dim staticExporter As New GridViewSpreadStreamExport(RadGridView3)
         staticExporter.ExportVisualSettings = True
         staticExporter.RunExport(exportFile, New SpreadStreamExportRenderer())
@@ -132,7 +132,7 @@ Public Class Einstellungslink2
         End If
         ' There is no extension here. ExportToCSV appends FileExtension, which is why the message
         ' adds ".csv".
-        exportFile = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink2'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & (Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""))
+        exportFile = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink2'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & (Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", ""))
 
         exportToCSV.SummariesExportOption = SummariesOption.DoNotExport
         exportToCSV.FileExtension = "csv"
