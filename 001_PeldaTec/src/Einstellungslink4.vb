@@ -118,7 +118,7 @@ Public Class Einstellungslink4
 
         ' The docpath is concatenated directly, so it must end with a separator. In the time text,
         ' spaces become "_" and dots and colons are dropped, e.g. 14:07:09 becomes 140709.
-        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink4'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(DateAndTime.Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink4'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(DateAndTime.Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
         Dim spreadExport As New GridViewSpreadStreamExport(RadGridView6)
         spreadExport.ExportVisualSettings = True
         spreadExport.RunExport(pfad, New SpreadStreamExportRenderer())
@@ -136,7 +136,7 @@ Public Class Einstellungslink4
 
         ' No extension here; FileExtension makes the exporter append ".csv", which is why the
         ' message adds it.
-        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink4'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(DateAndTime.Now.ToString, " ", "_"), ".", ""), ":", "")
+        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink4'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(DateAndTime.Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         csvExport.SummariesExportOption = SummariesOption.ExportAll
         csvExport.FileExtension = "csv"
         csvExport.Encoding = New System.Text.UTF8Encoding()
