@@ -135,7 +135,7 @@ Public Class Einstellungslink5
         Path = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & _
                Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink5'", "Alias_Inhalt"), "/", "_"), ".", "_") & _
                "_" & _
-               Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+               Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
 
 
         Dim exporter As New Telerik.WinControls.Export.GridViewSpreadStreamExport(RadGridView7)
@@ -163,7 +163,7 @@ Public Class Einstellungslink5
         Path = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & _
                Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink5'", "Alias_Inhalt"), "/", "_"), ".", "_") & _
                "_" & _
-               Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+               Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
 
         exporter.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
         exporter.FileExtension = "csv"
