@@ -105,7 +105,7 @@ Public Class Einstellungslink6
 
         ' The export folder is concatenated without a separator, so docpath must end with one. The
         ' time part drops dots and colons, so 13:45:10 becomes 134510.
-        FilenameString = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", "") + ".xlsx"
+        FilenameString = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", ""), "/", "") + ".xlsx"
 
         Dim spreadExporter As GridViewSpreadStreamExport = New GridViewSpreadStreamExport(RadGridView8)
         spreadExporter.ExportVisualSettings = True
@@ -127,7 +127,7 @@ Public Class Einstellungslink6
 
         ' No extension here, because the CSV exporter appends FileExtension. The message adds
         ' ".csv" to match.
-        strZahlungen = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", "")
+        strZahlungen = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString(), " ", "_"), ".", ""), ":", ""), "/", "")
         export.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
         export.FileExtension = "csv"
         export.Encoding = New System.Text.UTF8Encoding()
