@@ -125,7 +125,7 @@ Public Class Einstellungslink7
         ' docpath is joined without a separator, so it must end with one. In the timestamp, spaces
         ' become "_" and dots and colons are dropped, so a "dd.MM.yyyy HH:mm:ss" culture gives
         ' "ddMMyyyy_HHmmss".
-        fileName = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink7'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        fileName = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink7'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".xlsx"
 
 
         Dim exporter As GridViewSpreadStreamExport = New GridViewSpreadStreamExport(Me.RadGridView9)
@@ -147,7 +147,7 @@ Public Class Einstellungslink7
 
         ' There is no extension here because the exporter appends FileExtension. The message below
         ' adds ".csv" itself.
-        fileName = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink7'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        fileName = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink7'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         exporter.SummariesExportOption = SummariesOption.DoNotExport
         exporter.FileExtension = "csv"
         ' The parameterless UTF8Encoding writes no byte order mark.
