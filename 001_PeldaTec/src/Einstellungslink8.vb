@@ -107,7 +107,7 @@ Public Class Einstellungslink8
         ' The export path is joined without a separator, so the configured path must end with one.
         ' "/" and "." in the alias become "_". The timestamp loses its dots and colons and has its
         ' space replaced, so "dd.MM.yyyy HH:mm:ss" becomes "ddMMyyyy_HHmmss".
-        docpath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink8'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".xlsx"
+        docpath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink8'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") + ".xlsx"
 
         Dim SpreadStreamExport As Telerik.WinControls.Export.GridViewSpreadStreamExport = New Telerik.WinControls.Export.GridViewSpreadStreamExport(Me.RadGridView10)
         SpreadStreamExport.ExportVisualSettings = True
@@ -127,7 +127,7 @@ Public Class Einstellungslink8
         End If
         ' There is no extension here because ExportToCSV appends FileExtension. The message below
         ' adds ".csv" to match.
-        docpath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink8'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        docpath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink8'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         Export.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
         Export.FileExtension = "csv"
         Export.Encoding = New System.Text.UTF8Encoding
