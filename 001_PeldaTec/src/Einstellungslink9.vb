@@ -94,7 +94,7 @@ Public Class Einstellungslink9
         End If
         ' The export folder and alias are joined directly, so docpath must end with a path
         ' separator. Spaces in the timestamp become underscores and dots and colons are dropped.
-        Dim exportFilePath As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink9'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".xlsx"
+        Dim exportFilePath As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink9'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") + ".xlsx"
         Dim spreadExport As GridViewSpreadStreamExport = New GridViewSpreadStreamExport(RadGridView11)
         spreadExport.ExportVisualSettings = True
         spreadExport.RunExport(exportFilePath, New SpreadStreamExportRenderer())
@@ -110,7 +110,7 @@ Public Class Einstellungslink9
             System.IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         End If
         ' No extension here; FileExtension appends "csv", which is why the message adds ".csv".
-        filepath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink9'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        filepath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Einstellungslink9'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "")
         export.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
         export.FileExtension = "csv"
         export.Encoding = New System.Text.UTF8Encoding()
