@@ -381,10 +381,10 @@ Partial Public Class Kontakte
         ' into "_" and dots and colons removed, and the extension is written in lower case. The
         ' timestamp format follows the current culture. A culture pattern "dd.MM.yyyy HH:mm:ss"
         ' becomes "ddMMyyyy_HHmmss".
-        Komplette_Dateiname = Replace(Komplette_Dateiname, ".pdf", "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".pdf")
-        Komplette_Dateiname = Replace(Komplette_Dateiname, ".PDF", "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".pdf")
-        Komplette_Dateiname = Replace(Komplette_Dateiname, ".jpg", "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".jpg")
-        Komplette_Dateiname = Replace(Komplette_Dateiname, ".JPG", "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".jpg")
+        Komplette_Dateiname = Replace(Komplette_Dateiname, ".pdf", "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".pdf")
+        Komplette_Dateiname = Replace(Komplette_Dateiname, ".PDF", "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".pdf")
+        Komplette_Dateiname = Replace(Komplette_Dateiname, ".jpg", "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".jpg")
+        Komplette_Dateiname = Replace(Komplette_Dateiname, ".JPG", "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "") & ".jpg")
 
         ' RenameFile takes a bare name rather than a path, which is why only the last path segment
         ' is used. Two imports with the same name differ only when the timestamps differ.
