@@ -505,4 +505,22 @@ Public Class AdministrationTests
     Private Function OpenList(n As Integer) As Form
         Return Open("Auswertungslink" & n, parent:="Auswertungen")
     End Function
+
+    <Fact>
+    Public Sub Benutzer_exports_the_users_without_their_passwords()
+        Dim folder = Path.Combine(Path.GetTempPath(), "benutzer-pw-" & _tag) & "/"
+        Dim exportpfad = Setting("docpath", "Exportpfad")
+        Dim password = Convert.ToString(Execute("SELECT Passwort FROM Benutzerverwaltung WHERE Benutzername='admin'"))
+        Dim window = Open("Benutzer")
+        Try
+            SetSetting("docpath", "Exportpfad", folder)
+            Dialogs(Sub() Click(window, "RadMenuItem3"))
+            Dim lines = IO.File.ReadAllLines(Directory.GetFiles(folder, "Benutzer_*.csv").Single())
+            Assert.Contains(lines, Function(l) l.Contains("admin"))
+            Assert.DoesNotContain(lines, Function(l) l.Contains(password))
+        Finally
+            SetSetting("docpath", "Exportpfad", exportpfad)
+            If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        End Try
+    End Sub
 End Class

@@ -577,6 +577,57 @@ Public Class InvoiceTests
             End Using
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Leaving_the_unchanged_date_box_keeps_the_date_of_the_positions()
+        Dim id = NewContact("Datum-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Dim yy = Now.ToString("yy", CultureInfo.InvariantCulture)
+        Dim stored = Today.AddDays(-40)
+        NewInvoice(id, "0", yy & "000331", "Umbau")
+        Execute("UPDATE Rechnungen SET Datum=@p1 WHERE KontaktID=@p0", id, stored)
+        Dim kontakte = OpenInvoices(id)
+        Try
+            Dim script As New InvoiceScript()
+            script.Steps("Rechnungserfassung") =
+                Sub(f)
+                    DatabaseTestUi.Invoke(f, "RadDateTimePicker1_ValueChanged", Nothing, EventArgs.Empty)
+                    Item(f, "RadMenuItem1").PerformClick()
+                End Sub
+            script.Run(Sub() ClickCell(InvoiceGrid(kontakte), ListRow(kontakte, yy & "000331"), "Ändern"))
+            Assert.DoesNotContain(script.Shown, Function(t) t.EndsWith("Das Datum wurde geändert!"))
+            Assert.Equal("2", Scalar("SELECT COUNT(*) FROM Rechnungen WHERE KontaktID=@p0 AND Datum=@p1", id, stored))
+        Finally
+            kontakte.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Ctrl_V_inserts_the_article_after_the_selected_position()
+        Dim id = NewContact("Einfuegen-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Dim article = "77" & CStr(New Random().Next(10000, 99999))
+        NewArticle(article, "Montage", 80D, 60D, 19D)
+        Dim yy = Now.ToString("yy", CultureInfo.InvariantCulture)
+        NewInvoice(id, "0", yy & "000341", "Umbau")
+        Dim kontakte = OpenInvoices(id)
+        Try
+            Dim script As New InvoiceScript()
+            script.Steps("Rechnungserfassung") =
+                Sub(f)
+                    Dim articles = DirectCast(DatabaseTestUi.Part(f, "Artikel_Nr"), RadDropDownList)
+                    articles.SelectedIndex = articles.Items.IndexOf(articles.Items.First(Function(i) Convert.ToString(i.Value) = article))
+                    DatabaseTestUi.Part(f, "Menge").Text = "1"
+                    ' The second and last position is selected: the new one goes after it.
+                    Dim grid = DirectCast(DatabaseTestUi.Part(f, "DataGridView1"), RadGridView)
+                    grid.CurrentRow = grid.Rows(1)
+                    DatabaseTestUi.Invoke(f, "DataGridView1_KeyDown", grid, New KeyEventArgs(Keys.Control Or Keys.V))
+                    Item(f, "RadMenuItem1").PerformClick()
+                End Sub
+            script.Run(Sub() ClickCell(InvoiceGrid(kontakte), ListRow(kontakte, yy & "000341"), "Ändern"))
+            Assert.Equal("30000", Scalar("SELECT PosNR FROM Rechnungen WHERE KontaktID=@p0 AND `Artikel-Nr`=@p1", id, article))
+        Finally
+            kontakte.Close()
+        End Try
+    End Sub
 End Class
 
 ''' <summary>
