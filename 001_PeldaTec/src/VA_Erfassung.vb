@@ -351,6 +351,10 @@ Public Class VA_Erfassung
         VBrutto = oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & Artikel_Nr.SelectedValue & "'", "Nettobetrag")
         Vmwst = oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & Artikel_Nr.SelectedValue & "'", "MWST")
         Veranstext = ""
+        If Not IsNumeric(Trim(Menge.Text)) Then
+            RadMessageBox.Show("Bitte eine gültige Menge eingeben!", "Information")
+            Exit Sub
+        End If
         VSumnetto = Vnetto * CType(Trim(Menge.Text), Double)
         preis1 = VSumnetto + (VSumnetto * Vmwst / 100)
         Vmglg = oDBClasses.feldreadMySQL("Mitgliedsbeitraege", "KontaktID", "'" & MainForm1.KontaktNr & "'", "Status")
