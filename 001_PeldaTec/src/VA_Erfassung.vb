@@ -454,4 +454,11 @@ Public Class VA_Erfassung
         Label1.Text = DS_Counttext1
         Label1.Refresh()
     End Sub
+
+    Private Sub VA_Erfassung_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        If oleConn1 IsNot Nothing Then
+            oleConn1.Dispose()
+            oleConn1 = Nothing
+        End If
+    End Sub
 End Class
