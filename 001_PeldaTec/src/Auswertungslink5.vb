@@ -175,4 +175,11 @@ Public Class Auswertungslink5
         e.CellElement.Padding = New System.Windows.Forms.Padding(5, 0, 5, 0)
     End Sub
 
+    Private Sub Auswertungslink5_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        If oleConn1 IsNot Nothing Then
+            oleConn1.Dispose()
+            oleConn1 = Nothing
+        End If
+    End Sub
+
 End Class
