@@ -1184,4 +1184,11 @@ Public Class Webimport
 
     End Sub
 
+    Private Sub Webimport_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        If oleConn1 IsNot Nothing Then
+            oleConn1.Dispose()
+            oleConn1 = Nothing
+        End If
+    End Sub
+
 End Class
