@@ -1132,4 +1132,11 @@ EndLoad:
         Me.Cursor = Cursors.Default
     End Sub
 
+    Private Sub Kontakte_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        If oleConn1 IsNot Nothing Then
+            oleConn1.Dispose()
+            oleConn1 = Nothing
+        End If
+    End Sub
+
 End Class
