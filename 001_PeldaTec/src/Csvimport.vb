@@ -152,14 +152,10 @@ Public Class Csvimport
                 Try
                     cmd.ExecuteNonQuery()
                 Catch exRow As Exception
-                    err = err & exRow.Message
+                    err = err & exRow.Message & vbCrLf
                 Finally
                     cmd.Dispose()
                 End Try
-                If err <> "" Then
-                    err = err & vbCrLf
-                Else
-                End If
 
             Next
 
