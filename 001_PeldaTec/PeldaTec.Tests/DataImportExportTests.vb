@@ -93,6 +93,24 @@ Public Class MasterDataCsvImportTests
             File.Copy(f, f.Replace(source, target))
         Next
     End Sub
+
+    <Fact>
+    Public Sub A_row_with_a_date_that_cannot_be_read_does_not_stop_the_rows_after_it()
+        Dim file = Path.Combine(Path.GetTempPath(), "peldatec-kontakte-" & Guid.NewGuid().ToString("N") & ".csv")
+        IO.File.WriteAllLines(file, {"KontaktID;Kontoinhaber;IBAN;Mandat_vom",
+                                     "0;Ilse Stammdatenimport;DE02120300000000202051;31.02.2021",
+                                     "0;Jan Stammdatenimport;DE02120300000000202051;07.03.2021"})
+        Try
+            Dim run = Import("Bankdaten", file)
+
+            Assert.StartsWith("Datensätze bearbeitet: 2" & vbCrLf, run.Result)
+            Assert.Equal(0L, Execute("SELECT COUNT(*) FROM Bankdaten WHERE Kontoinhaber='Ilse Stammdatenimport'"))
+            Assert.Equal(New Date(2021, 3, 7), Convert.ToDateTime(Execute("SELECT Mandat_vom FROM Bankdaten WHERE Kontoinhaber='Jan Stammdatenimport'")))
+        Finally
+            IO.File.Delete(file)
+            Execute("DELETE FROM Bankdaten WHERE Kontoinhaber LIKE '% Stammdatenimport'")
+        End Try
+    End Sub
 End Class
 
 ''' <summary>„DB-Migration": a table of a SQL Server database into the same table of PELDATEC.</summary>
@@ -387,4 +405,31 @@ Public Class ArticleImportExportTests
         End Using
         Return lines
     End Function
+
+    <Fact>
+    Public Sub A_manufacturer_with_a_comma_keeps_the_columns_of_the_sync_table()
+        ImportArticles()
+        Execute("UPDATE Artikel SET Hersteller='Beispiel, Nord AG' WHERE ArtNr=1000101")
+
+        ExportToShopify("", True)
+
+        Dim notebook = Rows("SELECT * FROM shopify_import_article WHERE VariantSku='WO1000101'")
+        Assert.Equal(1, notebook.Rows.Count)
+        Assert.Equal("Beispiel, Nord AG", notebook.Rows(0)("Vendor").ToString())
+        Assert.Equal(CDec(Math.Round(Math.Round(649 * 1.18, 1) * 1.19, 1)), Convert.ToDecimal(notebook.Rows(0)("VariantPrice")))
+    End Sub
+
+    <Fact>
+    Public Sub A_price_of_a_thousand_or_more_with_a_thousands_dot_is_imported()
+        ImportArticles()
+        ' The price list as downloaded, with the notebook at 1.649,00 EUR.
+        Dim list = "DATA/Export/Wortmann/productcatalog.csv"
+        Dim lines = File.ReadAllLines(list)
+        File.WriteAllLines(list, {lines(0), lines(1).Replace(";""649,00"";", ";""1.649,00"";")})
+        Execute("DELETE FROM Artikelimport")
+
+        DatabaseTestUi.Invoke(DatabaseTestUi.DefaultForm("Wortmannimport"), "Wortmann")
+
+        Assert.Equal(1649.0, Convert.ToDouble(Article("WO1000101")("EKPREIS")), 3)
+    End Sub
 End Class
