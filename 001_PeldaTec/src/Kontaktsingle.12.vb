@@ -217,7 +217,7 @@ Partial Public Class Kontaktsingle
         Fehler = ""
         grid1 = New DataTable
 
-        SqlTxt5 = "SELECT * FROM Rechnungsliste Where KontaktID=" & RadTextBox22.Text & " ORDER BY RENR DESC "
+        SqlTxt5 = "SELECT * FROM Rechnungsliste Where KontaktID='" & RadTextBox22.Text.Replace("\", "\\").Replace("'", "''") & "' ORDER BY RENR DESC "
         SqlTxt5 = Report5OutputEnvironment.InvoiceListQuery(SqlTxt5)
 
 
