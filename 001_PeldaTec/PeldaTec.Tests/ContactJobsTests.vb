@@ -900,4 +900,23 @@ Public Class ContactJobsTests
         Assert.Contains(late, ids)
     End Sub
 
+    <Fact>
+    Public Sub Aendern_opens_the_bank_details_of_a_contact_that_is_no_longer_active()
+        Dim id = Contact("Herr", "Bruno", Unique("Bankdaten"))
+        Dim kontakte = OpenContact(id)
+        Click(kontakte, "RadMenuItem1")
+        Dim grid = DirectCast(DatabaseTestUi.Part(kontakte, "RadGridView3"), RadGridView)
+        Assert.Empty(Answering(Sub() ClickCell(grid, Nothing, "")))
+        Execute("UPDATE Kontaktliste SET Status='inaktiv' WHERE id=@p0", id)
+
+        Dim steps As New Dictionary(Of String, Action(Of Form)) From {
+            {"Editform1", Sub(f)
+                              DatabaseTestUi.AllControls(f).First(Function(c) c.Name = "IBAN").Text = "DE02120300000000202051"
+                              DirectCast(DatabaseTestUi.AllControls(f).First(Function(c) c.Name = "But_OK"), Button).PerformClick()
+                          End Sub}}
+        Dim shown = Answering(Sub() ClickCell(grid, grid.Rows(0), "Ändern"), steps:=steps)
+        Assert.True(steps.Count = 0, String.Join(" | ", shown))
+        Assert.Equal("DE02120300000000202051", Execute("SELECT IBAN FROM Bankdaten WHERE KontaktID=@p0", id).ToString())
+    End Sub
+
 End Class

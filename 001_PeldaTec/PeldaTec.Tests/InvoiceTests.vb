@@ -628,6 +628,32 @@ Public Class InvoiceTests
             kontakte.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub The_single_contact_window_books_a_new_invoice_at_the_price_of_the_article_it_names()
+        Dim id = NewContact("Einzel-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        If Scalar("SELECT COUNT(*) FROM Artikel WHERE ArtNr=9999999") = "0" Then NewArticle("9999999", "Auftrag", 0D, 0D, 19D)
+        Dim price = Execute("SELECT `VK-Preis` FROM Artikel WHERE ArtNr=9999999")
+        Execute("UPDATE Artikel SET `VK-Preis`=80 WHERE ArtNr=9999999")
+        _main.Kontaktbearbeitung = id
+        Try
+            Dim script As New InvoiceScript()
+            script.Answers.Enqueue("J")
+            script.Inputs.Enqueue("Einzelauftrag")
+            script.Steps("Kontaktsingle") = Sub(f)
+                                                Item(f, "RadMenuItem10").PerformClick()
+                                                ClickCell(InvoiceGrid(f), Nothing, "Projekt")
+                                                f.Close()
+                                            End Sub
+            script.Run(Sub() DirectCast(DatabaseTestUi.DefaultForm("Kontaktsingle"), Form).ShowDialog())
+            Dim stored = Rows("SELECT `Artikel-Nr`, Einzelpreis FROM Rechnungen WHERE KontaktID=@p0", id)
+            Assert.True(stored.Rows.Count = 1, String.Join(" | ", script.Shown))
+            Assert.Equal("9999999", stored.Rows(0)("Artikel-Nr").ToString())
+            Assert.Equal(80.0, Convert.ToDouble(stored.Rows(0)("Einzelpreis")), 2)
+        Finally
+            Execute("UPDATE Artikel SET `VK-Preis`=@p0 WHERE ArtNr=9999999", price)
+        End Try
+    End Sub
 End Class
 
 ''' <summary>
