@@ -10,11 +10,10 @@ Public Class FilterBox
 
     Public Overloads Function ShowDialog(ByVal TitleText As String, ByVal PromptText As String, ByVal DefaultText As String, ByRef EnteredText As String, ByVal BlankValid As Boolean) As DialogResult
         oleConn1 = Nothing
-        ' Each call opens its own connection, built by replacing the XXX, YYY, ZZZ and PPP
+        ' Each call builds its own connection by replacing the XXX, YYY, ZZZ and PPP
         ' placeholders in the configured string with the server, database, port and password from
         ' the login form.
         oleConn1 = New MySqlConnection(Replace(Replace(Replace(Replace(My.MySettings.Default.PELDATECConnectionString1, "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
-        oleConn1.Open()
         ' Cleared first so that a dialog closed without OK leaves no donation filter from an
         ' earlier call.
         MainForm1.DFilter1 = ""
