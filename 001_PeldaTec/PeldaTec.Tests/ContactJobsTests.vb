@@ -919,4 +919,24 @@ Public Class ContactJobsTests
         Assert.Equal("DE02120300000000202051", Execute("SELECT IBAN FROM Bankdaten WHERE KontaktID=@p0", id).ToString())
     End Sub
 
+    <Fact>
+    Public Sub The_single_contact_window_finds_documents_by_words_typed_after_a_space()
+        Dim id = Contact("Herr", "Arno", Unique("Archiv"))
+        For Each content In {"PROTOKOLL VOM GARTENFEST", "KUCHENSPENDE"}
+            Execute("INSERT Archiv (Datum,Ordnerdatum,Docgruppe,Dateiname,Docid,KontaktID,Inhalt) VALUES(NOW(),'','Allgemein','Protokoll.txt',0,@p0,@p1)", id, content)
+        Next
+        _main.docdigital = True
+        _main.Kontaktbearbeitung = id
+        Dim found = -1
+        Dim steps As New Dictionary(Of String, Action(Of Form)) From {
+            {"Kontaktsingle", Sub(f)
+                                  Item(f, "RadMenuItem3").PerformClick()
+                                  DirectCast(DatabaseTestUi.Part(f, "RadButton9"), Button).PerformClick()
+                                  found = DirectCast(DatabaseTestUi.Part(f, "RadGridView2"), RadGridView).RowCount
+                                  f.Close()
+                              End Sub}}
+        Dim texts = Answering(Sub() DirectCast(DatabaseTestUi.DefaultForm("Kontaktsingle"), Form).ShowDialog(), steps:=steps, inputs:=New Queue(Of String)({" gartenfest"}))
+        Assert.True(steps.Count = 0 AndAlso found = 1, found & ": " & String.Join(" | ", texts))
+    End Sub
+
 End Class
