@@ -463,6 +463,7 @@ Partial Public Class Kontakte
                 System.IO.Directory.CreateDirectory(MainForm1.scanpath)
             End If
             MainForm1.anlagenpath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Kontaktlink8'", "docpath")
+            If MainForm1.anlagenpath = "" Then MainForm1.anlagenpath = MainForm1.vorlagenpath
             If System.IO.Directory.Exists(MainForm1.anlagenpath) = False Then
                 System.IO.Directory.CreateDirectory(MainForm1.anlagenpath)
             End If
