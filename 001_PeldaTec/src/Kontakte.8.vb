@@ -56,9 +56,10 @@ Partial Public Class Kontakte
 
             ' Newest gift first. MySQL sorts NULL dates last in descending order. A new donation
             ' is inserted with a NULL date, so it ends up at the end, where the add handler's
-            ' MoveLast expects it.
+            ' MoveLast expects it. Rows without a date are ordered by ascending id, so the newest
+            ' comes last.
             A = "Select id,KampagnenID,Betrag,Betrag_in_Worten,Bezahlt,Tag_der_Zuwendung,SpendenzweckID,EinrichtungID,ZahlungsmethodeID,SpendenartID,Kontoinhaber,IBAN,Spendenbesch_am,Bemerkungen FROM Spenden Where KontaktID=" +
-                lKontaktID.ToString() + " ORDER BY Tag_der_Zuwendung DESC"
+                lKontaktID.ToString() + " ORDER BY Tag_der_Zuwendung DESC, id ASC"
 
             oDBClasses.Load_RadDatanavigatorMySQL(A, RadBindingNavigator2, SpendenBindingSource1, DT, DataSet1, oleConn1, MySqlAdapter1, Meldung)
 
