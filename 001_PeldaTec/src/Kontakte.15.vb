@@ -61,6 +61,11 @@ Partial Public Class Kontakte
                 If Trim(items(i)) <> "" Then sql = sql & verknüpfen & "UPPER(Inhalt) Like '%" & SqlLiteral(Trim(items(i))) & "%'"
             End If
         Next i
+        If sql.EndsWith("(") Then
+            Cursor = Cursors.Default
+            RadMessageBox.Show("Keine Suchbegriffe eingegeben! Suche wird abgebrochen.", "Information")
+            Exit Sub
+        End If
         sql = sql & ") order by Datum Desc"
 
         sql01 = ""
