@@ -68,13 +68,15 @@ End Sub
                 If Not System.IO.Directory.Exists(MainForm1.anlagenpath & "Bilder") Then
                     System.IO.Directory.CreateDirectory(MainForm1.anlagenpath & "Bilder")
                 End If
-                ' CopyFile without overwrite fails when the target exists, so an old photo is
-                ' deleted first. The box is emptied beforehand so it no longer shows that file.
+                ' The new photo is read in full before an old photo is deleted, so a failed read
+                ' leaves the stored photo in place. The box is emptied beforehand so it no longer
+                ' shows that file.
+                Dim newPhoto As Byte() = System.IO.File.ReadAllBytes(FileName01)
                 If System.IO.File.Exists(MainForm1.anlagenpath & "Bilder" & "\" & Trim(RadTextBox22.Text) & ".jpg") Then
                     RadPictureBox1.Image = Nothing
                     My.Computer.FileSystem.DeleteFile(MainForm1.anlagenpath & "Bilder" & "\" & Trim(RadTextBox22.Text) & ".jpg")
                 End If
-                My.Computer.FileSystem.CopyFile(FileName01, MainForm1.anlagenpath & "Bilder" & "\" & Trim(RadTextBox22.Text) & ".jpg")
+                System.IO.File.WriteAllBytes(MainForm1.anlagenpath & "Bilder" & "\" & Trim(RadTextBox22.Text) & ".jpg", newPhoto)
             Else
                 oDBClasses.AddDoc2ArchivSave(Trim(RadTextBox22.Text), Trim(RadTextBox22.Text) & ".jpg", FileName01, False)
             End If
@@ -129,9 +131,10 @@ End Sub
                 pathPropID = oDBClasses.ExecSQLSQLMySql(sql)
                 sql = "DELETE FROM Archiv WHERE Upper(Dateiname)='" & Replace(Replace(UCase(Trim(RadTextBox22.Text) & ".jpg"), "\", "\\"), "'", "''") & "'"
 
-                Dim pathPropPath As String = oDBClasses.ExecSQLSQLMySql(sql)
-                ' Both deletes have already run when these results are checked, so a failed first
-                ' delete does not stop the second. A non-empty result is shown as the error text.
+                Dim pathPropPath As String = ""
+                If pathPropID = "" Then pathPropPath = oDBClasses.ExecSQLSQLMySql(sql)
+                ' The Archiv row is only deleted once the dokumente delete has succeeded. A
+                ' non-empty result is shown as the error text.
                 If pathPropID <> "" Then
                     RadMessageBox.Show(Me, pathPropID, "Fehler")
                     Me.Cursor = Cursors.Default
