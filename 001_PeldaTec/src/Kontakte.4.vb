@@ -77,11 +77,11 @@ Partial Class Kontakte
             ' so the display shows what was actually saved.
             If Not MainForm1.docdigital Then
                 If System.IO.File.Exists(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg") Then
-                    Dim fs2 As New System.IO.FileStream(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg", IO.FileMode.Open, IO.FileAccess.Read)
-                    Using img As Image = Image.FromStream(fs2)
-                        RadPictureBox1.Image = New Bitmap(img)
+                    Using fs2 As New System.IO.FileStream(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg", IO.FileMode.Open, IO.FileAccess.Read)
+                        Using img As Image = Image.FromStream(fs2)
+                            RadPictureBox1.Image = New Bitmap(img)
+                        End Using
                     End Using
-                    fs2.Close()
                 Else
                     RadPictureBox1.Image = Nothing
                 End If
@@ -182,11 +182,11 @@ Partial Class Kontakte
             End If
 
             If System.IO.File.Exists(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg") Then
-                Dim fs2 As New System.IO.FileStream(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg", IO.FileMode.Open, IO.FileAccess.Read)
-                Using img As Image = Image.FromStream(fs2)
-                    RadPictureBox1.Image = New Bitmap(img)
+                Using fs2 As New System.IO.FileStream(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg", IO.FileMode.Open, IO.FileAccess.Read)
+                    Using img As Image = Image.FromStream(fs2)
+                        RadPictureBox1.Image = New Bitmap(img)
+                    End Using
                 End Using
-                fs2.Close()
             Else
                 RadPictureBox1.Image = Nothing
             End If
