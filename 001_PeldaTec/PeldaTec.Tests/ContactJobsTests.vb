@@ -939,4 +939,22 @@ Public Class ContactJobsTests
         Assert.True(steps.Count = 0 AndAlso found = 1, found & ": " & String.Join(" | ", texts))
     End Sub
 
+    <Fact>
+    Public Sub Deleting_a_registration_without_invoice_removes_only_that_registration()
+        Dim course = AddCourse(Unique("K"))
+        Dim other = Contact("Herr", "Otto", Unique("Andere"))
+        Dim id = Contact("Frau", "Tina", Unique("Abmeldung"))
+        For Each k In {other, id}
+            Execute("INSERT Veranstaltungsteilnehmer (KontaktID,VeranstaltungsID,Anmeldedatum,RENR) VALUES(@p0,@p1,'2025-04-01',0)", k, course)
+        Next
+        Dim kontakte = OpenContact(id)
+        Click(kontakte, "RadMenuItem6")
+        Dim grid = DirectCast(DatabaseTestUi.Part(kontakte, "RadGridView1"), RadGridView)
+        grid.Rows(0).IsSelected = True
+        Dim shown = Answering(Sub() grid.Rows.Remove(grid.Rows(0)))
+        Assert.Contains(shown, Function(t) t.Contains("Soll die Nummer 0 wirklich gelöscht werden?"))
+        Assert.Equal(0L, Convert.ToInt64(Execute("SELECT COUNT(*) FROM Veranstaltungsteilnehmer WHERE KontaktID=@p0", id)))
+        Assert.Equal(1L, Convert.ToInt64(Execute("SELECT COUNT(*) FROM Veranstaltungsteilnehmer WHERE KontaktID=@p0", other)))
+    End Sub
+
 End Class

@@ -654,6 +654,31 @@ Public Class InvoiceTests
             Execute("UPDATE Artikel SET `VK-Preis`=@p0 WHERE ArtNr=9999999", price)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub A_new_invoice_of_one_article_takes_price_VAT_and_unit_of_the_booked_article()
+        Dim id = NewContact("Artikel-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        If Scalar("SELECT COUNT(*) FROM Artikel WHERE ArtNr=9999999") = "0" Then NewArticle("9999999", "Mitgliedsbeitrag", 120D, 90D, 0D)
+        Dim before = Rows("SELECT `VK-Preis`, MWST, Einheit FROM Artikel WHERE ArtNr=9999999").Rows(0)
+        Execute("UPDATE Artikel SET `VK-Preis`=80, MWST=19, Einheit='Std' WHERE ArtNr=9999999")
+        Dim kontakte = OpenInvoices(id)
+        Try
+            Dim script As New InvoiceScript()
+            script.Answers.Enqueue("J")
+            script.Inputs.Enqueue("Wartung")
+            script.Run(Sub() ClickCell(InvoiceGrid(kontakte), Nothing, "Projekt"))
+            Dim stored = Rows("SELECT `Artikel-Nr`, Einheit, Einzelpreis, MWST, Bruttobetrag FROM Rechnungen WHERE KontaktID=@p0", id)
+            Assert.Equal(1, stored.Rows.Count)
+            Assert.Equal("9999999", stored.Rows(0)("Artikel-Nr").ToString())
+            Assert.Equal("Std", stored.Rows(0)("Einheit").ToString())
+            Assert.Equal(80.0, Convert.ToDouble(stored.Rows(0)("Einzelpreis")), 2)
+            Assert.Equal(19.0, Convert.ToDouble(stored.Rows(0)("MWST")), 2)
+            Assert.Equal(95.2, Convert.ToDouble(stored.Rows(0)("Bruttobetrag")), 2)
+        Finally
+            kontakte.Close()
+            Execute("UPDATE Artikel SET `VK-Preis`=@p0, MWST=@p1, Einheit=@p2 WHERE ArtNr=9999999", before(0), before(1), before(2))
+        End Try
+    End Sub
 End Class
 
 ''' <summary>
