@@ -957,4 +957,27 @@ Public Class ContactJobsTests
         Assert.Equal(1L, Convert.ToInt64(Execute("SELECT COUNT(*) FROM Veranstaltungsteilnehmer WHERE KontaktID=@p0", other)))
     End Sub
 
+    <Fact>
+    Public Sub The_single_contact_window_deletes_only_the_chosen_registration_without_invoice()
+        Dim course = AddCourse(Unique("K"))
+        Dim other = Contact("Herr", "Otto", Unique("Andere"))
+        Dim id = Contact("Frau", "Tina", Unique("Abmeldung"))
+        For Each k In {other, id}
+            Execute("INSERT Veranstaltungsteilnehmer (KontaktID,VeranstaltungsID,Anmeldedatum,RENR) VALUES(@p0,@p1,'2025-04-01',0)", k, course)
+        Next
+        _main.Kontaktbearbeitung = id
+        Dim steps As New Dictionary(Of String, Action(Of Form)) From {
+            {"Kontaktsingle", Sub(f)
+                                  Item(f, "RadMenuItem6").PerformClick()
+                                  Dim grid = DirectCast(DatabaseTestUi.Part(f, "RadGridView1"), RadGridView)
+                                  grid.Rows(0).IsSelected = True
+                                  grid.Rows.Remove(grid.Rows(0))
+                                  f.Close()
+                              End Sub}}
+        Dim texts = Answering(Sub() DirectCast(DatabaseTestUi.DefaultForm("Kontaktsingle"), Form).ShowDialog(), steps:=steps)
+        Assert.True(texts.Any(Function(t) t.Contains("Soll die Nummer 0 wirklich gelöscht werden?")), String.Join(" | ", texts))
+        Assert.Equal(0L, Convert.ToInt64(Execute("SELECT COUNT(*) FROM Veranstaltungsteilnehmer WHERE KontaktID=@p0", id)))
+        Assert.Equal(1L, Convert.ToInt64(Execute("SELECT COUNT(*) FROM Veranstaltungsteilnehmer WHERE KontaktID=@p0", other)))
+    End Sub
+
 End Class
