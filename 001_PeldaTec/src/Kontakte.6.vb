@@ -16,6 +16,7 @@ Partial Public Class Kontakte
                 If Not Directory.Exists(MainForm1.anlagenpath & "Bilder") Then
                     Directory.CreateDirectory(MainForm1.anlagenpath & "Bilder")
                 End If
+                Dim altesBild As Image = RadPictureBox1.Image
                 If (System.IO.File.Exists(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg") = True) Then
                     Using FS As New FileStream(MainForm1.anlagenpath & "Bilder\" & Trim(RadTextBox22.Text) & ".jpg", FileMode.Open, FileAccess.Read)
                         Using img As Image = Image.FromStream(FS)
@@ -25,6 +26,7 @@ Partial Public Class Kontakte
                 Else
                     RadPictureBox1.Image = Nothing
                 End If
+                If altesBild IsNot Nothing Then altesBild.Dispose()
                 RadPictureBox1.Refresh()
             Else
                 RadPictureBox1.Image = Nothing
