@@ -185,18 +185,20 @@ Partial Public Class Kontakte
         oleConn1 = Nothing
         strAutoSave = ""
 
-        ' With no contact ID this handler returns after changing visibility, so RadGridView19 is
-        ' shown without reloading and the menu highlight is left unchanged.
-        If RadTextBox22.Text = "" Then Exit Sub
+        ' Without a contact ID nothing is loaded, and the grid is emptied so it shows no rows
+        ' from before.
+        If RadTextBox22.Text = "" Then
+            RadGridView19.DataSource = Nothing
+        Else
+            strSql = "SELECT * FROM Rechnungsliste Where KontaktID='" + RadTextBox22.Text.Replace("\", "\\").Replace("'", "''") + "' ORDER BY RENR DESC "
 
-        strSql = "SELECT * FROM Rechnungsliste Where KontaktID='" + RadTextBox22.Text.Replace("\", "\\").Replace("'", "''") + "' ORDER BY RENR DESC "
-
-        ' The query goes through Report5OutputEnvironment.InvoiceListQuery, and the loader runs
-        ' whatever that call returns.
-        strSql = Report5OutputEnvironment.InvoiceListQuery(strSql)
+            ' The query goes through Report5OutputEnvironment.InvoiceListQuery, and the loader runs
+            ' whatever that call returns.
+            strSql = Report5OutputEnvironment.InvoiceListQuery(strSql)
 
 
-        oDBClasses.Load_RadDatagridMySql(strSql, RadGridView19, oDataTable, oDataSet, oleConn1, oAdapter, strAutoSave, oCommandBuilder, RechnungslisteBindingSource)
+            oDBClasses.Load_RadDatagridMySql(strSql, RadGridView19, oDataTable, oDataSet, oleConn1, oAdapter, strAutoSave, oCommandBuilder, RechnungslisteBindingSource)
+        End If
 
         RadMenuItem6.FillPrimitive.BackColor = Color.Transparent
         RadMenuItem6.ForeColor = Color.White
