@@ -388,7 +388,13 @@ Partial Public Class Kontakte
 
         ' RenameFile takes a bare name rather than a path, which is why only the last path segment
         ' is used. Two imports with the same name differ only when the timestamps differ.
-        My.Computer.FileSystem.RenameFile(Datei, Komplette_Dateiname)
+        Try
+            My.Computer.FileSystem.RenameFile(Datei, Komplette_Dateiname)
+        Catch
+            My.Computer.FileSystem.DeleteFile(Datei)
+            RadMessageBox.Show("Datei konnte nicht umbenannt werden. Bereits vorhanden oder ungültiger Name?", "Information")
+            Exit Sub
+        End Try
 
         Me.TreeView1.Nodes.Clear()
         PopulateTreeView()
