@@ -476,6 +476,7 @@ Public Class SerAuswahl1
             End If
         Next
 
+        If li = "" Then li = " NULL,"
         li = li + ")"
         li = Replace(li, ",)", "")
 
