@@ -218,6 +218,7 @@ Public Class SerAuswahl
         Next
         fil1 = fil1 & ")"
         fil1 = Replace(fil1, ",)", "")
+        If fil1 = ")" Then fil1 = "NULL"
         MainForm1.fil1 = fil1
 
         Me.Cursor = Cursors.WaitCursor
