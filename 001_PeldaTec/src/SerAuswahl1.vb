@@ -268,6 +268,7 @@ Public Class SerAuswahl1
 
         li = li + ")"
         li = Replace(li, ",)", "")
+        If li = ")" Then li = "NULL"
 
         MainForm1.fil1 = li
 
