@@ -198,6 +198,7 @@ Public Class SerAuswahl2
         Next
         fil2 = fil2 & ")"
         fil2 = Replace(fil2, ",)", "")
+        If fil2 = ")" Then fil2 = "NULL"
         MainForm1.fil1 = fil2
 
         Me.Cursor = Cursors.WaitCursor
