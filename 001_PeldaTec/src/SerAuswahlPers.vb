@@ -164,6 +164,7 @@ Public Class SerAuswahlPers
         ' Closes the list: " 5, 7," becomes " 5, 7". With no rows the result stays ")".
         oIDFilter += ")"
         oIDFilter = Replace(oIDFilter, ",)", "")
+        If oIDFilter = ")" Then oIDFilter = "NULL"
         ' Set before the modal dialog opens.
         MainForm1.fil1 = oIDFilter
         Cursor = Cursors.WaitCursor
