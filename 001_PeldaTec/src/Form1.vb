@@ -189,9 +189,8 @@ Public Class Form1
                     End If
                 Else
                     ' ".doc" also matches ".docx", and these tests match the text anywhere in the
-                    ' path, lower or upper case only.
-                    If InStr(strfile, ".doc") > 0 Or InStr(strfile, ".DOC") > 0 Or
-                                        InStr(strfile, ".docx") > 0 Or InStr(strfile, ".DOCX") > 0 Then
+                    ' path, in any case.
+                    If InStr(UCase(strfile), ".DOC") > 0 Then
                         Dim document2 As RadFlowDocument = provider2.Import(System.IO.File.ReadAllBytes(strfile), TimeSpan.FromSeconds(60))
                         editor = New RadFlowDocumentEditor(document2)
                         result3 = editor.FindAll(RadTextBox5.Text, False, False)
@@ -201,7 +200,7 @@ Public Class Form1
                             dateiname(ii) = strfile
                         End If
                     Else
-                        If InStr(strfile, ".txt") > 0 Or InStr(strfile, ".TXT") > 0 Then
+                        If InStr(UCase(strfile), ".TXT") > 0 Then
                             ' The Using closes the file before the search runs.
                             Using reader As Stream = System.IO.File.OpenRead(strfile)
                                 style = provider.Import(reader, TimeSpan.FromSeconds(60))
