@@ -88,4 +88,37 @@ Public Class FormsTests
         Assert.Contains("Spendenquittung Nr. 17", preview)
     End Sub
 
+    <Fact>
+    Public Sub Full_text_search_goes_on_past_a_file_it_cannot_read()
+        Dim folder = Path.Combine(Path.GetTempPath(), "Volltextsuche-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, "a-kaputt.pdf"), "kein PDF")
+        File.WriteAllText(Path.Combine(folder, "b-notiz.txt"), "Die Spendenquittung liegt bei.")
+
+        Dim hits As New List(Of String)
+        Dim heading = ""
+        Try
+            ShowFullTextSearch(
+                Sub(search)
+                    Part(search, "RadTextBox1").Text = folder
+                    Part(search, "RadTextBox5").Text = "Spendenquittung"
+                    ' An error message the search shows is confirmed.
+                    Using closer As New Timer With {.Interval = 100}
+                        AddHandler closer.Tick, Sub() Application.OpenForms.OfType(Of Telerik.WinControls.RadMessageBoxForm)().ToList().ForEach(Sub(f) f.Close())
+                        closer.Start()
+                        DirectCast(Part(search, "RadButton6"), Button).PerformClick()
+                    End Using
+                    heading = Part(search, "RadLabel17").Text
+                    For Each row In DirectCast(Part(search, "RadGridView2"), Telerik.WinControls.UI.RadGridView).Rows
+                        hits.Add(Path.GetFileName(row.Cells("Dateiname").Value.ToString()))
+                    Next
+                End Sub)
+        Finally
+            Directory.Delete(folder, True)
+        End Try
+
+        Assert.Equal({"b-notiz.txt"}, hits.ToArray())
+        Assert.Equal("Suchergebnis im Ordner - 1 Datei(en)", heading)
+    End Sub
+
 End Class

@@ -512,6 +512,20 @@ Public Class TextProcessingTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub An_address_export_of_a_selection_without_rows_writes_an_empty_list()
+        Dim script As New LetterScript()
+        Dim selection = OpenSelection(script, "Textverarbeitungslink6", "J", "SerAuswahl", "RadGridView11a")
+        Try
+            script.Run(Sub() Item(selection, "RadMenuItem15").PerformClick())
+        Finally
+            selection.Close()
+        End Try
+        Dim addresses = Assert.Single(Directory.GetFiles(Path.Combine(_folder, "export"), "Adressenexport_*.csv"))
+        ' Only the header line.
+        Assert.Contains("Anrede,Vorname,Name", Assert.Single(File.ReadAllLines(addresses)))
+    End Sub
+
 End Class
 
 ''' <summary>
