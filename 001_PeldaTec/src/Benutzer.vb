@@ -240,7 +240,7 @@ Public Class Benutzer
         ' The file name is the export path, then the alias with "/" and "." turned into "_", then
         ' the current time with spaces turned into "_" and dots and colons removed. docpath is
         ' joined without a separator, so it must end with one.
-        Dim path12 = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Benutzer'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".xlsx"
+        Dim path12 = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Benutzer'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") + ".xlsx"
 
         Dim exportrunner = New Telerik.WinControls.Export.GridViewSpreadStreamExport(RadGridView24) With {
             .SummariesExportOption = SummariesOption.DoNotExport,
@@ -263,7 +263,7 @@ Public Class Benutzer
             System.IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         End If
         ' path12 has no extension. The message adds ".csv" to match the FileExtension set below.
-        Dim path12 = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Benutzer_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        Dim path12 = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Benutzer_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_")
 
         CSV.SummariesExportOption = SummariesOption.DoNotExport
         CSV.HiddenColumnOption = Telerik.WinControls.UI.Export.HiddenOption.DoNotExport
