@@ -192,7 +192,7 @@ Partial Public Class Kontakte
             For zaehler = 0 To x - 1
                 FN = satzname(zaehler)
                 Cursor = Cursors.WaitCursor
-                dtxt = "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+                dtxt = "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_")
 
                 If InStr(UCase(FN), ".PDF") > 0 Then
                     FN = Strings.Left(FN, Len(FN) - 4) & ".pdf"
