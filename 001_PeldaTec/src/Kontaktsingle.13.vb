@@ -372,10 +372,10 @@ Partial Public Class Kontaktsingle
         End If
         ' The stamp comes from Now.ToString with spaces turned into underscores and dots and
         ' colons removed. Its layout therefore follows the current culture's date format.
-        oname = Replace(oname, ".pdf", "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".pdf")
-        oname = Replace(oname, ".PDF", "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".pdf")
-        oname = Replace(oname, ".jpg", "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".jpg")
-        oname = Replace(oname, ".JPG", "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".jpg")
+        oname = Replace(oname, ".pdf", "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") & ".pdf")
+        oname = Replace(oname, ".PDF", "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") & ".pdf")
+        oname = Replace(oname, ".jpg", "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") & ".jpg")
+        oname = Replace(oname, ".JPG", "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") & ".jpg")
         ' RenameFile takes a bare name, not a path. That is why only the last path segment of
         ' dname is kept above.
         Try
