@@ -395,7 +395,7 @@ Public Class RechnungenASH_Report
                 ' is "Angebot_ddMMyyyy_HHmmss.pdf". The Replace calls match only ".PDF" and ".pdf"
                 ' exactly.
                 strFilename = Replace(Replace(strarrFile(strarrFile.length - 2), ".PDF", ""), ".pdf", "") _
-                    & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".pdf"
+                    & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") & ".pdf"
             End If
             strKontaktid = ""
             ' With a contact number, the file goes into a subfolder named after it; without one,
@@ -453,7 +453,7 @@ Public Class RechnungenASH_Report
                 ' is added. Under a German culture this gives "Rechnung_ASH_R123
                 ' vom_ddMMyyyy_HHmmss.pdf".
                 strFile = strFile & Replace(Replace(strarrFile(strarrFile.length - 2), ".PDF", ""), ".pdf", "") _
-                    & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".pdf"
+                    & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") & ".pdf"
             End If
 
             Dim fs As New FileStream(strFile, FileMode.Create)
