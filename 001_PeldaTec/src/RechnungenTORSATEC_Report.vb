@@ -342,7 +342,7 @@ Public Class RechnungenTORSATEC_Report
                 arr = path.Split("\")
                 ' A timestamp with spaces, dots and colons removed makes each archive file name
                 ' distinct to the second.
-                filename = Replace(Replace(arr(arr.length - 2), ".PDF", ""), ".pdf", "") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".pdf"
+                filename = Replace(Replace(arr(arr.length - 2), ".PDF", ""), ".pdf", "") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") + ".pdf"
             End If
             filename = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\PeldaTec\tmp\" & filename
             Dim fs1 As New System.IO.FileStream(filename, (System.IO.FileMode.Create))
