@@ -344,7 +344,7 @@ Public Class RechnungenVA_Report
                 ' fitText is the file name with a timestamp in the local temp folder. Spaces in the
                 ' timestamp become "_", and dots and colons are dropped.
                 fitText = System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\PeldaTec\tmp\" & Replace(Replace(docPosTmp_Split(docPosTmp_Split.Length - 2), ".PDF", ""), ".pdf", "") &
-                "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".pdf"
+                "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") & ".pdf"
 
 
             End If
