@@ -95,7 +95,7 @@ Public Class SerAuswahl
         Dim exportexcel1 As String
         Me.Cursor = Cursors.WaitCursor
         If Not IO.Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
-        exportexcel1 = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        exportexcel1 = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") & ".xlsx"
         Dim exporter As New Telerik.WinControls.Export.GridViewSpreadStreamExport(RadGridView11a)
         exporter.ExportVisualSettings = True
         exporter.RunExport(exportexcel1, New Telerik.WinControls.Export.SpreadStreamExportRenderer())
@@ -109,7 +109,7 @@ Public Class SerAuswahl
         Me.Cursor = Cursors.WaitCursor
 
         If Not IO.Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
-        exportcsv = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        exportcsv = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_")
         CsvExporter.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
         CsvExporter.FileExtension = "csv"
         CsvExporter.Encoding = New System.Text.UTF8Encoding()
@@ -334,7 +334,7 @@ Public Class SerAuswahl
         Me.Cursor = Cursors.WaitCursor
 
         If Not IO.Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
-        exportexcel = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & "Adressenexport_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        exportexcel = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & "Adressenexport_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") & ".xlsx"
 
         si = 0
         fil1 = ""
@@ -381,7 +381,7 @@ Public Class SerAuswahl
 
         Me.Cursor = Cursors.WaitCursor
         If Not IO.Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
-        exportcsv = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & "Adressenexport_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        exportcsv = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & "Adressenexport_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_")
 
         si = 0
         fil1 = ""
