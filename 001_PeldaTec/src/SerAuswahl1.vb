@@ -117,7 +117,7 @@ Public Class SerAuswahl1
         End If
 
         RadGridView10a.TitleText = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt") + "-Firmen: Spenden(r) (" + Me.RadGridView10a.RowCount.ToString + ")"
-        Dim pfad As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_Firmen_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".xlsx"
+        Dim pfad As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_Firmen_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") + ".xlsx"
 
         'Grid to Stream.
         Dim exporter As New GridViewSpreadStreamExport(RadGridView10a)
@@ -142,7 +142,7 @@ Public Class SerAuswahl1
         If Not IO.Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then
             IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         End If
-        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_Firmen_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_Firmen_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_")
 
         exporter.SummariesExportOption = SummariesOption.ExportAll
         exporter.FileExtension = "csv"
@@ -401,7 +401,7 @@ Public Class SerAuswahl1
         If Not IO.Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then
             IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         End If
-        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Adressenexport_Firmen_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".xlsx"
+        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Adressenexport_Firmen_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") + ".xlsx"
 
         ik = 0
         li = ""
@@ -463,7 +463,7 @@ Public Class SerAuswahl1
             IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         End If
 
-        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Adressenexport_Firmen_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        pfad = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Adressenexport_Firmen_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_")
 
 
         ik = 0
