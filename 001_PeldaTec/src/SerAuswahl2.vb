@@ -87,7 +87,7 @@ Public Class SerAuswahl2
         If Not Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
 
         RadGridView10a.TitleText = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt") & "-Alle: Spenden(r) (" & RadGridView10a.RowCount.ToString & ")"
-        Dim strXLSXFilename As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_Alle_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        Dim strXLSXFilename As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_Alle_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") & ".xlsx"
         Dim spreadExporter As ISpreadStreamExportRenderer = New SpreadStreamExportRenderer()
         Dim gridSpreadExport As New GridViewSpreadStreamExport(RadGridView10a)
         gridSpreadExport.ExportVisualSettings = True
@@ -100,7 +100,7 @@ Public Class SerAuswahl2
         Dim exporter As ExportToCSV = New ExportToCSV(RadGridView10a)
         Me.Cursor = Cursors.WaitCursor
         If Not Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
-        Dim strCSVFilename As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_Alle_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        Dim strCSVFilename As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") & "_Alle_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_")
 
         exporter.SummariesExportOption = SummariesOption.DoNotExport
 
@@ -302,7 +302,7 @@ Public Class SerAuswahl2
         Me.Cursor = Cursors.WaitCursor
         If Not Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
 
-        Dim strXLSXFilename As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & "Adressenexport_Alle_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".xlsx"
+        Dim strXLSXFilename As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & "Adressenexport_Alle_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") & ".xlsx"
 
         KontaktNr = 0
         fil = ""
@@ -349,7 +349,7 @@ Public Class SerAuswahl2
         Me.Cursor = Cursors.WaitCursor
         If Not Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
 
-        Dim strCSVFilename As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & "Adressenexport_Alle_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        Dim strCSVFilename As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") & "Adressenexport_Alle_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_")
 
 
         Dim KontaktNr As Integer = 0
