@@ -104,7 +104,7 @@ Public Class SerAuswahlGesamt
         ' backslash. Slashes and dots in the module alias become underscores. In Now, spaces
         ' become underscores and dots and colons are dropped, so the stamp follows the current
         ' culture's date format.
-        exportFile = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink7'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_Alle_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".xlsx"
+        exportFile = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink7'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_Alle_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") + ".xlsx"
         Dim spreadExport = New GridViewSpreadStreamExport(RadGridView10a)
         spreadExport.ExportVisualSettings = True
         spreadExport.RunExport(exportFile, New SpreadStreamExportRenderer())
@@ -120,7 +120,7 @@ Public Class SerAuswahlGesamt
         End If
         ' No extension is added here because the exporter appends FileExtension, which is why the
         ' message adds ".csv".
-        exportFile = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink7'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_Alle_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        exportFile = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink7'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_Alle_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_")
         ' Includes the Count summary rows that the designer sets up at the top and bottom of the
         ' grid.
         exportToCSV.SummariesExportOption = SummariesOption.ExportAll
@@ -291,7 +291,7 @@ GetKtoNrC:
         If Not Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then
             Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         End If
-        exportFile = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Adressenexport_Alle_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".xlsx"
+        exportFile = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Adressenexport_Alle_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") + ".xlsx"
         jk = 0
         fil = ""
         For i As Integer = 0 To RadGridView10a.RowCount - 1
@@ -339,7 +339,7 @@ GetKtoNrC:
         If Not Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) Then
             Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         End If
-        exportFile = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Adressenexport_Alle_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        exportFile = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Adressenexport_Alle_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_")
         jk = 0
         fil = ""
         For i As Integer = 0 To RadGridView10a.RowCount - 1
