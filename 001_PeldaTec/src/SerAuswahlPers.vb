@@ -97,7 +97,7 @@ Public Class SerAuswahlPers
         ' Spaces in the timestamp become "_" and dots and colons are removed. For example,
         ' "dd.MM.yyyy HH:mm:ss" becomes "ddMMyyyy_HHmmss". Slashes and dots in the alias become
         ' "_".
-        Dim sfile As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_Alle_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".xlsx"
+        Dim sfile As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_Alle_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") + ".xlsx"
         Dim oGridViewSpreadStreamExport As New GridViewSpreadStreamExport(RadGridView10a)
         oGridViewSpreadStreamExport.ExportVisualSettings = True
         oGridViewSpreadStreamExport.RunExport(sfile, New SpreadStreamExportRenderer)
@@ -112,7 +112,7 @@ Public Class SerAuswahlPers
         End If
         ' Built without an extension: the exporter appends FileExtension, and the message below
         ' adds ".csv" to match.
-        Dim sfile As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_Alle_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        Dim sfile As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + Replace(Replace(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Textverarbeitungslink6'", "Alias_Inhalt"), "/", "_"), ".", "_") + "_Alle_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_")
         ' Leaves the designer's Count summary rows out of the CSV data.
         exporter.SummariesExportOption = Telerik.WinControls.UI.Export.SummariesOption.DoNotExport
         exporter.FileExtension = "csv"
@@ -269,7 +269,7 @@ Public Class SerAuswahlPers
             IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         End If
         ' This name has a fixed "Adressenexport" prefix instead of the alias.
-        Dim sfile As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Adressenexport_Alle_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".xlsx"
+        Dim sfile As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Adressenexport_Alle_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") + ".xlsx"
         Dim ii As Integer = 0
         Dim oIDFilter As String = ""
         For i As Integer = 0 To RadGridView10a.RowCount - 1
@@ -307,7 +307,7 @@ Public Class SerAuswahlPers
         If IO.Directory.Exists(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath")) = False Then
             IO.Directory.CreateDirectory(oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath"))
         End If
-        Dim sfile As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Adressenexport_Alle_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        Dim sfile As String = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Exportpfad'", "docpath") + "Adressenexport_Alle_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_")
         Dim ii As Integer = 0
         Dim oIDFilter As String = ""
         For i As Integer = 0 To RadGridView10a.RowCount - 1
