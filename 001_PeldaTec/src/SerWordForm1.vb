@@ -413,7 +413,7 @@ Public Class SerWordForm1
             ' The save name is the last segment of MainForm1.docpath without its Word extension,
             ' plus "_" and the current time with spaces turned to "_" and dots and colons removed.
             ' ".docx" is removed before ".doc"; the other order would leave a trailing "x".
-            Dateiname2 = Replace(Replace(Replace(Replace(length(length.length - 2), ".DOCX", ""), ".docx", ""), ".doc", ""), ".DOC", "") + "_" + Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") + ".docx"
+            Dateiname2 = Replace(Replace(Replace(Replace(length(length.length - 2), ".DOCX", ""), ".docx", ""), ".doc", ""), ".DOC", "") + "_" + Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") + ".docx"
         End If
         Dim strkontakt As String = ""
         If MainForm1.docdigital = False Then
