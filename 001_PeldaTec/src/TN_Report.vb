@@ -270,7 +270,7 @@ Public Class TN_Report
                 names = zielpfad.Split("\")
                 ' The element before the trailing backslash is the file name. A timestamp stripped
                 ' of spaces, dots and colons is added. The file is placed in the local temp folder.
-                strFileName = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\PeldaTec\tmp\" & Replace(Replace(names(names.length - 2), ".PDF", ""), ".pdf", "") & "_" & Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "") & ".pdf"
+                strFileName = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\PeldaTec\tmp\" & Replace(Replace(names(names.length - 2), ".PDF", ""), ".pdf", "") & "_" & Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_") & ".pdf"
             End If
 
             Dim fs As New FileStream(strFileName, FileMode.Create)
