@@ -357,7 +357,7 @@ Ansicht:
         Dim Uhrzeit As String
         ' This is the timestamp suffix: Now.ToString with spaces turned into "_" and dots and
         ' colons removed. With dd.MM.yyyy HH:mm:ss this gives ddMMyyyy_HHmmss.
-        Dim YearMonthDay As String = Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", "")
+        Dim YearMonthDay As String = Replace(Replace(Replace(Replace(Now.ToString, " ", "_"), ".", ""), ":", ""), "/", "_")
         Dim MySplit As Object
         ' The trailing "\" makes the last split element empty, so the file name sits at length -
         ' 2. Any .doc or .docx ending, in either case, is replaced by .docx, so "Brief.DOC"
