@@ -50,6 +50,7 @@ Public Class WordForm1
                 My.Computer.FileSystem.CopyFile(My.Application.Info.DirectoryPath & "\Leer.docx", vorlagenpath & "\Leer.docx")
             End If
             anlagenpath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Kontaktlink8'", "docpath")
+            If anlagenpath = "" Then anlagenpath = MainForm1.vorlagenpath
             If Not Directory.Exists(anlagenpath) Then
                 Directory.CreateDirectory(anlagenpath)
             End If
@@ -387,6 +388,7 @@ Ansicht:
                 Uhrzeit = Trim(MainForm1.KontaktNr.ToString)
             End If
             anlagenpath = oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Kontaktlink8'", "docpath")
+            If anlagenpath = "" Then anlagenpath = MainForm1.vorlagenpath
             If Not Directory.Exists(anlagenpath) Then
                 Directory.CreateDirectory(anlagenpath)
             End If
