@@ -52,6 +52,7 @@ Public Class SerWordForm1
                 My.Computer.FileSystem.CopyFile(My.Application.Info.DirectoryPath & "\" & "Leer.docx", vorlagenpath & "\Leer.docx")
             End If
             anlagenpath = Me.oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Kontaktlink8'", "docpath")
+            If anlagenpath = "" Then anlagenpath = MainForm1.vorlagenpath
             If System.IO.Directory.Exists(anlagenpath) = False Then
                 System.IO.Directory.CreateDirectory(anlagenpath)
             End If
@@ -431,6 +432,7 @@ Public Class SerWordForm1
             End If
         Else
             anlagenpath = Me.oDBClasses.feldreadMySQL("Konfiguration", "Name", "'Kontaktlink8'", "docpath")
+            If anlagenpath = "" Then anlagenpath = MainForm1.vorlagenpath
             If System.IO.Directory.Exists(anlagenpath) = False Then
                 System.IO.Directory.CreateDirectory(anlagenpath)
             End If
