@@ -186,7 +186,7 @@ Public Class EInvoiceTests
 
         Directory.CreateDirectory(_work)
         Dim xml = Path.Combine(_work, "factur-x.xml")
-        Dim refused = Assert.Throws(Of InvalidOperationException)(Sub() Call New FactoorInvoiceWriter().Write(snapshot, xml))
+        Dim refused = Assert.Throws(Of InvalidOperationException)(Sub() Call New FacturXInvoiceWriter().Write(snapshot, xml))
         Assert.Equal("No license set.", refused.Message)
         Assert.False(File.Exists(xml))
 

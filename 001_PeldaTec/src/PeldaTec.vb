@@ -84,7 +84,7 @@ Public NotInheritable Class OfferAdvancePdfTest
         snapshot.PaymentTerms = "TEST - keine Zahlungsaufforderung. Anzahlung noch nicht bezahlt."
         ' False is passed because this snapshot carries no invoice number; the numbered paths pass
         ' True.
-        FactoorInvoiceWriter.RequireOfferAdvanceSnapshot(snapshot, False)
+        FacturXInvoiceWriter.RequireOfferAdvanceSnapshot(snapshot, False)
         Dim root = Path.GetFullPath(testRoot).TrimEnd(Path.DirectorySeparatorChar)
         If Not root.EndsWith(Path.DirectorySeparatorChar & Path.Combine("Arbeit", "Anzahlungen", "A26000969"), StringComparison.OrdinalIgnoreCase) Then Throw New InvalidOperationException("Nur eigener Testordner zu A26000969 erlaubt.")
         Using report = Report5.CreateOfferAdvanceTest(snapshot, data)
@@ -93,7 +93,7 @@ Public NotInheritable Class OfferAdvancePdfTest
             Try
                 FacturXInvoice.SetLicense(File.ReadAllText(licensePath).Trim())
                 Dim xml = Path.Combine(testFolder, snapshot.Number & ".xml")
-                Dim invoiceWriter As New FactoorInvoiceWriter()
+                Dim invoiceWriter As New FacturXInvoiceWriter()
                 invoiceWriter.WriteOfferAdvanceTest(snapshot, xml)
                 Dim offerAdvanceReportCopy As Byte()
                 Using _eurozeichen As IDisposable = report.BeginPdfEuroFallback()
@@ -130,7 +130,7 @@ Public NotInheritable Class NumberedAdvancePdfTest
         snapshot.Notes.Insert(0, "Anzahlungsrechnung zu Angebot A" & context.OfferNumber.ToString(System.Globalization.CultureInfo.InvariantCulture) & ".")
         ' Approval must happen before RequireOfferAdvanceSnapshot checks the snapshot.
         snapshot.ApproveNumberedAdvanceTest()
-        FactoorInvoiceWriter.RequireOfferAdvanceSnapshot(snapshot, True)
+        FacturXInvoiceWriter.RequireOfferAdvanceSnapshot(snapshot, True)
         Return snapshot
     End Function
 
@@ -160,7 +160,7 @@ Public NotInheritable Class NumberedAdvancePdfTest
         snapshot.Notes.Insert(0, "Anzahlungsrechnung zu Angebot A26000969.")
         snapshot.Notes.Add("Noch nicht erbrachte Leistung; voraussichtliche Serverinstallation im Dezember 2026.")
         snapshot.ApproveNumberedAdvanceTest()
-        FactoorInvoiceWriter.RequireOfferAdvanceSnapshot(snapshot, True)
+        FacturXInvoiceWriter.RequireOfferAdvanceSnapshot(snapshot, True)
         Return snapshot
     End Function
 
@@ -188,7 +188,7 @@ Public NotInheritable Class NumberedAdvancePdfTest
                 Dim xml = Path.Combine(testFolder, snapshot.Number & ".xml")
                 If zugferdEnabled Then
                     FacturXInvoice.SetLicense(File.ReadAllText(licensePath).Trim())
-                    Dim invoiceWriter As New FactoorInvoiceWriter()
+                    Dim invoiceWriter As New FacturXInvoiceWriter()
                     invoiceWriter.WriteNumberedAdvanceTest(snapshot, xml)
                 End If
                 Dim numberedAdvanceReportCopy As Byte()

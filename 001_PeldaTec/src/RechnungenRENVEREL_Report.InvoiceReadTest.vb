@@ -192,7 +192,7 @@ Partial Public Class RechnungenRENVEREL_Report
             ' name.
             stagingPath = targetPath & ".tmp.xml"
 
-            Dim writer As New FactoorInvoiceWriter()
+            Dim writer As New FacturXInvoiceWriter()
             writer.Write(invoice, stagingPath)
 
             Dim readInvoice As FacturXInvoice = FacturXInvoice.Load(stagingPath)
@@ -286,7 +286,7 @@ Partial Public Class RechnungenRENVEREL_Report
             Dim pdfPath As String = Path.Combine(resultDir, baseName & ".pdf")
             regeneratedXmlPath = Path.Combine(resultDir, baseName & ".tmp.xml")
 
-            Dim xmlWriter As New FactoorInvoiceWriter()
+            Dim xmlWriter As New FacturXInvoiceWriter()
             xmlWriter.Write(invoice, regeneratedXmlPath)
 
             ' This comparison only passes if the writer gives identical bytes for identical input.

@@ -479,7 +479,7 @@ Partial Public Class RechnungenRENVEREL_Report
                 Path.Combine(tools, "Mustang-CLI-2.26.0.jar"))
             report5 = New Report5(invoice, data)
             report5.ApplyInvoicePaper(DocumentOutputChoice.UseInvoiceLetterhead)
-            PrepareReport5InvoiceExport(New FactoorReport5InvoiceProcessor(invoice,
+            PrepareReport5InvoiceExport(New FacturXReport5InvoiceProcessor(invoice,
                 Path.Combine(ReadTestDataDirectory, "wellaria-license.txt"),
                 Report5OutputEnvironment.ValidationDirectory, validator))
             ReportViewer1.ReportSource = New Telerik.Reporting.InstanceReportSource With {.ReportDocument = report5}

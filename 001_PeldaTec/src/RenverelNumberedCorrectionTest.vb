@@ -178,7 +178,7 @@ Public NotInheritable Class RenverelNumberedCorrectionTest
                 key = Nothing
             End Try
             Dim xmlPath = Path.Combine(jobFolder, invoice.Number & ".xml")
-            Dim xmlWriter = New FactoorInvoiceWriter()
+            Dim xmlWriter = New FacturXInvoiceWriter()
             ' The general kinds are tested first, then the numbered partial test. The remaining
             ' case is the numbered full correction.
             If invoice.IsGeneralFullCorrectionTest Then

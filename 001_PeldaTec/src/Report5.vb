@@ -353,7 +353,7 @@ Public Class Report5
 
     Friend Shared Function CreateNumberedAdvanceTest(
             ByVal snapshot As InvoiceSnapshot, ByVal data As RenverelInvoiceData) As Report5
-        FactoorInvoiceWriter.RequireOfferAdvanceSnapshot(snapshot, True)
+        FacturXInvoiceWriter.RequireOfferAdvanceSnapshot(snapshot, True)
         Dim table = RenverelReport5DataSource.Create(snapshot, data)
         Dim paymentRow = table.NewRow()
         paymentRow("Datum") = snapshot.IssueDate
@@ -374,7 +374,7 @@ Public Class Report5
 
     Friend Shared Function CreateOfferAdvanceTest(
             ByVal snapshot As InvoiceSnapshot, ByVal data As RenverelInvoiceData) As Report5
-        FactoorInvoiceWriter.RequireOfferAdvanceSnapshot(snapshot, False)
+        FacturXInvoiceWriter.RequireOfferAdvanceSnapshot(snapshot, False)
         Dim displaySnapshot = snapshot.DeepCopy()
         displaySnapshot.Number = "R0"
         Dim table = RenverelReport5DataSource.Create(displaySnapshot, data)

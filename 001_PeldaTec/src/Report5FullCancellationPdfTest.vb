@@ -39,7 +39,7 @@ Public NotInheritable Class Report5FullCancellationPdfTest
             End Try
 
             Dim testXml = IO.Path.Combine(testFolder, "TEST-STORNO-R26110873.xml")
-            Dim writer As New FactoorInvoiceWriter
+            Dim writer As New FacturXInvoiceWriter
             Dim cancellation = writer.WriteFullCancellationTest(original, cancellationDate, testXml)
             Dim reportBytes As Byte(), zugferdBytes As Byte(), pendingPdf As String
             Using report = Report5.CreateFullCancellationTest(cancellation)

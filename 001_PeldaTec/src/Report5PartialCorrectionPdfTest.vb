@@ -41,7 +41,7 @@ Public NotInheritable Class Report5PartialCorrectionPdfTest
                     licenseKey = Nothing
                 End Try
                 Dim testXml = IO.Path.Combine(testFolder, "TEST-TEIL-R26090828.xml")
-                Dim writer As New FactoorInvoiceWriter
+                Dim writer As New FacturXInvoiceWriter
                 ' The result is read back from testXml for embedding, not from a return value.
                 writer.WritePartialCorrectionTest(isolatedOriginal, correctionDate, testXml)
                 Dim reportBytes As Byte(), zugferdBytes As Byte(), pendingPdf As String

@@ -65,6 +65,6 @@ Public NotInheritable Class StandingInvoiceXmlTest
         If context Is Nothing OrElse Not context.IsNumbered Then Throw New InvalidOperationException("Nur eine nummerierte Dauerrechnung erhält eine Rechnungs-XML.")
         If String.IsNullOrWhiteSpace(xmlPath) OrElse IO.File.Exists(xmlPath) Then Throw New InvalidOperationException("Neue XML-Datei erforderlich.")
         Dim snapshot = CreateSnapshot(source, defaults, context, context.StandingTerms, True)
-        Call New FactoorInvoiceWriter().Write(snapshot, xmlPath)
+        Call New FacturXInvoiceWriter().Write(snapshot, xmlPath)
     End Sub
 End Class

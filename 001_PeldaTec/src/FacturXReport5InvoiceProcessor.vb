@@ -2,7 +2,7 @@ Imports System.IO
 Imports WellaRia.FacturX
 
 ''' <summary>Erzeugt Factur-X-XML, bettet es in die Report-PDF ein und prueft das Ergebnis.</summary>
-Public NotInheritable Class FactoorReport5InvoiceProcessor
+Public NotInheritable Class FacturXReport5InvoiceProcessor
     Implements IReport5InvoiceProcessor
 
     Private ReadOnly snapshot As InvoiceSnapshot
@@ -36,7 +36,7 @@ Public NotInheritable Class FactoorReport5InvoiceProcessor
             Finally
                 licTxt = Nothing
             End Try
-            Dim writer = New FactoorInvoiceWriter()
+            Dim writer = New FacturXInvoiceWriter()
             writer.Write(snapshot, xmlPath)
             ' The XML is read back and compared with the snapshot before embedding, so a lost line
             ' or a changed total stops the run.

@@ -5,7 +5,7 @@ Imports System.IO
 ''' Writes invoice snapshots as ZUGFeRD 2 Basic XML. Only Write is for normal invoices; every other
 ''' entry point accepts only fixed or flagged test cases.
 ''' </summary>
-Public Class FactoorInvoiceWriter
+Public Class FacturXInvoiceWriter
 
     Public Sub Write(snapshot As InvoiceSnapshot, xmlPath As String)
         ' Advance test data is refused here whether it is flagged or carries the TEST-AZ- prefix.
