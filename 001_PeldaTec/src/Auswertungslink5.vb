@@ -17,7 +17,7 @@ Public Class Auswertungslink5
         AddHandler RadGridView14.CellFormatting, AddressOf RadGridView14_CellFormatting
     End Sub
 
-    Private Sub Auswertungslink4_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Auswertungslink5_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim objDataAdapter As New MySqlDataAdapter
         Dim objDataSet As New DataSet
         Dim objDataTable As New DataTable

@@ -21,7 +21,7 @@ Partial Public Class Einstellungslink10
         AddHandler RadGridView12.CellFormatting, AddressOf RadGridView12_CellFormatting
     End Sub
 
-    Private Sub Einstellungslink1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Einstellungslink10_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Location = New System.Drawing.Point(0, 0)
         Me.Width = 1430
         Me.Height = ConfigurationManager.AppSettings("height2")

@@ -22,7 +22,7 @@ Public Class Einstellungslink12
         AddHandler RadGridView14.CellFormatting, AddressOf RadGridView14_CellFormatting
     End Sub
 
-    Private Sub Einstellungslink1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Einstellungslink12_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Location = New Point(0, 0)
         Me.Width = 1430
         Me.Height = ConfigurationManager.AppSettings("height2")

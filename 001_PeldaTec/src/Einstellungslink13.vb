@@ -24,7 +24,7 @@ Public Class Einstellungslink13
         AddHandler RadGridView15.CellFormatting, AddressOf RadGridView15_CellFormatting
     End Sub
 
-    Private Sub Einstellungslink1_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub Einstellungslink13_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Location = New Point(0, 0)
         Me.Width = 1430
         ' The "height2" app setting must hold a whole number, because it is converted to the form

@@ -28,7 +28,7 @@ Public Class Einstellungslink14
         AddHandler RadGridView16.CellFormatting, AddressOf RadGridView16_CellFormatting
     End Sub
 
-    Private Sub Einstellungslink1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub Einstellungslink14_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Location = New Point(0, 0)
         Me.Width = 1430
         ' AppSettings returns a string that is converted implicitly, so height2 and height3 must

@@ -14,7 +14,7 @@ Public Class Einstellungslink2
     Dim oDBClasses As New DBClasses
     Dim Clickcount As Integer
     Dim AktID As String
-    Private Sub Einstellungslink1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Einstellungslink2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Me.Location = New Point(0, 0)
         Me.Width = 1430

@@ -21,7 +21,7 @@ Public Class Einstellungslink4
         AddHandler RadGridView6.CellFormatting, AddressOf RadGridView6_CellFormatting
     End Sub
 
-    Private Sub Einstellungslink1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Einstellungslink4_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Me.Location = New Point(0, 0)
         Me.Width = 1430

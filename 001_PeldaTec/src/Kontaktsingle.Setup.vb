@@ -246,7 +246,7 @@ Partial Public Class Kontaktsingle
     ''' them afterwards therefore sees no selection from an earlier record until this window sets
     ''' new values.
     ''' </summary>
-    Private Sub Kontakte_Initialized(sender As Object, e As EventArgs) Handles MyBase.Initialized
+    Private Sub Kontaktsingle_Initialized(sender As Object, e As EventArgs) Handles MyBase.Initialized
 
         MainForm1.KontaktNr = ""
         MainForm1.docpath = ""
