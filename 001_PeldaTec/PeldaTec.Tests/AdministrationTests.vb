@@ -228,7 +228,7 @@ Public Class AdministrationTests
         Return Convert.ToInt64(Execute("SELECT COUNT(*) FROM " & table))
     End Function
 
-    ' ---------------- J71–J83: the master-data tables ----------------
+    ' ---------------- the master-data tables ----------------
 
     <Theory>
     <InlineData(1, "Einrichtung", "Name")>
@@ -298,7 +298,7 @@ Public Class AdministrationTests
         End Try
     End Sub
 
-    ' ---------------- J84: Vorlagen ----------------
+    ' ---------------- Vorlagen ----------------
 
     <Fact>
     Public Sub Vorlagen_gets_a_new_row_whose_Aendern_uploads_a_docx_and_is_deleted_after_J()
@@ -328,7 +328,7 @@ Public Class AdministrationTests
         End Try
     End Sub
 
-    ' ---------------- J85: export ----------------
+    ' ---------------- export ----------------
 
     <Fact>
     Public Sub Export_writes_the_table_as_xlsx_and_csv_into_the_export_folder()
@@ -357,7 +357,7 @@ Public Class AdministrationTests
         End Try
     End Sub
 
-    ' ---------------- J86: users ----------------
+    ' ---------------- users ----------------
 
     <Fact>
     Public Sub Benutzer_adds_a_user_changes_name_password_and_rights_exports_and_deletes_it()
@@ -406,7 +406,7 @@ Public Class AdministrationTests
         End Try
     End Sub
 
-    ' ---------------- J87: DBTools ----------------
+    ' ---------------- DBTools ----------------
 
     <Fact>
     Public Sub DBTools_proper_cases_names_written_in_capitals_and_shows_the_results()
@@ -443,7 +443,7 @@ Public Class AdministrationTests
         End Try
     End Sub
 
-    ' ---------------- J88: Tabellenmanager ----------------
+    ' ---------------- Tabellenmanager ----------------
 
     <Fact>
     Public Sub Tabellenmanager_saves_the_chosen_columns_in_order_and_the_list_shows_them()

@@ -251,7 +251,7 @@ Public Class ContactJobsTests
         GetType(DataGridView).GetMethod("OnCellClick", flags).Invoke(lines, {New DataGridViewCellEventArgs(column.Index, line)})
     End Sub
 
-    ' ---------------- J12, J13: add and delete from the tree ----------------
+    ' ---------------- add and delete from the tree ----------------
 
     <Fact>
     Public Sub Kontakt_hinzufuegen_adds_an_active_contact_and_opens_the_window_on_it()
@@ -291,7 +291,7 @@ Public Class ContactJobsTests
         Assert.DoesNotContain(gone, PickerIds(kontakte))
     End Sub
 
-    ' ---------------- J14: edit and save, Anrede erzeugen ----------------
+    ' ---------------- edit and save, Anrede erzeugen ----------------
 
     <Fact>
     Public Sub Edited_fields_and_the_generated_salutation_are_saved()
@@ -315,7 +315,7 @@ Public Class ContactJobsTests
         Assert.Equal(id, DatabaseTestUi.Part(kontakte, "RadTextBox22").Text)
     End Sub
 
-    ' ---------------- J21: donations ----------------
+    ' ---------------- donations ----------------
 
     <Fact>
     Public Sub A_donation_is_added_saved_and_counted_in_the_total_and_deleted()
@@ -380,7 +380,7 @@ Public Class ContactJobsTests
         Assert.Equal(New Date(2026, 3, 15), Convert.ToDateTime(Execute("SELECT Tag_der_Zuwendung FROM Spenden WHERE id=@p0", DatabaseTestUi.Part(kontakte, "RadTextBox2_1").Text)))
     End Sub
 
-    ' ---------------- J16, J17: registrations and their invoice ----------------
+    ' ---------------- registrations and their invoice ----------------
 
     <Fact>
     Public Sub A_click_on_the_new_registration_line_registers_the_contact_for_the_chosen_course()
@@ -476,7 +476,7 @@ Public Class ContactJobsTests
         Assert.True(DirectCast(_main, Form).Enabled)
     End Sub
 
-    ' ---------------- J19, J20: registration confirmation and participation certificate ----------------
+    ' ---------------- registration confirmation and participation certificate ----------------
 
     ''' <summary>A contact registered for a new course, its registrations shown; returns the window.</summary>
     Private Function Registered(ByRef id As String, ByRef kursNr As String) As Form
@@ -560,7 +560,7 @@ Public Class ContactJobsTests
         End Try
     End Sub
 
-    ' ---------------- J18: participation invoice output ----------------
+    ' ---------------- participation invoice output ----------------
 
     <Fact>
     Public Sub RE_of_a_registration_saves_the_participation_invoice_as_PDF_and_mails_it()
@@ -579,7 +579,7 @@ Public Class ContactJobsTests
             Dim id = "", kursNr = ""
             Dim kontakte = Registered(id, kursNr)
             Dim grid = DirectCast(DatabaseTestUi.Part(kontakte, "RadGridView1"), RadGridView)
-            ' The participation invoice is made first (J17); RE then shows it.
+            ' The participation invoice is made first, as in the registration invoice test; RE then shows it.
             Answering(Sub() ClickCell(grid, grid.Rows(0), "Ändern"))
             Dim saved = Path.Combine(folder, "Veranstaltungsrechnung.pdf")
             Dim steps As New Dictionary(Of String, Action(Of Form)) From {
@@ -611,7 +611,7 @@ Public Class ContactJobsTests
         End Try
     End Sub
 
-    ' ---------------- J27: attachments in folders ----------------
+    ' ---------------- attachments in folders ----------------
 
     <Fact>
     Public Sub Anlagen_makes_a_folder_and_deletes_a_file_of_the_contacts_folder()
@@ -650,7 +650,7 @@ Public Class ContactJobsTests
         End Try
     End Sub
 
-    ' ---------------- J28: attachments in the database archive ----------------
+    ' ---------------- attachments in the database archive ----------------
 
     <Fact>
     Public Sub Archived_documents_are_listed_opened_found_by_their_text_and_deleted()
@@ -730,7 +730,7 @@ Public Class ContactJobsTests
         End Try
     End Sub
 
-    ' ---------------- J24, J25, J26: training record, bank details, further info ----------------
+    ' ---------------- training record, bank details, further info ----------------
 
     <Theory>
     <InlineData("RadMenuItem9", "RadGridView18", "Ausbildung", "Grundlehrgang", "True")>
@@ -792,7 +792,7 @@ Public Class ContactJobsTests
         Assert.True(CBool(Execute("SELECT Grundlehrgang FROM Ausbildung WHERE KontaktID=@p0", id)))
     End Sub
 
-    ' ---------------- J15: contact photo ----------------
+    ' ---------------- contact photo ----------------
 
     <Fact>
     Public Sub The_picture_menu_stores_the_chosen_photo_under_the_contact_and_deletes_it()
@@ -829,7 +829,7 @@ Public Class ContactJobsTests
         End Try
     End Sub
 
-    ' ---------------- J11: filter by donations ----------------
+    ' ---------------- filter by donations ----------------
 
     ''' <summary>
     ''' Clicks „Filter" and fills the filter dialog as a user does (dates as tt.mm.jjjj, remark);

@@ -131,7 +131,7 @@ Public Class InvoiceTests
         GetType(DataGridView).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lines, {New DataGridViewCellEventArgs(column, line)})
     End Sub
 
-    ' ---------------- J31 ----------------
+    ' ---------------- new invoice or offer ----------------
 
     <Fact>
     Public Sub A_click_on_the_new_row_creates_an_invoice_or_an_offer_with_the_next_numbers()
@@ -195,7 +195,7 @@ Public Class InvoiceTests
         End Try
     End Sub
 
-    ' ---------------- J30 ----------------
+    ' ---------------- payment date ----------------
 
     <Fact>
     Public Sub A_double_click_on_Bezahlt_sets_and_clears_the_payment_date()
@@ -224,7 +224,7 @@ Public Class InvoiceTests
         End Try
     End Sub
 
-    ' ---------------- J32 ----------------
+    ' ---------------- Ändern: article positions ----------------
 
     <Fact>
     Public Sub Aendern_adds_an_article_position_reprices_the_offer_and_saves()
@@ -267,7 +267,7 @@ Public Class InvoiceTests
         End Try
     End Sub
 
-    ' ---------------- J33 ----------------
+    ' ---------------- Dupl: copy of an offer ----------------
 
     <Fact>
     Public Sub Dupl_copies_an_offer_with_its_positions_to_another_contact_as_a_new_offer()
@@ -296,7 +296,7 @@ Public Class InvoiceTests
         End Try
     End Sub
 
-    ' ---------------- J34 ----------------
+    ' ---------------- deleting an offer ----------------
 
     <Fact>
     Public Sub Delete_removes_an_offer_after_the_question_and_keeps_invoices()
@@ -335,7 +335,7 @@ Public Class InvoiceTests
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lines, {New KeyEventArgs(Keys.Delete)})
     End Sub
 
-    ' ---------------- J35 ----------------
+    ' ---------------- ASH invoice: RE, PDF and mail ----------------
 
     <Fact>
     Public Sub RE_shows_the_ASH_invoice_saves_it_as_PDF_and_mails_it()
