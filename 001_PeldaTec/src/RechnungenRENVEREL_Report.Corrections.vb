@@ -391,7 +391,7 @@ Partial Public Class RechnungenRENVEREL_Report
     ''' </summary>
     Private Shared Function IsNumberedCorrectionTestNumber(ByVal number As Long) As Boolean
         Return RenverelCorrectionTestCase.ForCorrection(number) IsNot Nothing OrElse
-            number = 26110883L
+            number = RenverelNumberedPartialCorrectionTest.CorrectionNumber
     End Function
 
     Private Sub InitializeNumberedCorrectionTest(
@@ -405,13 +405,13 @@ Partial Public Class RechnungenRENVEREL_Report
         ResetCorrectionFormState()
         Report5OutputEnvironment.RequireAllowed(host, database, port, True)
         Dim testCase As RenverelCorrectionTestCase = RenverelCorrectionTestCase.ForCorrection(data.InvoiceNumber)
-        Dim partialCorrection As Boolean = data.InvoiceNumber = 26110883L
+        Dim partialCorrection As Boolean = data.InvoiceNumber = RenverelNumberedPartialCorrectionTest.CorrectionNumber
         If testCase Is Nothing AndAlso Not partialCorrection Then
             Throw New InvalidOperationException("Korrekturfall nicht freigegeben.")
         End If
         ' testCase is non-null here whenever partialCorrection is False, because of the check
         ' above.
-        Dim originalNumber As Long = If(partialCorrection, 26090828L, testCase.OriginalNumber)
+        Dim originalNumber As Long = If(partialCorrection, RenverelNumberedPartialCorrectionTest.OriginalNumber, testCase.OriginalNumber)
         Dim originalData As RenverelInvoiceData = New RenverelInvoiceDataReader().Read(factory, database, originalNumber)
         Dim original As InvoiceSnapshot = New RenverelInvoiceMapper().Create(
             originalData, ReadInvoiceTestMapping(originalData))
@@ -485,7 +485,7 @@ Partial Public Class RechnungenRENVEREL_Report
                 System.Globalization.CultureInfo.InvariantCulture).Trim() =
                 numberedCorrectionInvoiceNumber AndAlso
             normalInvoiceContactId = If(numberedCorrectionGeneral,
-                numberedCorrectionGeneralContactId, If(number = 26110883L, 652L, 876L)) AndAlso
+                numberedCorrectionGeneralContactId, If(number = RenverelNumberedPartialCorrectionTest.CorrectionNumber, 652L, 876L)) AndAlso
             normalInvoiceIssueDate <> Nothing) Then Throw New InvalidOperationException(
             "Der freigegebene Korrekturbeleg oder die Datenbankverbindung wurde gewechselt.")
         ' General corrections additionally require a positive contact id and the exact report
