@@ -211,7 +211,7 @@ Public Class Einstellungslink7
             Dim Txt, Sqlstr As String
             ' Row count before the insert. With 10 rows this is 10, and the reload selects
             ' Rows(10), the eleventh row.
-            Hc1 = CType(Me.RadGridView9.RowCount.ToString(), Integer)
+            Hc1 = Me.RadGridView9.RowCount
             Sqlstr = "INSERT Konfiguration (Name,Alias_Inhalt,Status,docpath) VALUES('',Null,'gesperrt',Null)"
             Txt = oDBClasses.ExecSQLSQLMySql(Sqlstr)
             ' A non-empty result is shown as error text, and the grid is then left unchanged.

@@ -250,7 +250,7 @@ Public Class SerAuswahl
             Dim imainname2 As String
             imainname2 = "Bitte einen Filternamen eingeben (z. B. Weihnachten 2022 o.ä.):"
             myresult22 = InputBox.ShowDialog("Filtername", imainname2, "", templateServiceresult, True)
-            freigabe1 = CType(templateServiceresult, String)
+            freigabe1 = templateServiceresult
             If freigabe1 = "" Then
                 RadMessageBox.Show("Filtername nicht eingegeben!", "Information")
                 Exit Do
@@ -285,7 +285,7 @@ Public Class SerAuswahl
         templateServiceresult = ""
         imainname1 = "Bitte wählen Sie einen Filternamen aus:"
         myresult22 = InputBoxFilter.ShowDialog("Filtername auswählen", imainname1, Filtername, templateServiceresult, True)
-        imainname1 = CType(templateServiceresult, String)
+        imainname1 = templateServiceresult
 
         If imainname1 = "" Then
             RadMessageBox.Show("Kein Filtername ausgewählt", "Information")
