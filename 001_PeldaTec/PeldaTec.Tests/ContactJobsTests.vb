@@ -939,14 +939,22 @@ Public Class ContactJobsTests
         Assert.True(steps.Count = 0 AndAlso found = 1, found & ": " & String.Join(" | ", texts))
     End Sub
 
-    <Fact>
-    Public Sub Deleting_a_registration_without_invoice_removes_only_that_registration()
+    ''' <summary>Two new contacts registered for one new course, both without invoice (RENR 0): the one
+    ''' whose registration is deleted, and another one whose registration must stay.</summary>
+    Private Function UninvoicedRegistrations() As (Id As String, Other As String)
         Dim course = AddCourse(Unique("K"))
         Dim other = Contact("Herr", "Otto", Unique("Andere"))
         Dim id = Contact("Frau", "Tina", Unique("Abmeldung"))
         For Each k In {other, id}
             Execute("INSERT Veranstaltungsteilnehmer (KontaktID,VeranstaltungsID,Anmeldedatum,RENR) VALUES(@p0,@p1,'2025-04-01',0)", k, course)
         Next
+        Return (id, other)
+    End Function
+
+    <Fact>
+    Public Sub Deleting_a_registration_without_invoice_removes_only_that_registration()
+        Dim registered = UninvoicedRegistrations()
+        Dim id = registered.Id, other = registered.Other
         Dim kontakte = OpenContact(id)
         Click(kontakte, "RadMenuItem6")
         Dim grid = DirectCast(DatabaseTestUi.Part(kontakte, "RadGridView1"), RadGridView)
@@ -959,12 +967,8 @@ Public Class ContactJobsTests
 
     <Fact>
     Public Sub The_single_contact_window_deletes_only_the_chosen_registration_without_invoice()
-        Dim course = AddCourse(Unique("K"))
-        Dim other = Contact("Herr", "Otto", Unique("Andere"))
-        Dim id = Contact("Frau", "Tina", Unique("Abmeldung"))
-        For Each k In {other, id}
-            Execute("INSERT Veranstaltungsteilnehmer (KontaktID,VeranstaltungsID,Anmeldedatum,RENR) VALUES(@p0,@p1,'2025-04-01',0)", k, course)
-        Next
+        Dim registered = UninvoicedRegistrations()
+        Dim id = registered.Id, other = registered.Other
         _main.Kontaktbearbeitung = id
         Dim steps As New Dictionary(Of String, Action(Of Form)) From {
             {"Kontaktsingle", Sub(f)
