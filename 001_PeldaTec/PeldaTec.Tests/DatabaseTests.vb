@@ -265,6 +265,8 @@ Public Class DatabaseTests
             DatabaseTestUi.Part(settings, "PWRenverelMgtuser").Text = login.PWRenverelMgtuser
             Dim shown = DatabaseTestUi.WithDialogsClosed(Sub() DatabaseTestUi.Invoke(settings, "RadButton1_Click", Nothing, EventArgs.Empty))
             Assert.Contains(shown, Function(t) t.Contains("wurde für den App-Benutzer 'BDPMGTUSER'"))
+            ' The program's account has rights on its databases only.
+            Assert.StartsWith("Fehler", _db.ExecSQLSQLMySql("SELECT User FROM mysql.user"))
             Dim table As DataTable = Nothing, connection As Devart.Data.MySql.MySqlConnection = Nothing, count As String = ""
             _db.Load_TabledataMySql("SELECT Kontaktname FROM " & other & ".Kontaktsuche", table, connection, count)
             Dim listed = table.Rows.Cast(Of DataRow)().Select(Function(r) Convert.ToString(r(0))).ToList()
@@ -277,6 +279,38 @@ Public Class DatabaseTests
             Next
             _db.ExecSQLSQLMySql("DELETE FROM Kontaktliste WHERE Name='" & only & "'")
             _db.ExecSQLSQLMySql("DROP DATABASE IF EXISTS " & other)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Datenbank_initialisieren_with_an_empty_app_password_makes_the_account_with_the_default_password()
+        Dim keys = {"Servername", "Port", "DBPeldaTecName", "PWRenverelMgtuser", "Programmversion"}
+        Dim before = keys.ToDictionary(Function(k) k, Function(k) _db.IniRead("Konfiguration", k))
+        Dim login = DatabaseTestUi.DefaultForm("LoginForm1")
+        Dim other = "PELDATEC_DREI"
+        Dim settings As New PeldaTec.Einstellungen()
+        Try
+            Assert.Equal("", settings.ExecSQLSQLMySql_NewDB("DROP USER 'BDPMGTUSER'", "root", "peldatec", "mysql"))
+            DatabaseTestUi.Part(settings, "MariaDBServer").Text = login.Servername
+            DatabaseTestUi.Part(settings, "MariaPort").Text = login.Port
+            DatabaseTestUi.Part(settings, "Admin").Text = "root"
+            DatabaseTestUi.Part(settings, "AdminPW").Text = "peldatec"
+            DatabaseTestUi.Part(settings, "DBPeldaTecName").Text = other
+            DatabaseTestUi.Part(settings, "PWRenverelMgtuser").Text = ""
+            Dim shown = DatabaseTestUi.WithDialogsClosed(Sub() DatabaseTestUi.Invoke(settings, "RadButton1_Click", Nothing, EventArgs.Empty))
+            Assert.Contains(shown, Function(t) t.Contains("wurde für den App-Benutzer 'BDPMGTUSER'"))
+            ' The program connects with the default password that the save wrote to the ini file.
+            Assert.Equal(login.PWRenverelMgtuser, _db.IniRead("Konfiguration", "PWRenverelMgtuser"))
+            Using connection As New MySqlConnector.MySqlConnection("Server=" & login.Servername & ";Port=" & login.Port & ";User ID=BDPMGTUSER;Password=" & login.PWRenverelMgtuser & ";Database=" & other & ";Pooling=false")
+                connection.Open()
+            End Using
+        Finally
+            For Each k In keys
+                _db.IniWrite("Konfiguration", k, before(k))
+            Next
+            settings.ExecSQLSQLMySql_NewDB("DROP DATABASE IF EXISTS " & other, "root", "peldatec", "mysql")
+            ' The new account has rights on the new database only: it gets them back on PELDATEC.
+            settings.ExecSQLSQLMySql_NewDB("GRANT ALL PRIVILEGES ON " & login.DBPeldaTecName & ".* TO 'BDPMGTUSER'", "root", "peldatec", "mysql")
         End Try
     End Sub
 End Class

@@ -183,6 +183,8 @@ Anfang:
                 ' replacements are needed because the server treats a backslash as an escape
                 ' inside quotes under the default sql_mode. With no host part, the account is
                 ' 'BDPMGTUSER'@'%', and the same account serves every database created this way.
+                ' An empty box gets the default password that the save then writes to the ini file.
+                If PWRenverelMgtuser.Text = "" Then PWRenverelMgtuser.Text = "PeldaTec$" & Year(Now) & "#"
                 Sql_Stmt = "CREATE USER 'BDPMGTUSER' IDENTIFIED BY '" & Replace(Replace(PWRenverelMgtuser.Text, "\", "\\"), "'", "''") & "'"
 
                 ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "mysql")
@@ -193,19 +195,23 @@ Anfang:
                     RadMessageBox.Show(Me, "Benutzer kann nicht angelegt werden. Ursache: " & ErrorText, "Fehler")
                 End If
 
-                ' The empty branch is the existing-account case: its password and rights stay as
-                ' they were, and no GRANT runs. The Else branch runs both after a successful
+                ' The first branch is the existing-account case: its password stays as it was, and
+                ' it gets the rights on this database. The Else branch runs both after a successful
                 ' CREATE USER and after any other CREATE USER error, so the GRANT is attempted in
                 ' both cases.
                 If Not ErrorText = "" And InStr(UCase(ErrorText), "CREATE USER FAILED FOR") > 0 Then
-
+                    Sql_Stmt = "GRANT ALL PRIVILEGES ON " & DBPeldaTecName.Text & ".* TO 'BDPMGTUSER'"
+                    ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "mysql")
+                    If Not ErrorText = "" Then
+                        RadMessageBox.Show(Me, "Benutzerrechte können nicht geändert werden. Ursache: " & ErrorText, "Fehler")
+                        Exit Sub
+                    End If
                 Else
 
-                    ' The grant is on *.*, so it covers every database on the server, not only
-                    ' DBPeldaTecName. GRANT combined with IDENTIFIED BY is MariaDB syntax. On a
-                    ' server that rejects this form, the run stops here, after the first tables
-                    ' already exist.
-                    Sql_Stmt = "GRANT ALL PRIVILEGES ON *.* TO 'BDPMGTUSER' IDENTIFIED BY '" & Replace(Replace(PWRenverelMgtuser.Text, "\", "\\"), "'", "''") & "'"
+                    ' The grant covers only DBPeldaTecName. GRANT combined with IDENTIFIED BY is
+                    ' MariaDB syntax. On a server that rejects this form, the run stops here, after
+                    ' the first tables already exist.
+                    Sql_Stmt = "GRANT ALL PRIVILEGES ON " & DBPeldaTecName.Text & ".* TO 'BDPMGTUSER' IDENTIFIED BY '" & Replace(Replace(PWRenverelMgtuser.Text, "\", "\\"), "'", "''") & "'"
 
                     ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "mysql")
                     If Not ErrorText = "" Then
