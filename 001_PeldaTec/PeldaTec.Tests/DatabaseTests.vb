@@ -223,7 +223,7 @@ Public Class DatabaseTests
         Try
             Assert.Contains(ChangePassword("Peldatec", "Neu'Pw:1"), Function(t) t.Contains("Das Kennwort wurde geändert!"))
             Assert.Equal("Neu'Pw:1", _db.feldreadMySQL("Benutzerverwaltung", "Benutzername", "'admin'", "Passwort"))
-            Assert.Contains(ChangePassword("falsch", "egal"), Function(t) t.Contains("Das alte Kennwort stimmt nicht"))
+            Assert.Contains(ChangePassword("neu'pw:1", "egal"), Function(t) t.Contains("Das alte Kennwort stimmt nicht"))
             Assert.Equal("Neu'Pw:1", _db.feldreadMySQL("Benutzerverwaltung", "Benutzername", "'admin'", "Passwort"))
         Finally
             ChangePassword("Neu'Pw:1", "Peldatec")

@@ -103,14 +103,14 @@ Public Class StartLoginTests
             login.PWRenverelMgtuser = shared_.PWRenverelMgtuser
             Try
                 DatabaseTestUi.Part(login, "VTextBox1").Text = "admin"
-                DatabaseTestUi.Part(login, "VTextBox2").Text = "Falsch"
+                DatabaseTestUi.Part(login, "VTextBox2").Text = "PELDATEC"
                 Dim shown = DatabaseTestUi.WithDialogsClosed(Sub() DatabaseTestUi.Invoke(login, "But_OK_Click", Nothing, EventArgs.Empty))
                 Assert.Contains(shown, Function(t) t.Contains("Ungültiger Benutzername oder Passwort!"))
                 Assert.Equal("", Member(login, "m_ReturnText"))
 
-                ' Name and password are compared without regard to case.
+                ' The name is compared without regard to case, the password exactly.
                 DatabaseTestUi.Part(login, "VTextBox1").Text = "Admin"
-                DatabaseTestUi.Part(login, "VTextBox2").Text = "PELDATEC"
+                DatabaseTestUi.Part(login, "VTextBox2").Text = "Peldatec"
                 shown = DatabaseTestUi.WithDialogsClosed(Sub() DatabaseTestUi.Invoke(login, "But_OK_Click", Nothing, EventArgs.Empty))
                 Assert.Empty(shown)
                 Assert.Equal("OK", Member(login, "m_ReturnText"))

@@ -126,7 +126,7 @@ Public Class LoginForm1
 
         Loginname = VTextBox1.Text
 
-        strSQL = "SELECT * FROM Benutzerverwaltung WHERE UPPER(Benutzername) = '" + SqlText(UCase(VTextBox1.Text)) + "' AND UPPER(Passwort) = '" + SqlText(UCase(VTextBox2.Text)) + "' AND LKZ='N'"
+        strSQL = "SELECT * FROM Benutzerverwaltung WHERE UPPER(Benutzername) = '" + SqlText(UCase(VTextBox1.Text)) + "' AND BINARY Passwort = '" + SqlText(VTextBox2.Text) + "' AND LKZ='N'"
         RueckText = ""
 
         oDBClasses.Load_TabledataMySql(strSQL, dt_upd, con, RueckText)
@@ -391,12 +391,12 @@ Public Class LoginForm1
         ConnectionString = Replace(ConnectionString, "PPP", PWRenverelMgtuser)
         Dim con As MySqlConnection = New MySqlConnection(ConnectionString)
 
-        Dim OleDbCommand As New MySqlCommand("SELECT * FROM Benutzerverwaltung WHERE UPPER(Benutzername) = '" + SqlText(UCase(VTextBox1.Text)) + "' AND UPPER(Passwort) = '" + SqlText(UCase(VTextBox2.Text)) + "' AND LKZ='N'", con)
+        Dim OleDbCommand As New MySqlCommand("SELECT * FROM Benutzerverwaltung WHERE UPPER(Benutzername) = '" + SqlText(UCase(VTextBox1.Text)) + "' AND BINARY Passwort = '" + SqlText(VTextBox2.Text) + "' AND LKZ='N'", con)
         con.Open()
         Dim OleDbDataReader As MySqlDataReader = OleDbCommand.ExecuteReader()
 
         MainForm1.Loginname = VTextBox1.Text
-        strSQL = "SELECT * FROM Benutzerverwaltung WHERE UPPER(Benutzername) = '" + SqlText(UCase(VTextBox1.Text)) + "' AND UPPER(Passwort) = '" + SqlText(UCase(VTextBox2.Text)) + "' AND LKZ='N'"
+        strSQL = "SELECT * FROM Benutzerverwaltung WHERE UPPER(Benutzername) = '" + SqlText(UCase(VTextBox1.Text)) + "' AND BINARY Passwort = '" + SqlText(VTextBox2.Text) + "' AND LKZ='N'"
         RueckText = ""
         oDBClasses.Load_TabledataMySql(strSQL, dt_upd, con, RueckText)
         If RueckText = "1 Datensatz" Then

@@ -82,23 +82,23 @@ Public Class Passwort
         Else
 
             oConnection = New MySqlConnection(Replace(Replace(Replace(Replace(My.Settings.PELDATECConnectionString1, "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
-            Dim oCommand As MySqlCommand = New MySqlCommand("SELECT * FROM Benutzerverwaltung WHERE UPPER(Benutzername) = :Benutzername AND UPPER(Passwort) = :AltesPasswort AND LKZ='N'", oConnection)
+            Dim oCommand As MySqlCommand = New MySqlCommand("SELECT * FROM Benutzerverwaltung WHERE UPPER(Benutzername) = :Benutzername AND BINARY Passwort = :AltesPasswort AND LKZ='N'", oConnection)
             oCommand.Parameters.AddWithValue("Benutzername", UCase(LoginForm1.VTextBox1.Text))
-            oCommand.Parameters.AddWithValue("AltesPasswort", UCase(altes_PW.Text))
+            oCommand.Parameters.AddWithValue("AltesPasswort", altes_PW.Text)
             oConnection.Open()
             Dim oDataReader As MySqlDataReader = oCommand.ExecuteReader()
 
             If oDataReader.Read Then
                 oConnection.Close()
 
-                UpdateString = "UPDATE Benutzerverwaltung SET Passwort=:NeuesPasswort WHERE UPPER(Benutzername) = :Benutzername AND UPPER(Passwort) = :AltesPasswort AND LKZ='N'"
+                UpdateString = "UPDATE Benutzerverwaltung SET Passwort=:NeuesPasswort WHERE UPPER(Benutzername) = :Benutzername AND BINARY Passwort = :AltesPasswort AND LKZ='N'"
 
                 oConnection = New MySqlConnection(Replace(Replace(Replace(Replace(My.Settings.PELDATECConnectionString1, "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
                 oConnection.Open()
                 oCommand = New MySqlCommand(UpdateString, oConnection)
                 oCommand.Parameters.AddWithValue("NeuesPasswort", VTextBox1.Text)
                 oCommand.Parameters.AddWithValue("Benutzername", UCase(LoginForm1.VTextBox1.Text))
-                oCommand.Parameters.AddWithValue("AltesPasswort", UCase(altes_PW.Text))
+                oCommand.Parameters.AddWithValue("AltesPasswort", altes_PW.Text)
                 Try
                     oCommand.ExecuteNonQuery()
                 Catch ex As MySqlException
