@@ -984,4 +984,38 @@ Public Class ContactJobsTests
         Assert.Equal(1L, Convert.ToInt64(Execute("SELECT COUNT(*) FROM Veranstaltungsteilnehmer WHERE KontaktID=@p0", other)))
     End Sub
 
+    ' ---------------- events added to a registration's invoice ----------------
+
+    ''' <summary>Opens the invoice of the shown registration and adds the course with the quantity and
+    ''' position typed; returns the dialogs' texts.</summary>
+    Private Function AddEvent(kontakte As Form, kursNr As String, menge As String, posNr As String) As List(Of String)
+        Dim steps As New Dictionary(Of String, Action(Of Form)) From {
+            {"VA_Erfassung", Sub(f)
+                                 Dim courses = DirectCast(DatabaseTestUi.Part(f, "Artikel_Nr"), RadDropDownList)
+                                 courses.SelectedIndex = courses.Items.Cast(Of RadListDataItem)().ToList().FindIndex(Function(i) i.Value.ToString() = kursNr)
+                                 DatabaseTestUi.Part(f, "Menge").Text = menge
+                                 DatabaseTestUi.Part(f, "PosNR").Text = posNr
+                                 DirectCast(DatabaseTestUi.Part(f, "ArtHinzu"), Button).PerformClick()
+                                 f.Close()
+                             End Sub}}
+        Dim grid = DirectCast(DatabaseTestUi.Part(kontakte, "RadGridView1"), RadGridView)
+        Return Answering(Sub() ClickCell(grid, grid.Rows(0), "Ändern"), steps:=steps)
+    End Function
+
+    <Fact>
+    Public Sub An_event_named_with_an_apostrophe_is_invoiced_and_added_with_a_comma_quantity()
+        Dim id = "", kursNr = ""
+        Dim kontakte = Registered(id, kursNr)
+        _invoiceNumber = Execute("SELECT RNR FROM Verwaltung WHERE ID=1")
+        Execute("UPDATE Veranstaltungen SET Veranstaltung=@p1 WHERE KursNr=@p0", kursNr, "Töpfer's Kurs")
+        Dim shown = AddEvent(kontakte, kursNr, "1,5", "")
+        Dim invoice = Rows("SELECT Artikeltext,Anzahl,Nettobetrag,Bruttobetrag,Projekt FROM Rechnungen WHERE KontaktID=@p0 ORDER BY PosNR", id)
+        Assert.True(invoice.Rows.Count = 2, String.Join(" | ", shown))
+        Assert.All(invoice.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal("Töpfer's Kurs", r("Artikeltext")))
+        Assert.All(invoice.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal(kursNr & " Töpfer's Kurs", r("Projekt")))
+        Assert.Equal(1.5, Convert.ToDouble(invoice.Rows(1)("Anzahl")), 2)
+        Assert.Equal(60.0, Convert.ToDouble(invoice.Rows(1)("Nettobetrag")), 2)
+        Assert.Equal(71.4, Convert.ToDouble(invoice.Rows(1)("Bruttobetrag")), 2)
+    End Sub
+
 End Class
