@@ -1018,4 +1018,14 @@ Public Class ContactJobsTests
         Assert.Equal(71.4, Convert.ToDouble(invoice.Rows(1)("Bruttobetrag")), 2)
     End Sub
 
+    <Fact>
+    Public Sub Adding_an_event_without_quantity_or_at_a_position_that_is_no_number_asks_for_a_valid_one()
+        Dim id = "", kursNr = ""
+        Dim kontakte = Registered(id, kursNr)
+        _invoiceNumber = Execute("SELECT RNR FROM Verwaltung WHERE ID=1")
+        Assert.Contains("Information: Bitte eine gültige Menge eingeben!", AddEvent(kontakte, kursNr, "", ""))
+        Assert.Contains("Information: Bitte eine gültige Positionsnummer eingeben!", AddEvent(kontakte, kursNr, "1", "zehn"))
+        Assert.Equal(1L, Convert.ToInt64(Execute("SELECT COUNT(*) FROM Rechnungen WHERE KontaktID=@p0", id)))
+    End Sub
+
 End Class

@@ -354,6 +354,10 @@ Public Class VA_Erfassung
             RadMessageBox.Show("Bitte eine gültige Menge eingeben!", "Information")
             Exit Sub
         End If
+        If PosNR.Text <> "" And Not IsNumeric(PosNR.Text) Then
+            RadMessageBox.Show("Bitte eine gültige Positionsnummer eingeben!", "Information")
+            Exit Sub
+        End If
         VSumnetto = Vnetto * CType(Trim(Menge.Text), Double)
         preis1 = VSumnetto + (VSumnetto * Vmwst / 100)
         Vmglg = oDBClasses.feldreadMySQL("Mitgliedsbeitraege", "KontaktID", "'" & MainForm1.KontaktNr & "'", "Status")
