@@ -103,4 +103,48 @@ Public Class BankimportTests
         End Using
     End Sub
 
+    ''' <summary>An institution whose donation account the statement is for, with the payment method of transfers.</summary>
+    Private Shared Function NewInstitution(con As MySqlConnection, account As String) As Integer
+        Execute(con, "INSERT INTO Einrichtung (Name,Beschreibung,Spendenkonto,Status) VALUES ('Bankimport-Test','Konto des Tests',@p0,'aktiv')", account)
+        Dim id = Convert.ToInt32(Execute(con, "SELECT LAST_INSERT_ID()"))
+        If Execute(con, "SELECT COUNT(*) FROM Zahlungsmethode WHERE Zahlungsmethode='Überweisung'") = 0 Then
+            Execute(con, "INSERT INTO Zahlungsmethode (Zahlungsmethode,Beschreibung,Status) VALUES ('Überweisung','Zahlung durch Überweisung','aktiv')")
+        End If
+        Return id
+    End Function
+
+    ''' <summary>Imports a statement of the account with the given :61:/:86: lines; gives the import's result text.</summary>
+    Private Function Import(account As String, valueDate As Date, ParamArray lines() As String) As String
+        Dim d = valueDate.ToString("yyMMdd", CultureInfo.InvariantCulture)
+        File.WriteAllText(_file, String.Join(vbCrLf, {"-", ":20:STARTUMSE", ":25:50010517/" & account, ":28C:00001/001", ":60F:C" & d & "EUR1000,00"}.
+            Concat(lines).Concat({":62F:C" & d & "EUR1000,00", "-", ""})), Encoding.GetEncoding(1252))
+        Using form As New PeldaTec.Bankimport()
+            form.GetType().GetField("fileName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, _file)
+            DatabaseTestUi.WithDialogsClosed(Sub() DatabaseTestUi.Invoke(form, "RadButton1_Click", Nothing, EventArgs.Empty))
+            Return DatabaseTestUi.Part(form, "RadTextBox2").Text
+        End Using
+    End Function
+
+    ' SQL from the statement's fields
+
+    <Fact>
+    Public Sub Purpose_with_an_apostrophe_is_kept_in_the_donation()
+        Dim stamp = DateTime.UtcNow.Ticks.ToString(CultureInfo.InvariantCulture)
+        Dim account = "7" & stamp.Substring(stamp.Length - 8)
+        Dim iban = "DE02" & stamp.Substring(stamp.Length - 18)
+        Dim donor As Integer
+        Using con = Connection()
+            NewInstitution(con, account)
+            donor = NewDonor(con, "Carla", "Bankimport", iban)
+        End Using
+        Dim valueDate = Date.Today.AddDays(-3)
+        Dim d = valueDate.ToString("yyMMdd", CultureInfo.InvariantCulture)
+        Assert.Equal("Importergebnis: OK", Import(account, valueDate,
+            ":61:" & d & d.Substring(2) & "CR30,00NTRFNONREF//000000001",
+            ":86:166?00GUTSCHR. UEBERWEISUNG?109310?20SVWZ+Spende f. d'Artagnan?30COBADEFFXXX?31" & iban & "?32BANKIMPORT, CARLA"))
+        Using con = Connection()
+            Assert.Contains("Spende f. d'Artagnan", Execute(con, "SELECT Bemerkungen FROM Spenden WHERE KontaktID=@p0", donor).ToString())
+        End Using
+    End Sub
+
 End Class

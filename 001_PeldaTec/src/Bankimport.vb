@@ -178,7 +178,7 @@ Public Class Bankimport
                         Else
                             sAll = ""
                         End If
-                        sAll = Replace(Replace(sAll, "'", " "), vbCr, " ")
+                        sAll = Replace(sAll, vbCr, " ")
 
 
                         Payer_Name = ""
@@ -334,17 +334,17 @@ Nachname_gefunden:
 Text_gefunden:
 
                         If Kontaktliste <> "" Then
-                            AntwortDB = "INSERT INTO Spenden (EinrichtungID,KampagnenID,KontaktID,Betrag,Tag_der_Zuwendung,IBAN,Kontoinhaber,ZahlungsmethodeID,Bemerkungen,Bezahlt,SpendenzweckID,SpendenartID) VALUES(" & Einrichtung_id & "," & Kampagnen_ID & "," & Kontaktliste & "," & sAMount & ",'" & sTag_Der_Zuwendung & "','" & Payer_Konto & "','" & Trim(Trim(Payer_Anrede_Titel) & " " & Trim(Payer_Vorname) & " " & Trim(Payer_Nachname)) & "'," & Zahlungsmethode_id & ",'" & sAll & "',1,2," & Spendenart_id & ") "
+                            AntwortDB = "INSERT INTO Spenden (EinrichtungID,KampagnenID,KontaktID,Betrag,Tag_der_Zuwendung,IBAN,Kontoinhaber,ZahlungsmethodeID,Bemerkungen,Bezahlt,SpendenzweckID,SpendenartID) VALUES(" & Einrichtung_id & "," & Kampagnen_ID & "," & Kontaktliste & ",:p0,:p1,:p2,:p3," & Zahlungsmethode_id & ",:p4,1,2," & Spendenart_id & ") "
 
-                            AntwortDB_Change_Kontakt = oDBClasses.ExecSQLSQLMySql(AntwortDB)
+                            AntwortDB_Change_Kontakt = ExecSQLParameter(AntwortDB, sAMount, sTag_Der_Zuwendung, Payer_Konto, Trim(Trim(Payer_Anrede_Titel) & " " & Trim(Payer_Vorname) & " " & Trim(Payer_Nachname)), sAll)
                             If AntwortDB_Change_Kontakt <> "" Then
                                 GoTo Ende
                             End If
                         Else
                             If Len(Payer_Nachname) > 50 Then Payer_Nachname = Strings.Left(Payer_Nachname, 50)
-                            AntwortDB = "INSERT INTO Kontaktliste (Anr_Titel,Vorname,Name,Status) VALUES('" & Trim(Payer_Anrede_Titel) & "','" & Trim(Payer_Vorname) & "','" & Trim(Payer_Nachname) & "','aktiv') "
+                            AntwortDB = "INSERT INTO Kontaktliste (Anr_Titel,Vorname,Name,Status) VALUES(:p0,:p1,:p2,'aktiv') "
 
-                            AntwortDB_Change_Kontakt = oDBClasses.ExecSQLSQLMySql(AntwortDB)
+                            AntwortDB_Change_Kontakt = ExecSQLParameter(AntwortDB, Trim(Payer_Anrede_Titel), Trim(Payer_Vorname), Trim(Payer_Nachname))
                             If AntwortDB_Change_Kontakt <> "" Then
                                 GoTo Ende
                             End If
@@ -353,9 +353,9 @@ Text_gefunden:
                                 AntwortDB_Change_Kontakt = "Fehler bei Erzeugen des neuen Kontaktes!"
                                 GoTo Ende
                             End If
-                            AntwortDB = "INSERT INTO Spenden (EinrichtungID,KampagnenID,KontaktID,Betrag,Tag_der_Zuwendung,IBAN,Kontoinhaber,ZahlungsmethodeID,Bemerkungen,Bezahlt,SpendenzweckID,SpendenartID) VALUES(" & Einrichtung_id & "," & Kampagnen_ID & "," & Kontaktliste & "," & sAMount & ",'" & sTag_Der_Zuwendung & "','" & Payer_Konto & "','" & Trim(Trim(Payer_Anrede_Titel) & " " & Trim(Payer_Vorname) & " " & Trim(Payer_Nachname)) & "'," & Zahlungsmethode_id & ",'" & sAll & "',1,2," & Spendenart_id & ") "
+                            AntwortDB = "INSERT INTO Spenden (EinrichtungID,KampagnenID,KontaktID,Betrag,Tag_der_Zuwendung,IBAN,Kontoinhaber,ZahlungsmethodeID,Bemerkungen,Bezahlt,SpendenzweckID,SpendenartID) VALUES(" & Einrichtung_id & "," & Kampagnen_ID & "," & Kontaktliste & ",:p0,:p1,:p2,:p3," & Zahlungsmethode_id & ",:p4,1,2," & Spendenart_id & ") "
 
-                            AntwortDB_Change_Kontakt = oDBClasses.ExecSQLSQLMySql(AntwortDB)
+                            AntwortDB_Change_Kontakt = ExecSQLParameter(AntwortDB, sAMount, sTag_Der_Zuwendung, Payer_Konto, Trim(Trim(Payer_Anrede_Titel) & " " & Trim(Payer_Vorname) & " " & Trim(Payer_Nachname)), sAll)
                             If AntwortDB_Change_Kontakt <> "" Then
                                 GoTo Ende
                             End If
@@ -367,11 +367,11 @@ Text_gefunden:
             End Using
 Ende:
             If Strings.Left(oDBClasses.feldreadMySQL("Lastimport", "Konto", "'" & Trim(Konto_Import) & "'", "Last_Import"), 10) <> "" Then
-                AntwortDB = "UPDATE Lastimport SET Last_Import='" & sTag_Der_Zuwendung & "' WHERE Konto='" & Konto_Import & "'"
+                AntwortDB = "UPDATE Lastimport SET Last_Import=:p1 WHERE Konto=:p0"
             Else
-                AntwortDB = "INSERT INTO Lastimport (Konto,Last_Import) VALUES('" & Konto_Import & "','" & sTag_Der_Zuwendung & "')"
+                AntwortDB = "INSERT INTO Lastimport (Konto,Last_Import) VALUES(:p0,:p1)"
             End If
-            AntwortDB_Change = oDBClasses.ExecSQLSQLMySql(AntwortDB)
+            AntwortDB_Change = ExecSQLParameter(AntwortDB, Konto_Import, sTag_Der_Zuwendung)
             If AntwortDB_Change <> "" Or AntwortDB_Change_Kontakt <> "" Then
                 AntwortDB_Change_Kontakt = "Importergebnis: " & AntwortDB_Change_Kontakt & vbCrLf & AntwortDB_Change
             Else
@@ -440,11 +440,15 @@ Ende:
         Dim ds_MT As DataSet
 
         Feldread_KontaktID = ""
-        feldreadstrSearch = "SELECT ID FROM  Kontaktliste WHERE (Status='aktiv' or Status='gesperrt') AND Anr_Titel='" & keyvalue1 & "' AND Vorname='" & keyvalue2 & "' AND Name='" & keyvalue3 & "' "
-
+        feldreadstrSearch = "SELECT ID FROM  Kontaktliste WHERE (Status='aktiv' or Status='gesperrt') AND Anr_Titel=:p0 AND Vorname=:p1 AND Name=:p2 "
+        Dim cmd As New MySqlCommand(feldreadstrSearch, oleConn1)
+        cmd.Parameters.AddWithValue("p0", keyvalue1)
+        cmd.Parameters.AddWithValue("p1", keyvalue2)
+        cmd.Parameters.AddWithValue("p2", keyvalue3)
 
         ds_MT = New DataSet
-        oDBClasses.Load_DatasetMySQL(feldreadstrSearch, ds_MT)
+        Dim adapter As New MySqlDataAdapter(cmd)
+        adapter.Fill(ds_MT)
         If ds_MT.Tables.Count = 0 Then Return Feldread_KontaktID
 
         DT_MT = ds_MT.Tables(0)
@@ -454,6 +458,19 @@ Ende:
         End If
 
         Feldread_KontaktID = Trim(DT_MT.Rows(0).Item("id").ToString)
+    End Function
+    Function ExecSQLParameter(ByVal strSQL As String, ByVal ParamArray werte() As Object) As String
+        'Werte aus der Bankdatei als Parameter :p0, :p1, ... in der Reihenfolge von werte
+        Dim myCMD As New MySqlCommand(strSQL, oleConn1)
+        For k As Integer = 0 To werte.Length - 1
+            myCMD.Parameters.AddWithValue("p" & k, werte(k))
+        Next
+        Try
+            myCMD.ExecuteNonQuery()
+        Catch ex As MySqlException
+            Return "Fehler " & CStr(ex.ErrorCode) & ": " & ex.Message & " SQL: " & strSQL
+        End Try
+        Return ""
     End Function
     Private Sub Vorschau()
 
