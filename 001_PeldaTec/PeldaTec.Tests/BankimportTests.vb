@@ -147,4 +147,41 @@ Public Class BankimportTests
         End Using
     End Sub
 
+    ' Last import date
+
+    <Fact>
+    Public Sub Failed_donation_insert_leaves_the_last_import_date_unset()
+        Dim stamp = DateTime.UtcNow.Ticks.ToString(CultureInfo.InvariantCulture)
+        Dim account = "7" & stamp.Substring(stamp.Length - 8)
+        Dim iban1 = "DE02" & stamp.Substring(stamp.Length - 18)
+        Dim iban2 = "DE89" & stamp.Substring(stamp.Length - 18, 17) & "1"
+        Using con = Connection()
+            NewInstitution(con, account)
+            NewDonor(con, "Dora", "Bankimport", iban1)
+            NewDonor(con, "Emil", "Bankimport", iban2)
+            ' The database refuses the second donation, as it would on a lost connection or a full disk.
+            Execute(con, "CREATE TRIGGER Bankimport_Test_Fehler BEFORE INSERT ON Spenden FOR EACH ROW " &
+                    "IF NEW.IBAN = '" & iban2 & "' THEN SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'abgelehnt'; END IF")
+        End Using
+        Dim d1 = Date.Today.AddDays(-3).ToString("yyMMdd", CultureInfo.InvariantCulture)
+        Dim d2 = Date.Today.AddDays(-2).ToString("yyMMdd", CultureInfo.InvariantCulture)
+        Dim result As String
+        Try
+            result = Import(account, Date.Today.AddDays(-2),
+                ":61:" & d1 & d1.Substring(2) & "CR40,00NTRFNONREF//000000001",
+                ":86:166?00GUTSCHR. UEBERWEISUNG?109310?20SVWZ+Spende?30COBADEFFXXX?31" & iban1 & "?32BANKIMPORT, DORA",
+                ":61:" & d2 & d2.Substring(2) & "CR20,00NTRFNONREF//000000002",
+                ":86:166?00GUTSCHR. UEBERWEISUNG?109310?20SVWZ+Spende?30BYLADEM1001?31" & iban2 & "?32BANKIMPORT, EMIL")
+        Finally
+            Using con = Connection()
+                Execute(con, "DROP TRIGGER Bankimport_Test_Fehler")
+            End Using
+        End Try
+        Assert.Contains("abgelehnt", result)
+        ' The statement's second row was not booked, so the statement is not marked as imported up to its date.
+        Using con = Connection()
+            Assert.Null(Execute(con, "SELECT Last_Import FROM Lastimport WHERE Konto=@p0", "50010517/" & account))
+        End Using
+    End Sub
+
 End Class

@@ -371,7 +371,7 @@ Ende:
             Else
                 AntwortDB = "INSERT INTO Lastimport (Konto,Last_Import) VALUES(:p0,:p1)"
             End If
-            AntwortDB_Change = ExecSQLParameter(AntwortDB, Konto_Import, sTag_Der_Zuwendung)
+            If AntwortDB_Change_Kontakt = "" Then AntwortDB_Change = ExecSQLParameter(AntwortDB, Konto_Import, sTag_Der_Zuwendung)
             If AntwortDB_Change <> "" Or AntwortDB_Change_Kontakt <> "" Then
                 AntwortDB_Change_Kontakt = "Importergebnis: " & AntwortDB_Change_Kontakt & vbCrLf & AntwortDB_Change
             Else
