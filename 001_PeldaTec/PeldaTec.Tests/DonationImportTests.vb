@@ -277,7 +277,7 @@ Public Class DonationCsvImportTests
 
     ''' <summary>Removes the donors and donations the two files make, and the tests' own rows.</summary>
     Private Shared Sub Clear()
-        Dim donors = "(Vorname='Greta' AND Name='Webspenderin') OR (Vorname='Ole' AND Name='Abgelehnt') OR (Vorname='Hans' AND Name='Bestandsspender') OR (Vorname='Nora' AND Name='Neu') OR (Vorname='Max' AND Name='Bankspender')"
+        Dim donors = "(Vorname='Greta' AND Name='Webspenderin') OR (Vorname='Ole' AND Name='Abgelehnt') OR (Vorname='Hans' AND Name='Bestandsspender') OR (Vorname='Nora' AND Name='Neu') OR (Vorname='Max' AND Name='Bankspender') OR (Vorname IN ('','M.') AND Name='Bankspender')"
         Execute("DELETE FROM Spenden WHERE KontaktID IN (SELECT id FROM Kontaktliste WHERE " & donors & ")")
         Execute("DELETE FROM Bankdaten WHERE KontaktID IN (SELECT id FROM Kontaktliste WHERE " & donors & ")")
         Execute("DELETE FROM Kontaktliste WHERE " & donors)
@@ -389,6 +389,31 @@ Public Class DonationCsvImportTests
         ' The outgoing transfer is no donation.
         Assert.Equal(0L, Execute("SELECT COUNT(*) FROM Spenden WHERE IBAN=@p0", BankIbans(2)))
         Assert.Equal(New Date(2024, 3, 22), Execute("SELECT Last_Import FROM Lastimport WHERE Konto=@p0", BankKey))
+    End Sub
+
+    <Fact>
+    Public Sub RaiseNow_file_stopped_by_an_invalid_amount_can_be_imported_again()
+        Execute("INSERT INTO Einrichtung (Name,Beschreibung,Status) VALUES ('Webimport-Test','Webspenden des Tests','aktiv')")
+        Dim institution = Convert.ToInt32(Execute("SELECT MAX(id) FROM Einrichtung WHERE Name='Webimport-Test'"))
+        ' The newest donation, booked last, has no amount.
+        File.WriteAllText(TestFile("RaiseNow-ohne-Betrag.csv"), File.ReadAllText(TestFile("RaiseNow.csv")).Replace(""",""SUCCEEDED"",""50.00"",""", """,""SUCCEEDED"","""","""))
+
+        Dim run = Import("RaiseNow", "Webimport-Test", "RaiseNow-ohne-Betrag.csv")
+
+        Assert.Contains("Ungültiger Betrag", run.Result)
+        Assert.Equal(0L, Execute("SELECT COUNT(*) FROM Lastimport WHERE Konto=@p0", "Webkonto " & institution))
+    End Sub
+
+    <Fact>
+    Public Sub Bank_csv_stopped_by_a_contact_it_cannot_make_can_be_imported_again()
+        If _hospiceMade Then Execute("INSERT INTO Einrichtung (Name,Beschreibung,Status) VALUES ('Hospiz Dalrilin','Hospiz','aktiv')")
+        ' The payer of the second transfer has a single name; the import fails to make his contact.
+        File.WriteAllText(TestFile("DeutscheBank-Einzelname.csv"), File.ReadAllText(TestFile("DeutscheBank.csv")).Replace(";M. BANKSPENDER;", ";BANKSPENDER;"))
+
+        Dim run = Import("Deutsche Bank", "Hospiz Dalrilin", "DeutscheBank-Einzelname.csv")
+
+        Assert.Contains("Fehler bei Erzeugen des neuen Kontaktes!", run.Result)
+        Assert.Equal(0L, Execute("SELECT COUNT(*) FROM Lastimport WHERE Konto=@p0", BankKey))
     End Sub
 
 End Class

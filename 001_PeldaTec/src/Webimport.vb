@@ -316,8 +316,7 @@ Public Class Webimport
                     Importergebnis = Importergebnis & oDBClasses.ExecSQLSQLMySql(Importstring_neu)
                     ' A non-empty return from ExecSQLSQLMySql is treated as an error text. Every
                     ' path that makes Importergebnis non-empty leaves the loop, so it is empty
-                    ' before each statement. Leaving the loop still runs the Lastimport update
-                    ' below.
+                    ' before each statement, and the Lastimport update below is then skipped.
                     If Importergebnis <> "" Then
                         Importergebnis = Importergebnis & vbNewLine
                         Exit For
@@ -462,13 +461,14 @@ Public Class Webimport
             Next
 
             ' The Lastimport row is updated if present and inserted otherwise, using the date
-            ' taken from row 0 before the loop.
+            ' taken from row 0 before the loop. A loop that ended on an error stores nothing, so
+            ' the file can be imported again.
             If Strings.Left(feldread("Lastimport", "Konto", "'" & LTrim(RTrim(EinrichtungsName0)) & "'", "Last_Import"), 10) <> "" Then
                 Importstring_neu = "UPDATE Lastimport SET Last_Import='" & SqlText(LastimportDatum) & "' WHERE Konto='" & EinrichtungsName0 & "'"
             Else
                 Importstring_neu = "INSERT INTO Lastimport (Konto,Last_Import) VALUES('" & EinrichtungsName0 & "','" & SqlText(LastimportDatum) & "')"
             End If
-            Fehlertext = oDBClasses.ExecSQLSQLMySql(Importstring_neu)
+            If Importergebnis = "" Then Fehlertext = oDBClasses.ExecSQLSQLMySql(Importstring_neu) Else Fehlertext = ""
 
             ' Collected row errors and the Lastimport error are shown together. "OK" appears only
             ' when both are empty.
@@ -1160,15 +1160,15 @@ Public Class Webimport
             Next
 
 
-            ' This updates or inserts the Lastimport row for the fixed account key. It also runs
-            ' when the loop ended early.
+            ' This updates or inserts the Lastimport row for the fixed account key. It is skipped
+            ' when the loop ended early on an error.
             If Strings.Left(feldread("Lastimport", "Konto", "'" & LTrim(RTrim(Konto)) & "'", "Last_Import"), 10) <> "" Then
                 Importstring_neu = "UPDATE Lastimport SET Last_Import='" & SqlText(LastimportDatum) & "' WHERE Konto='" & Konto & "'"
             Else
                 Importstring_neu = "INSERT INTO Lastimport (Konto,Last_Import) VALUES('" & Konto & "','" & SqlText(LastimportDatum) & "')"
             End If
 
-            Fehlertext = oDBClasses.ExecSQLSQLMySql(Importstring_neu)
+            If Importergebnis = "" Then Fehlertext = oDBClasses.ExecSQLSQLMySql(Importstring_neu) Else Fehlertext = ""
             If Fehlertext <> "" Or Importergebnis <> "" Then
                 Importergebnis = "Importergebnis: " & Importergebnis & vbNewLine & Fehlertext
             Else
