@@ -283,6 +283,7 @@ Public Class DonationCsvImportTests
         Execute("DELETE FROM Kontaktliste WHERE " & donors)
         Execute("DELETE FROM Spenden WHERE IBAN IN (@p0,@p1,@p2)", BankIbans(0), BankIbans(1), BankIbans(2))
         Execute("DELETE FROM Lastimport WHERE Konto=@p0 OR Konto IN (SELECT CONCAT('Webkonto ',id) FROM Einrichtung WHERE Name='Webimport-Test')", BankKey)
+        Execute("DELETE FROM Kontaktliste WHERE Vorname='' AND Name='' AND Firma='' AND id IN (SELECT KontaktID FROM Spenden WHERE EinrichtungID IN (SELECT id FROM Einrichtung WHERE Name='Webimport-Test'))")
         Execute("DELETE FROM Spenden WHERE EinrichtungID IN (SELECT id FROM Einrichtung WHERE Name='Webimport-Test')")
         Execute("DELETE FROM Einrichtung WHERE Name='Webimport-Test'")
     End Sub
@@ -389,6 +390,21 @@ Public Class DonationCsvImportTests
         ' The outgoing transfer is no donation.
         Assert.Equal(0L, Execute("SELECT COUNT(*) FROM Spenden WHERE IBAN=@p0", BankIbans(2)))
         Assert.Equal(New Date(2024, 3, 22), Execute("SELECT Last_Import FROM Lastimport WHERE Konto=@p0", BankKey))
+    End Sub
+
+    <Fact>
+    Public Sub RaiseNow_donation_without_any_name_becomes_a_new_contact_not_the_first_one()
+        Execute("INSERT INTO Einrichtung (Name,Beschreibung,Status) VALUES ('Webimport-Test','Webspenden des Tests','aktiv')")
+        Dim institution = Convert.ToInt32(Execute("SELECT MAX(id) FROM Einrichtung WHERE Name='Webimport-Test'"))
+        ' A donation given without salutation, names or company.
+        Dim lines = File.ReadAllLines(TestFile("RaiseNow.csv"))
+        File.WriteAllLines(TestFile("RaiseNow-anonym.csv"), {lines(0), """c8a1f0e2-rn-20240321"",""2024-03-21 08:00:00"",""SUCCEEDED"",""10.00"",""EUR"",""0.40"",""card"","""","""","""","""","""","""","""","""","""","""",""DE"",""false"","""",""Spendenformular"",""tp-4711"""})
+
+        Dim run = Import("RaiseNow", "Webimport-Test", "RaiseNow-anonym.csv")
+
+        Assert.Equal("Importergebnis: OK", run.Result)
+        Dim donor = Rows("SELECT * FROM Kontaktliste WHERE id=(SELECT KontaktID FROM Spenden WHERE EinrichtungID=@p0)", institution).Rows(0)
+        Assert.Equal("", donor("Vorname").ToString() & donor("Name").ToString() & donor("Firma").ToString())
     End Sub
 
     <Fact>

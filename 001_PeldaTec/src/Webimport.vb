@@ -288,7 +288,9 @@ Public Class Webimport
 
                 KontaktID = oDBClasses.feldreadMySQL("IBANSuche", "IBAN", "'" & SqlText(LTrim(RTrim(Person_Kontonummer))) & "'", "KontaktID")
 
-                If KontaktID = "" Then
+                ' A row without first name, last name and company is not searched for, as its
+                ' pattern would match every contact; it becomes a new contact.
+                If KontaktID = "" And Vorname & Nachname & Firma <> "" Then
                     If LTrim(RTrim(Firma)) = "" Then
                         ' This is a substring search. LIKE '%VORNAME NACHNAME%' on the upper-cased
                         ' Kontaktname matches any contact whose name contains the text, and
@@ -434,8 +436,8 @@ Public Class Webimport
 
                     ' The new ID is read back by exact match on title, first and last name, or on
                     ' Firma alone for companies. Only contacts with Status aktiv or gesperrt
-                    ' count. If several contacts share these values, the first returned row's ID
-                    ' is used.
+                    ' count. If several contacts share these values, the newest one, the contact
+                    ' just written, is used.
                     If LTrim(RTrim(Firma)) = "" Then
                         KontaktID = Feldread_KontaktID(LTrim(RTrim(Anrede)), LTrim(RTrim(Vorname)), LTrim(RTrim(Nachname)))
                     Else
@@ -776,8 +778,8 @@ Public Class Webimport
     End Function
 
     ''' <summary>
-    ''' With title and first name both empty, the search uses Firma only. Returns "" when no row
-    ''' matches.
+    ''' With title and first name both empty, the search uses Firma only. Returns the newest
+    ''' matching contact, or "" when no row matches.
     ''' </summary>
     Public Function Feldread_KontaktID(keyvalue1 As String, keyvalue2 As String, keyvalue3 As String) As String
 
@@ -785,9 +787,9 @@ Public Class Webimport
         Dim result As String = ""
         Dim sqlstring0 As String
         If keyvalue1 = "" And keyvalue2 = "" Then
-            sqlstring0 = "SELECT ID FROM  Kontaktliste WHERE (Status='aktiv' or Status='gesperrt') AND Firma='" & SqlText(keyvalue3) & "' "
+            sqlstring0 = "SELECT ID FROM  Kontaktliste WHERE (Status='aktiv' or Status='gesperrt') AND Firma='" & SqlText(keyvalue3) & "' ORDER BY ID DESC"
         Else
-            sqlstring0 = "SELECT ID FROM  Kontaktliste WHERE (Status='aktiv' or Status='gesperrt') AND Anr_Titel='" & SqlText(keyvalue1) & "' AND Vorname='" & SqlText(keyvalue2) & "' AND Name='" & SqlText(keyvalue3) & "' "
+            sqlstring0 = "SELECT ID FROM  Kontaktliste WHERE (Status='aktiv' or Status='gesperrt') AND Anr_Titel='" & SqlText(keyvalue1) & "' AND Vorname='" & SqlText(keyvalue2) & "' AND Name='" & SqlText(keyvalue3) & "' ORDER BY ID DESC"
         End If
 
         'Table auslesen und ersten Wert zurückgeben
