@@ -313,4 +313,24 @@ Public Class DatabaseTests
             settings.ExecSQLSQLMySql_NewDB("GRANT ALL PRIVILEGES ON " & login.DBPeldaTecName & ".* TO 'BDPMGTUSER'", "root", "peldatec", "mysql")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Record_and_edit_form_updates_save_a_plain_check_box()
+        Dim kontakt = New Random().Next(900000, 999999).ToString
+        Assert.Equal("", _db.ExecSQLSQLMySql("INSERT Mitgliedsbeitraege (KontaktID, Bezahlt) VALUES (" & kontakt & ", 0)"))
+        Dim id = _db.feldreadMySQL("Mitgliedsbeitraege", "KontaktID", kontakt, "id")
+        Try
+            Dim panel As New Panel()
+            Dim paid As New CheckBox With {.Name = "Bezahlt", .Checked = True}
+            panel.Controls.Add(paid)
+            Assert.Equal("", _db.Update_DatensatzMySQL(panel.Controls, "Mitgliedsbeitraege", {{"0", "id"}}, id, "id", False, {{"", ""}}))
+            Assert.Equal("True", _db.feldreadMySQL("Mitgliedsbeitraege", "id", id, "Bezahlt"))
+            paid.Checked = False
+            panel.Controls.Add(New TextBox With {.Name = "id", .Text = id})
+            Assert.Equal("", _db.Update_EditformDatensatzMySQL(panel.Controls, "Mitgliedsbeitraege", {{"0", "id"}}, id, "id", False, {{"", ""}}))
+            Assert.Equal("False", _db.feldreadMySQL("Mitgliedsbeitraege", "id", id, "Bezahlt"))
+        Finally
+            _db.ExecSQLSQLMySql("DELETE FROM Mitgliedsbeitraege WHERE KontaktID=" & kontakt)
+        End Try
+    End Sub
 End Class

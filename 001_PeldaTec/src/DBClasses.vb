@@ -288,7 +288,7 @@ Public Class DBClasses
                 If strVal = "Null" Then strSQL = strSQL & strVal & ","
             End If
             If TypeOf ctl Is Windows.Forms.CheckBox Or TypeOf ctl Is RadCheckBox Then
-                Dim chk As RadCheckBox = ctl
+                Dim chk As Object = ctl
                 If chk.Checked = True Then strVal = "1" Else strVal = "0"
                 strSQL = strSQL & Name & " = "
                 '' strVal auf SQL-Tauglichkeit prüfen
@@ -1013,7 +1013,7 @@ checkende:
                 If strVal = "Null" Then strSQL = strSQL & strVal & ","
             End If
             If TypeOf ctl Is Windows.Forms.CheckBox Or TypeOf ctl Is RadCheckBox Then
-                Dim chk As RadCheckBox = ctl
+                Dim chk As Object = ctl
                 If chk.Checked = True Then strVal = "1" Else strVal = "0"
                 strSQL = strSQL & Name & " = "
                 '' strVal auf SQL-Tauglichkeit prüfen
