@@ -346,8 +346,8 @@ Public Class DBClasses
                 If Not IsDBNull(DataGridView1.Rows(n).Cells(Feldname).Value) Then
                     If DataGridView1.Rows(n).Cells(Feldname_Minus).Value <> Feldname_Minuswert Then 'Korrekturrechnungen rausfiltern
 
-                        If IsDBNull(DataGridView1.Rows(n).Cells(Menge_Feldname).Value) Then DataGridView1.Rows(n).Cells(Menge_Feldname).Value = "0"
-                        If Menge_Feldname = "" Then Summe = Summe + CDbl(DataGridView1.Rows(n).Cells(Menge_Feldname).Value) * CDbl(DataGridView1.Rows(n).Cells(Feldname).Value)
+                        If Not Menge_Feldname = "" AndAlso IsDBNull(DataGridView1.Rows(n).Cells(Menge_Feldname).Value) Then DataGridView1.Rows(n).Cells(Menge_Feldname).Value = "0"
+                        If Menge_Feldname = "" Then Summe = Summe + CDbl(DataGridView1.Rows(n).Cells(Feldname).Value)
                         If Not Menge_Feldname = "" Then Summe = Summe + CDbl(DataGridView1.Rows(n).Cells(Menge_Feldname).Value) * CDbl(DataGridView1.Rows(n).Cells(Feldname).Value)
                     End If
                 End If
@@ -355,7 +355,7 @@ Public Class DBClasses
         End If
         TextBoxName2.Text = ""
         If Summe < 0 Then TextBoxName2.Text = "(Korrekturrechnung)"
-        TextBoxName.Text = Format(Summe, "{0:C2}")
+        TextBoxName.Text = Format(Summe, "c2")
         If InStr(TextBoxName.Text, ",") = 0 Then TextBoxName.Text = TextBoxName.Text & ",00"
         If InStr(TextBoxName.Text, ",") > 0 And InStr(TextBoxName.Text, ",") = Len(TextBoxName.Text) - 1 Then TextBoxName.Text = TextBoxName.Text & "0"
         TextBoxName.Refresh()
@@ -370,8 +370,8 @@ Public Class DBClasses
                 If Not IsDBNull(DataGridView1.Rows(n).Cells(Feldname).Value) Then
                     If DataGridView1.Rows(n).Cells(Feldname_Minus).Value <> Feldname_Minuswert Then 'Korrekturrechnungen rausfiltern
 
-                        If IsDBNull(DataGridView1.Rows(n).Cells(Menge_Feldname).Value) Then DataGridView1.Rows(n).Cells(Menge_Feldname).Value = "0"
-                        If Menge_Feldname = "" Then Summe = Summe + CDbl(DataGridView1.Rows(n).Cells(Menge_Feldname).Value) * CDbl(DataGridView1.Rows(n).Cells(Feldname).Value)
+                        If Not Menge_Feldname = "" AndAlso IsDBNull(DataGridView1.Rows(n).Cells(Menge_Feldname).Value) Then DataGridView1.Rows(n).Cells(Menge_Feldname).Value = "0"
+                        If Menge_Feldname = "" Then Summe = Summe + CDbl(DataGridView1.Rows(n).Cells(Feldname).Value)
                         If Not Menge_Feldname = "" Then Summe = Summe + CDbl(DataGridView1.Rows(n).Cells(Menge_Feldname).Value) * CDbl(DataGridView1.Rows(n).Cells(Feldname).Value)
                     End If
                 End If
