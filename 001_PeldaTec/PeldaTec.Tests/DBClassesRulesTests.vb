@@ -1,4 +1,4 @@
-' Rules of DBClasses that need no database: how values become SQL literals and how grid totals are shown.
+' Rules of DBClasses that need no database: how values become SQL literals, how grid totals are shown, what an ini access leaves in the temp folder.
 Public Class DBClassesRulesTests
 
     <Fact>
@@ -29,6 +29,20 @@ Public Class DBClassesRulesTests
         Dim total1 As New Telerik.WinControls.UI.RadTextBoxControl(), note1 As New Telerik.WinControls.UI.RadTextBoxControl()
         db.Summe_DataGridViewCell1(grid, "", "Betrag", total1, note1, "Art", "Korrektur")
         Assert.Equal("1.234,50 €", total1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Ini_access_keeps_a_document_opened_into_the_temp_folder()
+        Dim db As New PeldaTec.DBClasses()
+        db.IniRead("Konfiguration", "Port")
+        Dim opened = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "PeldaTec", "tmp", "Brief.docx")
+        File.WriteAllText(opened, "Brief")
+        Try
+            Call New PeldaTec.DBClasses().IniRead("Konfiguration", "Port")
+            Assert.True(File.Exists(opened))
+        Finally
+            File.Delete(opened)
+        End Try
     End Sub
 
 End Class

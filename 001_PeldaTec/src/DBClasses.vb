@@ -11,6 +11,7 @@ Public Class DBClasses
 
     Dim strSQL As String
     Dim AppIniFile As String
+    Shared TmpGeleert As Boolean ' alte Temp-Dateien nur beim ersten Ini-Zugriff des Programmlaufs löschen
 
     ' The ini file is read and written in the format of the Windows profile functions
     ' ([Section] lines, Key=Value lines, names without regard to case), so the same file serves
@@ -776,7 +777,8 @@ checkende:
         Try
             If Not Directory.Exists(Appname) Then Directory.CreateDirectory(Appname)
             If Not Directory.Exists(Appname & "\tmp") Then Directory.CreateDirectory(Appname & "\tmp")
-            If Directory.Exists(Appname & "\tmp") Then 'alte Dateien löschen
+            If Directory.Exists(Appname & "\tmp") And Not TmpGeleert Then 'alte Dateien des letzten Laufs löschen, nicht die gerade geöffneten
+                TmpGeleert = True
                 Dim strFile As String
                 For Each strFile In Directory.GetFiles(Appname & "\tmp", "*.*", SearchOption.TopDirectoryOnly)
                     File.Delete(strFile)
