@@ -832,10 +832,10 @@ Public Class ContactJobsTests
     ' ---------------- filter by donations ----------------
 
     ''' <summary>
-    ''' Clicks „Filter" and fills the filter dialog as a user does (dates as tt.mm.jjjj, remark);
-    ''' returns the dialogs shown after it.
+    ''' Clicks „Filter" and fills the filter dialog as a user does (dates as tt.mm.jjjj, remark, the
+    ''' entries chosen in its lists by name); returns the dialogs shown after it.
     ''' </summary>
-    Private Shared Function Filter(kontakte As Form, von As String, bis As String, bemerkung As String) As List(Of String)
+    Private Shared Function Filter(kontakte As Form, von As String, bis As String, bemerkung As String, ParamArray chosen() As (List As String, Entry As String)) As List(Of String)
         Dim texts As New List(Of String)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
@@ -845,6 +845,10 @@ Public Class ContactJobsTests
                         DatabaseTestUi.Part(dialog, "RadTextBox1").Text = von
                         DatabaseTestUi.Part(dialog, "RadTextBox2").Text = bis
                         DatabaseTestUi.Part(dialog, "RadTextBox3").Text = bemerkung
+                        For Each c In chosen
+                            Dim list = DirectCast(DatabaseTestUi.Part(dialog, c.List), ComboBox)
+                            list.SelectedIndex = list.FindStringExact(c.Entry)
+                        Next
                         DirectCast(DatabaseTestUi.Part(dialog, "But_OK"), Button).PerformClick()
                     Else
                         texts.Add(dialog.Text & ": " & String.Join(" ", dialog.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
@@ -1026,6 +1030,50 @@ Public Class ContactJobsTests
         Assert.Contains("Information: Bitte eine gültige Menge eingeben!", AddEvent(kontakte, kursNr, "", ""))
         Assert.Contains("Information: Bitte eine gültige Positionsnummer eingeben!", AddEvent(kontakte, kursNr, "1", "zehn"))
         Assert.Equal(1L, Convert.ToInt64(Execute("SELECT COUNT(*) FROM Rechnungen WHERE KontaktID=@p0", id)))
+    End Sub
+
+    ' ---------------- the donation filter's lists ----------------
+
+    <Fact>
+    Public Sub The_donation_filter_by_donation_type_alone_offers_the_contacts_with_such_a_donation()
+        Dim donor = Contact("Frau", "Sara", Unique("Spenderin"))
+        Dim other = Contact("Herr", "Olaf", Unique("Ohne"))
+        Donation(donor, 15D, New Date(2025, 3, 1))
+        Dim kontakte = OpenContact(donor)
+
+        Assert.Empty(Filter(kontakte, "", "", "", ("RadDropDownList1", Execute("SELECT Spendenart FROM Spendenart WHERE id=1").ToString())))
+        Dim ids = PickerIds(kontakte)
+        Assert.Contains(donor, ids)
+        Assert.DoesNotContain(other, ids)
+    End Sub
+
+    <Fact>
+    Public Sub The_donation_filter_with_dates_and_a_category_offers_only_the_contacts_of_that_category()
+        Dim sponsor = Contact("Frau", "Vera", Unique("Sponsorin"))
+        Dim other = Contact("Herr", "Kai", Unique("Kunde"))
+        Donation(sponsor, 40D, New Date(2025, 5, 1))
+        Donation(other, 50D, New Date(2025, 5, 2))
+        Execute("INSERT Sonstigedaten (KontaktID,Landesverband) VALUES(@p0,'Sponsor')", sponsor)
+        Dim kontakte = OpenContact(sponsor)
+
+        Assert.Empty(Filter(kontakte, "01.01.2025", "31.12.2025", "", ("RadDropDownList5", "Sponsor")))
+        Dim ids = PickerIds(kontakte)
+        Assert.Contains(sponsor, ids)
+        Assert.DoesNotContain(other, ids)
+    End Sub
+
+    <Fact>
+    Public Sub The_donation_filter_by_facility_with_only_a_bis_date_keeps_the_facility()
+        Dim donor = Contact("Frau", "Rita", Unique("Einrichtung"))
+        Dim other = Contact("Herr", "Udo", Unique("Ohne"))
+        Donation(donor, 25D, New Date(2025, 4, 1))
+        Dim kontakte = OpenContact(donor)
+
+        ' The 'bis' date counts only with a 'von' date; the facility counts anyway.
+        Assert.Empty(Filter(kontakte, "", "31.12.2025", "", ("RadDropDownList2", Execute("SELECT Name FROM Einrichtung WHERE id=1").ToString())))
+        Dim ids = PickerIds(kontakte)
+        Assert.Contains(donor, ids)
+        Assert.DoesNotContain(other, ids)
     End Sub
 
 End Class

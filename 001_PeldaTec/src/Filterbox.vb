@@ -157,9 +157,11 @@ Public Class FilterBox
 
         End If
         ' SF3 holds extra conditions for the Spenden subquery in the contact filter, matched by
-        ' id. SF2 is the donation filter, matched by display text.
+        ' id. SF2 is the donation filter, matched by display text. SF4 holds the conditions on
+        ' the contact's own data from lists 5 and 6.
         Dim SF3 As String = ""
         Dim SF2 As String = ""
+        Dim SF4 As String = ""
         If Not RadDropDownList1.SelectedValue Is Nothing Then
             SF3 = " AND Spenden.SpendenartID=" & RadDropDownList1.SelectedValue.ToString & " "
             ' The pattern has only a leading %, so any type whose name ends in the selected text
@@ -192,7 +194,7 @@ Public Class FilterBox
             Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.EinrichtungID=" & RadDropDownList2.SelectedValue.ToString & " AND Spenden.Tag_der_Zuwendung >= '" & SqlText(oDBClasses.Datum_english(Trim(RadTextBox1.Text))) & "' " & SF3 & ")) "
             SF2 = SF2 & "  AND Einrichtung like '" & FilterValue(RadDropDownList2.SelectedItem.Text) & "' AND Tag_der_Zuwendung >= '" & FilterValue(Trim(RadTextBox1.Text)) & "') "
         End If
-        If Not RadDropDownList2.SelectedValue Is Nothing And Trim(RadTextBox1.Text) = "" And Trim(RadTextBox2.Text) = "" Then
+        If Not RadDropDownList2.SelectedValue Is Nothing And Trim(RadTextBox1.Text) = "" Then
             Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.EinrichtungID=" & RadDropDownList2.SelectedValue.ToString & " " & SF3 & ")) "
             SF2 = SF2 & " AND Einrichtung like '" & FilterValue(RadDropDownList2.SelectedItem.Text) & "') "
         End If
@@ -225,14 +227,13 @@ Public Class FilterBox
             SF2 = " AND Tag_der_Zuwendung >= '" & FilterValue(Trim(RadTextBox1.Text)) & "' AND Tag_der_Zuwendung <= '" & FilterValue(Trim(RadTextBox2.Text)) & "') "
         End If
 
-        ' These are appended after every subquery above has been built. They therefore reach the
-        ' returned filter only through the ID <> 0 fallback when Filtertext is still empty. They
-        ' match on the upper-cased, trimmed display text, not the id.
+        ' These are appended to the returned filter after the donation conditions. They match on
+        ' the upper-cased, trimmed display text, not the id.
         If Not RadDropDownList5.SelectedValue Is Nothing Then
-            SF3 = SF3 & " AND (ID IN(Select Sonstigedaten.KontaktID from Sonstigedaten Where UPPER(Sonstigedaten.Landesverband)='" & SqlText(LTrim(RTrim(UCase(RadDropDownList5.SelectedItem.Text)))) & "')) "
+            SF4 = SF4 & " AND (ID IN(Select Sonstigedaten.KontaktID from Sonstigedaten Where UPPER(Sonstigedaten.Landesverband)='" & SqlText(LTrim(RTrim(UCase(RadDropDownList5.SelectedItem.Text)))) & "')) "
         End If
         If Not RadDropDownList6.SelectedValue Is Nothing Then
-            SF3 = SF3 & " AND (ID IN(Select Sonstigedaten.KontaktID from Sonstigedaten Where UPPER(Sonstigedaten.Arbeitskreis)='" & SqlText(LTrim(RTrim(UCase(RadDropDownList6.SelectedItem.Text)))) & "')) "
+            SF4 = SF4 & " AND (ID IN(Select Sonstigedaten.KontaktID from Sonstigedaten Where UPPER(Sonstigedaten.Arbeitskreis)='" & SqlText(LTrim(RTrim(UCase(RadDropDownList6.SelectedItem.Text)))) & "')) "
         End If
 
 
@@ -246,12 +247,14 @@ Public Class FilterBox
 
         End If
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
-        If Filtertext = "" Then
-            ' Gives SF3's leading AND a left operand. With nothing selected the contact filter is
+        If Filtertext = "" And SF3 <> "" Then
+            Filtertext = " (ID IN(Select Spenden.KontaktID from Spenden Where Spenden.ID <> 0 " & SF3 & ")) "
+        ElseIf Filtertext = "" Then
+            ' Gives SF4's leading AND a left operand. With nothing selected the contact filter is
             ' just ID <> 0.
-            Filtertext = "ID <> 0 " & SF3
+            Filtertext = "ID <> 0 "
         End If
-        m_ReturnText = Filtertext
+        m_ReturnText = Filtertext & SF4
         Me.Close()
 
     End Sub
