@@ -380,6 +380,43 @@ Public Class StartLoginTests
             End Try
         End Try
     End Sub
+
+    <Theory>
+    <InlineData("RadGridView2", 40)>
+    <InlineData("RadGridView3", 10)>
+    Public Sub In_personnel_mode_the_Infoboard_lists_the_birthdays_and_anniversaries_of_the_next_month(grid As String, years As Integer)
+        Dim main = DatabaseTestUi.DefaultForm("MainForm1")
+        Dim fields = main.GetType().GetFields(BindingFlags.Instance Or BindingFlags.Public).ToDictionary(Function(f) f, Function(f) f.GetValue(main))
+        Dim shown = DatabaseTestUi.ShowMainWindow(main)
+        Dim name = "Infoboard-" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        ' Born 40 years and joined 10 years before the first of next month, which in December is in January.
+        Dim nextMonth = New Date(Date.Today.Year, Date.Today.Month, 1).AddMonths(1)
+        _db.ExecSQLSQLMySql("INSERT Kontaktliste (Vorname,Name,Ort,CuraPatNr,Status) VALUES('Jana','" & name & "','Beispielstadt','0','aktiv')")
+        Dim id = _db.feldreadMySQL("Kontaktliste", "Name", "'" & name & "'", "id")
+        _db.ExecSQLSQLMySql("INSERT Sonstigedaten (KontaktID,Geburtsdatum,Eintrittsdatum) VALUES(" & id & ",'" & nextMonth.AddYears(-40).ToString("yyyy-MM-dd") & "','" & nextMonth.AddYears(-10).ToString("yyyy-MM-dd") & "')")
+        ' The board loads its edit picture by a Windows path, which the picture loader here takes
+        ' literally as one file name (which the file functions here would map to the picture itself).
+        Dim picture = "'" & Application.StartupPath & "\images\edit.png'"
+        Process.Start("cp", "'" & Path.Combine(Application.StartupPath, "images", "edit.png") & "' " & picture).WaitForExit()
+        Try
+            main.Lizname = Trim(UCase(_db.feldreadMySQL("Konfiguration", "Name", "'Lizenz'", "Alias_Inhalt")))
+            main.Personal = True
+            Assert.Empty(DatabaseTestUi.WithDialogsClosed(Sub() DatabaseTestUi.Invoke(main, "RadButton1_Click", Nothing, EventArgs.Empty)))
+            Dim board = DatabaseTestUi.DefaultForm("Infoboard_vb")
+            ' The birthday list counts the years of age, the anniversary list the years since joining.
+            Dim rows = DirectCast(DatabaseTestUi.Part(board, grid), Telerik.WinControls.UI.RadGridView).ChildRows
+            Assert.Equal({years}, rows.Where(Function(r) CStr(r.Cells(2).Value) = name & ", Jana").Select(Function(r) CInt(r.Cells(3).Value)))
+        Finally
+            DatabaseTestUi.Invoke(main, "Formopen")
+            _db.ExecSQLSQLMySql("DELETE FROM Sonstigedaten WHERE KontaktID=" & id)
+            _db.ExecSQLSQLMySql("DELETE FROM Kontaktliste WHERE id=" & id)
+            Process.Start("rm", "-f " & picture).WaitForExit()
+            For Each f In fields
+                f.Key.SetValue(main, f.Value)
+            Next
+            If shown Then main.Close()
+        End Try
+    End Sub
 End Class
 
 ''' <summary>Runs only inside the test process started by StartLoginTests, which sets the variables.</summary>

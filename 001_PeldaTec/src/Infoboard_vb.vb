@@ -173,7 +173,7 @@ Public Class Infoboard_vb
             ' 1.Infobox: nächste Geburtstage belegen....
             RadLabel10.Text = "Geburtstage / Jubiläen"
             DS_Counttext2 = ""
-            strSQL2 = "Select ID,Geburtsdatum, (Select Concat(Name,', ',Vorname) from Kontaktliste Where ID = Sonstigedaten.KontaktID) as NAME, Year(CURRENT_DATE())-Year(Geburtsdatum) AS `Alter` from Sonstigedaten WHERE Month(Geburtsdatum) >= MONTH(CURRENT_DATE()) and Month(Geburtsdatum) <= MONTH(DATE_ADD(CURRENT_DATE(), INTERVAL 2 MONTH)) and Geburtsdatum <> '1900-01-01' order by Month(Geburtsdatum),Day(Geburtsdatum)"
+            strSQL2 = "Select ID,Geburtsdatum, (Select Concat(Name,', ',Vorname) from Kontaktliste Where ID = Sonstigedaten.KontaktID) as NAME, Year(CURRENT_DATE())-Year(Geburtsdatum)+(Month(Geburtsdatum) < MONTH(CURRENT_DATE())) AS `Alter` from Sonstigedaten WHERE MOD(Month(Geburtsdatum) - MONTH(CURRENT_DATE()) + 12, 12) <= 2 and Geburtsdatum <> '1900-01-01' order by MOD(Month(Geburtsdatum) - MONTH(CURRENT_DATE()) + 12, 12),Day(Geburtsdatum)"
             '
             oDBClasses.Load_RadDatagridMySql(strSQL2, RadGridView2, dataTable2, dtSet2, oleConn1, dtCmd2, DS_Counttext2, cbldr2, bSource2)
             oDBClasses.TabmgrMySQL(RadGridView2, "Kontaktliste", MainForm1.User)
@@ -217,8 +217,8 @@ Public Class Infoboard_vb
             ' 2.Infobox: Jubiläen
             strID = ""
             ' The year difference gives the anniversary count whether or not the day has passed
-            ' this year.
-            strSQL3 = "Select ID, Eintrittsdatum, (Select Concat(Name,', ',Vorname) from Kontaktliste Where ID = Sonstigedaten.KontaktID) as Name, Year(CURRENT_DATE())-Year(Eintrittsdatum) as Jubiläum from Sonstigedaten  where Month(Eintrittsdatum) >= MONTH(CURRENT_DATE()) and Month(Eintrittsdatum) <= MONTH(DATE_ADD(CURRENT_DATE(), INTERVAL 2 MONTH)) and Eintrittsdatum <> '1900-01-01'  order by Month(Eintrittsdatum),Day(Eintrittsdatum)"
+            ' this year; a month that falls in the next year counts that year's anniversary.
+            strSQL3 = "Select ID, Eintrittsdatum, (Select Concat(Name,', ',Vorname) from Kontaktliste Where ID = Sonstigedaten.KontaktID) as Name, Year(CURRENT_DATE())-Year(Eintrittsdatum)+(Month(Eintrittsdatum) < MONTH(CURRENT_DATE())) as Jubiläum from Sonstigedaten  where MOD(Month(Eintrittsdatum) - MONTH(CURRENT_DATE()) + 12, 12) <= 2 and Eintrittsdatum <> '1900-01-01'  order by MOD(Month(Eintrittsdatum) - MONTH(CURRENT_DATE()) + 12, 12),Day(Eintrittsdatum)"
             oDBClasses.Load_RadDatagridMySql(strSQL3, RadGridView3, dataTable3, dtSet3, oleConn1, dtCmd3, strID, cbldr3, bSource3)
             oDBClasses.TabmgrMySQL(RadGridView3, "Kontaktliste", MainForm1.User)
             Dim _Commandcolumn3 As New Telerik.WinControls.UI.GridViewCommandColumn
@@ -493,7 +493,7 @@ Public Class Infoboard_vb
             '
             If MainForm1.Personal Then
                 DS_Counttext2 = ""
-                strSQL2 = "Select ID,Geburtsdatum, (Select Concat(Name,', ',Vorname) from kontaktliste Where ID = Sonstigedaten.KontaktID) as Name, Year(CURRENT_DATE())-Year(Geburtsdatum) AS `Alter` from sonstigedaten where Month(Geburtsdatum) >= MONTH(CURRENT_DATE()) and Month(Geburtsdatum) <= MONTH(DATE_ADD(CURRENT_DATE(),INTERVAL 2 MONTH)) and Geburtsdatum <> '1900-01-01' order by Month(Geburtsdatum),Day(Geburtsdatum)"
+                strSQL2 = "Select ID,Geburtsdatum, (Select Concat(Name,', ',Vorname) from kontaktliste Where ID = Sonstigedaten.KontaktID) as Name, Year(CURRENT_DATE())-Year(Geburtsdatum)+(Month(Geburtsdatum) < MONTH(CURRENT_DATE())) AS `Alter` from sonstigedaten where MOD(Month(Geburtsdatum) - MONTH(CURRENT_DATE()) + 12, 12) <= 2 and Geburtsdatum <> '1900-01-01' order by MOD(Month(Geburtsdatum) - MONTH(CURRENT_DATE()) + 12, 12),Day(Geburtsdatum)"
                 '
                 oDBClasses.Load_RadDatagridMySql(strSQL2, RadGridView2, dataTable2, dtSet2, oleConn1, dtCmd2, DS_Counttext2, cbldr2, bSource2)
                 RadGridView2.Refresh()
@@ -553,28 +553,28 @@ Public Class Infoboard_vb
             '
             If MainForm1.Personal = True Then
                 If MainForm1.Lizname = "PDL" Then
-                    strSQL3 = "Select ID, Eintrittsdatum, (Select Concat(Name,', ',Vorname) from Kontaktliste Where ID = Sonstigedaten.KontaktID) as Name, Year(CURRENT_DATE())-Year(Eintrittsdatum) as Jubiläum from Sonstigedaten where Month(Eintrittsdatum) >= MONTH(CURRENT_DATE()) and Month(Eintrittsdatum) <= MONTH(DATE_ADD(CURRENT_DATE(),INTERVAL 2 MONTH)) and Eintrittsdatum <> '1900-01-01'  order by Month(Eintrittsdatum),Day(Eintrittsdatum)"
+                    strSQL3 = "Select ID, Eintrittsdatum, (Select Concat(Name,', ',Vorname) from Kontaktliste Where ID = Sonstigedaten.KontaktID) as Name, Year(CURRENT_DATE())-Year(Eintrittsdatum)+(Month(Eintrittsdatum) < MONTH(CURRENT_DATE())) as Jubiläum from Sonstigedaten where MOD(Month(Eintrittsdatum) - MONTH(CURRENT_DATE()) + 12, 12) <= 2 and Eintrittsdatum <> '1900-01-01'  order by MOD(Month(Eintrittsdatum) - MONTH(CURRENT_DATE()) + 12, 12),Day(Eintrittsdatum)"
                     '
                     oDBClasses.Load_RadDatagridMySql(strSQL3, RadGridView3, dataTable3, dtSet3, oleConn1, dtCmd3, DS_Counttext3, cbldr3, bSource3)
                     RadGridView3.Refresh()
                 End If
                 If MainForm1.Lizname = "FENSADEX" Or MainForm1.Lizname = "PELDATEC" Or MainForm1.Lizname = "BDPSPENDE" Then
-                    strSQL3 = "Select ID, Eintrittsdatum, (Select Concat(Name,', ',Vorname) from Kontaktliste Where ID = Sonstigedaten.KontaktID) as Name, Year(CURRENT_DATE())-Year(Eintrittsdatum) as Jubiläum from Sonstigedaten where Month(Eintrittsdatum) >= MONTH(CURRENT_DATE()) and Month(Eintrittsdatum) <= MONTH(DATE_ADD(CURRENT_DATE(),INTERVAL 2 MONTH)) and Eintrittsdatum <> '1900-01-01'  order by Month(Eintrittsdatum),Day(Eintrittsdatum)"
+                    strSQL3 = "Select ID, Eintrittsdatum, (Select Concat(Name,', ',Vorname) from Kontaktliste Where ID = Sonstigedaten.KontaktID) as Name, Year(CURRENT_DATE())-Year(Eintrittsdatum)+(Month(Eintrittsdatum) < MONTH(CURRENT_DATE())) as Jubiläum from Sonstigedaten where MOD(Month(Eintrittsdatum) - MONTH(CURRENT_DATE()) + 12, 12) <= 2 and Eintrittsdatum <> '1900-01-01'  order by MOD(Month(Eintrittsdatum) - MONTH(CURRENT_DATE()) + 12, 12),Day(Eintrittsdatum)"
                     '
                     oDBClasses.Load_RadDatagridMySql(strSQL3, RadGridView3, dataTable3, dtSet3, oleConn1, dtCmd3, DS_Counttext3, cbldr3, bSource3)
                     RadGridView3.Refresh()
                 End If
                 '
                 If MainForm1.Lizname = "RENVEREL" Or MainForm1.Lizname = "BDPFAKT" Then
-                    strSQL3 = "Select ID,Eintrittsdatum, (Select Concat(Name,', ',Vorname) from Kontaktliste Where ID = Sonstigedaten.KontaktID) as Name, Year(CURRENT_DATE())-Year(Eintrittsdatum) as Jubiläum from Sonstigedaten where Month(Eintrittsdatum) >= MONTH(CURRENT_DATE()) and Month(Eintrittsdatum) <= MONTH(DATE_ADD(CURRENT_DATE(),INTERVAL 2 MONTH)) and Eintrittsdatum <> '1900-01-01' order by Month(Eintrittsdatum),Day(Eintrittsdatum)"
+                    strSQL3 = "Select ID,Eintrittsdatum, (Select Concat(Name,', ',Vorname) from Kontaktliste Where ID = Sonstigedaten.KontaktID) as Name, Year(CURRENT_DATE())-Year(Eintrittsdatum)+(Month(Eintrittsdatum) < MONTH(CURRENT_DATE())) as Jubiläum from Sonstigedaten where MOD(Month(Eintrittsdatum) - MONTH(CURRENT_DATE()) + 12, 12) <= 2 and Eintrittsdatum <> '1900-01-01' order by MOD(Month(Eintrittsdatum) - MONTH(CURRENT_DATE()) + 12, 12),Day(Eintrittsdatum)"
                     '
                     oDBClasses.Load_RadDatagridMySql(strSQL3, RadGridView3, dataTable3, dtSet3, oleConn1, dtCmd3, DS_Counttext3, cbldr3, bSource3)
                     RadGridView3.Refresh()
                 End If
                 If MainForm1.Lizname = "TORSATEC" Then
-                    strSQL3 = "Select ID,Eintrittsdatum, (Select Concat(Name,', ',Vorname) from Kontaktliste Where ID = Sonstigedaten.KontaktID) as Name, Year(CURRENT_DATE())-Year(Eintrittsdatum) as Jubiläum from Sonstigedaten where Month(Eintrittsdatum) >= MONTH(CURRENT_DATE()) and Month(Eintrittsdatum) <= MONTH(DATE_ADD(CURRENT_DATE(),INTERVAL 2 MONTH)) and Eintrittsdatum <> '1900-01-01' order by Month(Eintrittsdatum),Day(Eintrittsdatum)"
+                    strSQL3 = "Select ID,Eintrittsdatum, (Select Concat(Name,', ',Vorname) from Kontaktliste Where ID = Sonstigedaten.KontaktID) as Name, Year(CURRENT_DATE())-Year(Eintrittsdatum)+(Month(Eintrittsdatum) < MONTH(CURRENT_DATE())) as Jubiläum from Sonstigedaten where MOD(Month(Eintrittsdatum) - MONTH(CURRENT_DATE()) + 12, 12) <= 2 and Eintrittsdatum <> '1900-01-01' order by MOD(Month(Eintrittsdatum) - MONTH(CURRENT_DATE()) + 12, 12),Day(Eintrittsdatum)"
                     If UCase(MainForm1.Bereich) <> "ALLGEMEIN" Then
-                        strSQL3 = "Select ID,Eintrittsdatum, (Select Concat(Name,', ',Vorname) from Kontaktliste Where ID = Sonstigedaten.KontaktID) as Name, Year(CURRENT_DATE())-Year(Eintrittsdatum) as Jubiläum from Sonstigedaten where Month(Eintrittsdatum) >= MONTH(CURRENT_DATE()) and Month(Eintrittsdatum) <= MONTH(DATE_ADD(CURRENT_DATE(),INTERVAL 2 MONTH)) and Eintrittsdatum <> '1900-01-01' And id IN (SELECT KontaktID FROM sonstigedaten WHERE (UPPER(sonstigedaten.Landesverband)=UPPER('" & SqlText(Trim(UCase(MainForm1.Bereich))) & "') OR Upper(sonstigedaten.Arbeitskreis)=UPPER('" & SqlText(Trim(UCase(MainForm1.Bereich))) & "'))) order by Month(Eintrittsdatum),Day(Eintrittsdatum)"
+                        strSQL3 = "Select ID,Eintrittsdatum, (Select Concat(Name,', ',Vorname) from Kontaktliste Where ID = Sonstigedaten.KontaktID) as Name, Year(CURRENT_DATE())-Year(Eintrittsdatum)+(Month(Eintrittsdatum) < MONTH(CURRENT_DATE())) as Jubiläum from Sonstigedaten where MOD(Month(Eintrittsdatum) - MONTH(CURRENT_DATE()) + 12, 12) <= 2 and Eintrittsdatum <> '1900-01-01' And id IN (SELECT KontaktID FROM sonstigedaten WHERE (UPPER(sonstigedaten.Landesverband)=UPPER('" & SqlText(Trim(UCase(MainForm1.Bereich))) & "') OR Upper(sonstigedaten.Arbeitskreis)=UPPER('" & SqlText(Trim(UCase(MainForm1.Bereich))) & "'))) order by MOD(Month(Eintrittsdatum) - MONTH(CURRENT_DATE()) + 12, 12),Day(Eintrittsdatum)"
                     End If
                     '
                     oDBClasses.Load_RadDatagridMySql(strSQL3, RadGridView3, dataTable3, dtSet3, oleConn1, dtCmd3, DS_Counttext3, cbldr3, bSource3)
