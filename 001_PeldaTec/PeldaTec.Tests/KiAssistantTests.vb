@@ -210,6 +210,26 @@ Public Class KiAssistantTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub An_attached_file_that_can_no_longer_be_read_is_noted_and_the_message_still_sent()
+        Using service As New RecordingService()
+            SetKonfiguration("docpath", "RENVEREL_AI_SERVICE_URL", service.Url)
+            Dim chat As Object = Nothing
+            OpenFromTree("Recherche", chat)
+            ' Attached, then deleted before the message is sent.
+            Dim file = Path.Combine(_work, "Notizen.txt")
+            IO.File.WriteAllText(file, "Die Vorstandssitzung ist am Montag.", Encoding.UTF8)
+            Dim attached = DirectCast(DatabaseTestUi.Part(chat, "RadChat1"), RadChat).ChatElement.PromptInputElement.AttachedFiles
+            attached.Add(New PromptInputAttachedFile("Notizen.txt", New FileInfo(file).Length, Function() IO.File.OpenRead(file)))
+            IO.File.Delete(file)
+
+            Assert.Equal("ok", Send(chat, "Wann ist die Vorstandssitzung?").Message)
+            Dim question = JObject.Parse(service.Requests.Last().Body)("Question").ToString()
+            Assert.Contains("Dateiname: Notizen.txt", question)
+            Assert.Contains("[Datei konnte nicht gelesen werden und wurde nicht verarbeitet.]", question)
+        End Using
+    End Sub
+
     ''' <summary>A KI service on a free port of 127.0.0.1 that keeps every request and gives one set reply.</summary>
     Private NotInheritable Class RecordingService
         Implements IDisposable

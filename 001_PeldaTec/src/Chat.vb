@@ -202,23 +202,27 @@ Public Class Chat
 
                 sb.AppendLine("Inhalt:")
 
-                Using stream As IO.Stream = file.GetFileStream.Invoke()
-                    ' Decoded as UTF-8 unless a byte order mark says otherwise. Other encodings
-                    ' without a mark may lose characters such as umlauts.
-                    Using reader As New IO.StreamReader(stream, Encoding.UTF8)
+                Try
+                    Using stream As IO.Stream = file.GetFileStream.Invoke()
+                        ' Decoded as UTF-8 unless a byte order mark says otherwise. Other encodings
+                        ' without a mark may lose characters such as umlauts.
+                        Using reader As New IO.StreamReader(stream, Encoding.UTF8)
 
-                        Dim content As String = reader.ReadToEnd()
+                            Dim content As String = reader.ReadToEnd()
 
-                        If content.Length > MAX_ATTACHMENT_CHARS Then
-                            content = content.Substring(0, MAX_ATTACHMENT_CHARS) &
-                                Environment.NewLine &
-                                "... [Dateiinhalt gekürzt]"
-                        End If
+                            If content.Length > MAX_ATTACHMENT_CHARS Then
+                                content = content.Substring(0, MAX_ATTACHMENT_CHARS) &
+                                    Environment.NewLine &
+                                    "... [Dateiinhalt gekürzt]"
+                            End If
 
-                        sb.AppendLine(content)
+                            sb.AppendLine(content)
 
+                        End Using
                     End Using
-                End Using
+                Catch ex As Exception When TypeOf ex Is IO.IOException OrElse TypeOf ex Is UnauthorizedAccessException
+                    sb.AppendLine("[Datei konnte nicht gelesen werden und wurde nicht verarbeitet.]")
+                End Try
             Else
                 sb.AppendLine("[Dieser Dateityp wird aktuell noch nicht automatisch als Text ausgewertet.]")
             End If
