@@ -421,15 +421,31 @@ Public Class DonationCsvImportTests
     End Sub
 
     <Fact>
-    Public Sub Bank_csv_stopped_by_a_contact_it_cannot_make_can_be_imported_again()
+    Public Sub Bank_csv_stopped_by_a_refused_booking_can_be_imported_again()
         If _hospiceMade Then Execute("INSERT INTO Einrichtung (Name,Beschreibung,Status) VALUES ('Hospiz Dalrilin','Hospiz','aktiv')")
-        ' The payer of the second transfer has a single name; the import fails to make his contact.
+        ' The database refuses the donation of the second transfer.
+        Execute("CREATE TRIGGER Webimport_Test_Fehler BEFORE INSERT ON Spenden FOR EACH ROW " &
+                "IF NEW.IBAN = 'DE27100777770209299700' THEN SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'abgelehnt'; END IF")
+        Dim run As (Preview As DataTable, Result As String)
+        Try
+            run = Import("Deutsche Bank", "Hospiz Dalrilin", "DeutscheBank.csv")
+        Finally
+            Execute("DROP TRIGGER Webimport_Test_Fehler")
+        End Try
+
+        Assert.Contains("abgelehnt", run.Result)
+        Assert.Equal(0L, Execute("SELECT COUNT(*) FROM Lastimport WHERE Konto=@p0", BankKey))
+    End Sub
+
+    <Fact>
+    Public Sub Bank_csv_payer_of_a_single_name_becomes_a_contact_with_his_donation()
+        If _hospiceMade Then Execute("INSERT INTO Einrichtung (Name,Beschreibung,Status) VALUES ('Hospiz Dalrilin','Hospiz','aktiv')")
         File.WriteAllText(TestFile("DeutscheBank-Einzelname.csv"), File.ReadAllText(TestFile("DeutscheBank.csv")).Replace(";M. BANKSPENDER;", ";BANKSPENDER;"))
 
         Dim run = Import("Deutsche Bank", "Hospiz Dalrilin", "DeutscheBank-Einzelname.csv")
 
-        Assert.Contains("Fehler bei Erzeugen des neuen Kontaktes!", run.Result)
-        Assert.Equal(0L, Execute("SELECT COUNT(*) FROM Lastimport WHERE Konto=@p0", BankKey))
+        Assert.Equal("Importergebnis: OK", run.Result)
+        Assert.Equal(1L, Execute("SELECT COUNT(*) FROM Spenden WHERE KontaktID=(SELECT MAX(id) FROM Kontaktliste WHERE Name='Bankspender' AND Vorname='')"))
     End Sub
 
 End Class

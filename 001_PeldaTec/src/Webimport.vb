@@ -778,8 +778,8 @@ Public Class Webimport
     End Function
 
     ''' <summary>
-    ''' With title and first name both empty, the search uses Firma only. Returns the newest
-    ''' matching contact, or "" when no row matches.
+    ''' With title and first name both empty, the search uses Firma or, for a person of a single
+    ''' name, Name only. Returns the newest matching contact, or "" when no row matches.
     ''' </summary>
     Public Function Feldread_KontaktID(keyvalue1 As String, keyvalue2 As String, keyvalue3 As String) As String
 
@@ -787,7 +787,7 @@ Public Class Webimport
         Dim result As String = ""
         Dim sqlstring0 As String
         If keyvalue1 = "" And keyvalue2 = "" Then
-            sqlstring0 = "SELECT ID FROM  Kontaktliste WHERE (Status='aktiv' or Status='gesperrt') AND Firma='" & SqlText(keyvalue3) & "' ORDER BY ID DESC"
+            sqlstring0 = "SELECT ID FROM  Kontaktliste WHERE (Status='aktiv' or Status='gesperrt') AND (Firma='" & SqlText(keyvalue3) & "' OR Name='" & SqlText(keyvalue3) & "') ORDER BY ID DESC"
         Else
             sqlstring0 = "SELECT ID FROM  Kontaktliste WHERE (Status='aktiv' or Status='gesperrt') AND Anr_Titel='" & SqlText(keyvalue1) & "' AND Vorname='" & SqlText(keyvalue2) & "' AND Name='" & SqlText(keyvalue3) & "' ORDER BY ID DESC"
         End If
