@@ -336,7 +336,7 @@ Text_gefunden:
                         If Kontaktliste <> "" Then
                             AntwortDB = "INSERT INTO Spenden (EinrichtungID,KampagnenID,KontaktID,Betrag,Tag_der_Zuwendung,IBAN,Kontoinhaber,ZahlungsmethodeID,Bemerkungen,Bezahlt,SpendenzweckID,SpendenartID) VALUES(" & Einrichtung_id & "," & Kampagnen_ID & "," & Kontaktliste & ",:p0,:p1,:p2,:p3," & Zahlungsmethode_id & ",:p4,1,2," & Spendenart_id & ") "
 
-                            AntwortDB_Change_Kontakt = ExecSQLParameter(AntwortDB, sAMount, sTag_Der_Zuwendung, Payer_Konto, Trim(Trim(Payer_Anrede_Titel) & " " & Trim(Payer_Vorname) & " " & Trim(Payer_Nachname)), sAll)
+                            AntwortDB_Change_Kontakt = oDBClasses.ExecSQLSQLMySqlParams(AntwortDB, sAMount, sTag_Der_Zuwendung, Payer_Konto, Trim(Trim(Payer_Anrede_Titel) & " " & Trim(Payer_Vorname) & " " & Trim(Payer_Nachname)), sAll)
                             If AntwortDB_Change_Kontakt <> "" Then
                                 GoTo Ende
                             End If
@@ -344,7 +344,7 @@ Text_gefunden:
                             If Len(Payer_Nachname) > 50 Then Payer_Nachname = Strings.Left(Payer_Nachname, 50)
                             AntwortDB = "INSERT INTO Kontaktliste (Anr_Titel,Vorname,Name,Status) VALUES(:p0,:p1,:p2,'aktiv') "
 
-                            AntwortDB_Change_Kontakt = ExecSQLParameter(AntwortDB, Trim(Payer_Anrede_Titel), Trim(Payer_Vorname), Trim(Payer_Nachname))
+                            AntwortDB_Change_Kontakt = oDBClasses.ExecSQLSQLMySqlParams(AntwortDB, Trim(Payer_Anrede_Titel), Trim(Payer_Vorname), Trim(Payer_Nachname))
                             If AntwortDB_Change_Kontakt <> "" Then
                                 GoTo Ende
                             End If
@@ -355,7 +355,7 @@ Text_gefunden:
                             End If
                             AntwortDB = "INSERT INTO Spenden (EinrichtungID,KampagnenID,KontaktID,Betrag,Tag_der_Zuwendung,IBAN,Kontoinhaber,ZahlungsmethodeID,Bemerkungen,Bezahlt,SpendenzweckID,SpendenartID) VALUES(" & Einrichtung_id & "," & Kampagnen_ID & "," & Kontaktliste & ",:p0,:p1,:p2,:p3," & Zahlungsmethode_id & ",:p4,1,2," & Spendenart_id & ") "
 
-                            AntwortDB_Change_Kontakt = ExecSQLParameter(AntwortDB, sAMount, sTag_Der_Zuwendung, Payer_Konto, Trim(Trim(Payer_Anrede_Titel) & " " & Trim(Payer_Vorname) & " " & Trim(Payer_Nachname)), sAll)
+                            AntwortDB_Change_Kontakt = oDBClasses.ExecSQLSQLMySqlParams(AntwortDB, sAMount, sTag_Der_Zuwendung, Payer_Konto, Trim(Trim(Payer_Anrede_Titel) & " " & Trim(Payer_Vorname) & " " & Trim(Payer_Nachname)), sAll)
                             If AntwortDB_Change_Kontakt <> "" Then
                                 GoTo Ende
                             End If
@@ -371,7 +371,7 @@ Ende:
             Else
                 AntwortDB = "INSERT INTO Lastimport (Konto,Last_Import) VALUES(:p0,:p1)"
             End If
-            If AntwortDB_Change_Kontakt = "" Then AntwortDB_Change = ExecSQLParameter(AntwortDB, Konto_Import, sTag_Der_Zuwendung)
+            If AntwortDB_Change_Kontakt = "" Then AntwortDB_Change = oDBClasses.ExecSQLSQLMySqlParams(AntwortDB, Konto_Import, sTag_Der_Zuwendung)
             If AntwortDB_Change <> "" Or AntwortDB_Change_Kontakt <> "" Then
                 AntwortDB_Change_Kontakt = "Importergebnis: " & AntwortDB_Change_Kontakt & vbCrLf & AntwortDB_Change
             Else
@@ -458,19 +458,6 @@ Ende:
         End If
 
         Feldread_KontaktID = Trim(DT_MT.Rows(0).Item("id").ToString)
-    End Function
-    Function ExecSQLParameter(ByVal strSQL As String, ByVal ParamArray werte() As Object) As String
-        'Werte aus der Bankdatei als Parameter :p0, :p1, ... in der Reihenfolge von werte
-        Dim myCMD As New MySqlCommand(strSQL, oleConn1)
-        For k As Integer = 0 To werte.Length - 1
-            myCMD.Parameters.AddWithValue("p" & k, werte(k))
-        Next
-        Try
-            myCMD.ExecuteNonQuery()
-        Catch ex As MySqlException
-            Return "Fehler " & CStr(ex.ErrorCode) & ": " & ex.Message & " SQL: " & strSQL
-        End Try
-        Return ""
     End Function
     Private Sub Vorschau()
 

@@ -857,6 +857,22 @@ checkende:
         CNn.Close()
         CNn = Nothing
     End Function
+    Public Function ExecSQLSQLMySqlParams(ByVal strSQL As String, ByVal ParamArray values() As Object) As String
+        ' The values go in as the parameters :p0, :p1, ... in their order.
+        Dim CNn As New MySqlConnection(Replace(Replace(Replace(Replace(My.Settings.PELDATECConnectionString1, "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
+        Dim myCMD As New MySqlCommand(strSQL, CNn)
+        For k As Integer = 0 To values.Length - 1
+            myCMD.Parameters.AddWithValue("p" & k, values(k))
+        Next
+        ExecSQLSQLMySqlParams = ""
+        Try
+            CNn.Open()
+            myCMD.ExecuteNonQuery()
+        Catch ex As MySqlException
+            ExecSQLSQLMySqlParams = "Fehler " & CStr(ex.ErrorCode) & ": " & ex.Message & " SQL: " & strSQL
+        End Try
+        CNn.Close()
+    End Function
     Public Function DocExecSQLSQLMySql(ByRef ba2 As Byte()) As String
         Dim CNn As New MySqlConnection
         CNn = New MySqlConnection(My.Settings.PELDATECConnectionString1.Replace("XXX", LoginForm1.Servername).Replace("YYY", LoginForm1.DBPeldaTecName).Replace("ZZZ", LoginForm1.Port).Replace("PPP", LoginForm1.PWRenverelMgtuser))

@@ -105,7 +105,7 @@ Public Class VA_Erfassung
                 Projektname = Strings.Left(Projektname, 100)
             End If
             strSQL1 = "INSERT RECHNUNGEN (KontaktID,MGLNr_alt,RENR,PosNR,`Artikel-Nr`,Datum,Artikeltext,Artikeltext2,Einheit,Anzahl,Einzelpreis,MWST,Nettobetrag,Bruttobetrag,Preisgruppe,Bezahlt,Bezahlt_am,ANR,Projekt) VALUES(:p0,:p1,:p2,:p3,:p4,:p5,:p6,:p7,:p8,1,:p9,:p10,:p11,:p12,:p13,Null,0,:p14,:p15)"
-            Dim tmpExecErrorMsg2 As String = ExecSQLParamsMySql(strSQL1, MainForm1.KontaktNr, oDBClasses.feldreadMySQL("Kontaktliste", "id", MainForm1.KontaktNr, "CuraPatNr"), MainForm1.AktReNr, PosNRUTF8, KursNr & " ", oDBClasses.Datum_english(Strings.Left(Now, 10)), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & KursNr & "'", "Veranstaltung"), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & KursNr & "'", "Beschreibung"), Veranstext, Vnetto, VMwst, VSumnetto, VSumBrutto, MGL, MainForm1.AktReNr, Projektname)
+            Dim tmpExecErrorMsg2 As String = oDBClasses.ExecSQLSQLMySqlParams(strSQL1, MainForm1.KontaktNr, oDBClasses.feldreadMySQL("Kontaktliste", "id", MainForm1.KontaktNr, "CuraPatNr"), MainForm1.AktReNr, PosNRUTF8, KursNr & " ", oDBClasses.Datum_english(Strings.Left(Now, 10)), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & KursNr & "'", "Veranstaltung"), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & KursNr & "'", "Beschreibung"), Veranstext, Vnetto, VMwst, VSumnetto, VSumBrutto, MGL, MainForm1.AktReNr, Projektname)
             If Not tmpExecErrorMsg2 = "" Then
                 RadMessageBox.Show(tmpExecErrorMsg2, "Information")
                 Me.Cursor = Cursors.Default
@@ -151,7 +151,7 @@ Public Class VA_Erfassung
                       "'bestehend aus: " & vbLf & "---------------------------','',:p5,:p6," & _
                       "0.0,:p7,0.0,0.0,:p8" & _
                       ",Null,0,:p9,:p10)"
-                            tmpExecErrorMsg2 = ExecSQLParamsMySql(abfragestr1, MainForm1.KontaktNr, oDBClasses.feldreadMySQL("Kontaktliste", "id", MainForm1.KontaktNr, "CuraPatNr"), MainForm1.AktReNr, PosNRUTF8, oDBClasses.Datum_english(Strings.Left(Now, 10)), Veranstext, CType(Trim(Me.Menge.Text), Double), VMwst, MGL, MainForm1.AktReNr, Projektname)
+                            tmpExecErrorMsg2 = oDBClasses.ExecSQLSQLMySqlParams(abfragestr1, MainForm1.KontaktNr, oDBClasses.feldreadMySQL("Kontaktliste", "id", MainForm1.KontaktNr, "CuraPatNr"), MainForm1.AktReNr, PosNRUTF8, oDBClasses.Datum_english(Strings.Left(Now, 10)), Veranstext, CType(Trim(Me.Menge.Text), Double), VMwst, MGL, MainForm1.AktReNr, Projektname)
                             If Not tmpExecErrorMsg2 = "" Then
                                 RadMessageBox.Show(tmpExecErrorMsg2, "Information")
                                 Me.Cursor = Cursors.Default
@@ -162,7 +162,7 @@ Public Class VA_Erfassung
                         PosNRUTF8 = PosNRUTF8 + cz
                         abfragestr1 = "INSERT RECHNUNGEN (KontaktID,MGLNr_alt,RENR,PosNR,`Artikel-Nr`,Datum,Artikeltext,Artikeltext2,Einheit,Anzahl,Einzelpreis,MWST,Nettobetrag,Bruttobetrag,Preisgruppe,Bezahlt,Bezahlt_am,ANR,Projekt) VALUES(:p0,:p1,:p2,:p3,:p4,:p5,:p6,:p7,:p8,:p9" & _
                   "," & "0.0,0.0,0.0,0.0,:p10,Null,0,:p11,:p12)"
-                        tmpExecErrorMsg2 = ExecSQLParamsMySql(abfragestr1, MainForm1.KontaktNr, oDBClasses.feldreadMySQL("Kontaktliste", "id", MainForm1.KontaktNr, "CuraPatNr"), MainForm1.AktReNr, PosNRUTF8, Bundle, oDBClasses.Datum_english(Strings.Left(Now, 10)), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & Bundle & "'", "Veranstaltung"), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & Bundle & "'", "Beschreibung"), Veranstext, CType(Trim(Me.Menge.Text), Double), MGL, MainForm1.AktReNr, Projektname)
+                        tmpExecErrorMsg2 = oDBClasses.ExecSQLSQLMySqlParams(abfragestr1, MainForm1.KontaktNr, oDBClasses.feldreadMySQL("Kontaktliste", "id", MainForm1.KontaktNr, "CuraPatNr"), MainForm1.AktReNr, PosNRUTF8, Bundle, oDBClasses.Datum_english(Strings.Left(Now, 10)), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & Bundle & "'", "Veranstaltung"), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & Bundle & "'", "Beschreibung"), Veranstext, CType(Trim(Me.Menge.Text), Double), MGL, MainForm1.AktReNr, Projektname)
                         If Not tmpExecErrorMsg2 = "" Then
                             RadMessageBox.Show(tmpExecErrorMsg2, "Information")
                             Me.Cursor = Cursors.Default
@@ -375,7 +375,7 @@ Public Class VA_Erfassung
             Projektname = oDBClasses.feldreadMySQL("Rechnungen", "RENR", "'" & MainForm1.AktReNr & "'", "Projekt")
         End If
         abfragestr1 = "INSERT RECHNUNGEN (KontaktID,MGLNr_alt,RENR,PosNR,`Artikel-Nr`,Datum,Artikeltext,Artikeltext2,Einheit,Anzahl,Einzelpreis,MWST,Nettobetrag,Bruttobetrag,Preisgruppe,Bezahlt,Bezahlt_am,ANR,Projekt) VALUES(:p0,:p1,:p2,:p3,:p4,:p5,:p6,:p7,:p8,:p9,:p10,:p11,:p12,:p13,:p14,Null,0,:p15,:p16)"
-        ErrorMsg1 = ExecSQLParamsMySql(abfragestr1, MainForm1.KontaktNr, RadLabel9.Text, MainForm1.AktReNr, PosNRUTF8, Artikel_Nr.SelectedValue, oDBClasses.Datum_english(RadLabel10.Text), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & Artikel_Nr.SelectedValue & "'", "Veranstaltung"), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & Artikel_Nr.SelectedValue & "'", "Beschreibung"), Veranstext, CType(Trim(Me.Menge.Text), Double), Vnetto, Vmwst, VSumnetto, preis1, Vmgl, MainForm1.AktReNr, Projektname)
+        ErrorMsg1 = oDBClasses.ExecSQLSQLMySqlParams(abfragestr1, MainForm1.KontaktNr, RadLabel9.Text, MainForm1.AktReNr, PosNRUTF8, Artikel_Nr.SelectedValue, oDBClasses.Datum_english(RadLabel10.Text), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & Artikel_Nr.SelectedValue & "'", "Veranstaltung"), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & Artikel_Nr.SelectedValue & "'", "Beschreibung"), Veranstext, CType(Trim(Me.Menge.Text), Double), Vnetto, Vmwst, VSumnetto, preis1, Vmgl, MainForm1.AktReNr, Projektname)
         If Not ErrorMsg1 = "" Then
             RadMessageBox.Show(ErrorMsg1, "Information")
             Me.Cursor = Cursors.Default
@@ -423,7 +423,7 @@ Public Class VA_Erfassung
                   "'bestehend aus: " & vbLf & "---------------------------','',:p5,:p6," & _
                     "0.0,0.0" & "," & "0.0,0.0,:p7" & _
                     ",Null,0,:p8,:p9)"
-                        ErrorMsg1 = ExecSQLParamsMySql(abfragestr1, MainForm1.KontaktNr, RadLabel9.Text, MainForm1.AktReNr, PosNRUTF8, oDBClasses.Datum_english(RadLabel10.Text), Veranstext, CType(Trim(Me.Menge.Text), Double), Vmgl, MainForm1.AktReNr, Projektname)
+                        ErrorMsg1 = oDBClasses.ExecSQLSQLMySqlParams(abfragestr1, MainForm1.KontaktNr, RadLabel9.Text, MainForm1.AktReNr, PosNRUTF8, oDBClasses.Datum_english(RadLabel10.Text), Veranstext, CType(Trim(Me.Menge.Text), Double), Vmgl, MainForm1.AktReNr, Projektname)
                         If Not ErrorMsg1 = "" Then
                             RadMessageBox.Show(ErrorMsg1, "Information")
                             Me.Cursor = Cursors.Default
@@ -434,7 +434,7 @@ Public Class VA_Erfassung
                     PosNRUTF8 = PosNRUTF8 + cz
                     abfragestr1 = "INSERT RECHNUNGEN (KontaktID,MGLNr_alt,RENR,PosNR,`Artikel-Nr`,Datum,Artikeltext,Artikeltext2,Einheit,Anzahl,Einzelpreis,MWST,Nettobetrag,Bruttobetrag,Preisgruppe,Bezahlt,Bezahlt_am,ANR,Projekt) VALUES(:p0,:p1,:p2,:p3,:p4,:p5,:p6,:p7,:p8,:p9" & _
                   "," & " 0.0,0.0,0.0,0.0,:p10,Null,0,:p11,:p12)"
-                    ErrorMsg1 = ExecSQLParamsMySql(abfragestr1, MainForm1.KontaktNr, RadLabel9.Text, MainForm1.AktReNr, PosNRUTF8, Bundle, oDBClasses.Datum_english(RadLabel10.Text), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & Bundle & "'", "Veranstaltung"), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & Bundle & "'", "Beschreibung"), Veranstext, CType(Trim(Me.Menge.Text), Double), Vmgl, MainForm1.AktReNr, Projektname)
+                    ErrorMsg1 = oDBClasses.ExecSQLSQLMySqlParams(abfragestr1, MainForm1.KontaktNr, RadLabel9.Text, MainForm1.AktReNr, PosNRUTF8, Bundle, oDBClasses.Datum_english(RadLabel10.Text), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & Bundle & "'", "Veranstaltung"), oDBClasses.feldreadMySQL("Veranstaltungen", "KursNr", "'" & Bundle & "'", "Beschreibung"), Veranstext, CType(Trim(Me.Menge.Text), Double), Vmgl, MainForm1.AktReNr, Projektname)
                     If Not ErrorMsg1 = "" Then
                         RadMessageBox.Show(ErrorMsg1, "Information")
                         Me.Cursor = Cursors.Default
@@ -465,19 +465,4 @@ Public Class VA_Erfassung
     End Sub
 
     'SQL-Befehl mit den Werten als Parameter :p0, :p1, ... ausführen; liefert "" oder die Fehlermeldung
-    Private Function ExecSQLParamsMySql(ByVal strSQL As String, ByVal ParamArray values() As Object) As String
-        Dim CNn As New MySqlConnection(Replace(Replace(Replace(Replace(My.Settings.PELDATECConnectionString1, "XXX", LoginForm1.Servername), "YYY", LoginForm1.DBPeldaTecName), "ZZZ", LoginForm1.Port), "PPP", LoginForm1.PWRenverelMgtuser))
-        Dim myCMD As New MySqlCommand(strSQL, CNn)
-        For k As Integer = 0 To values.Length - 1
-            myCMD.Parameters.AddWithValue("p" & k, values(k))
-        Next
-        ExecSQLParamsMySql = ""
-        Try
-            CNn.Open()
-            myCMD.ExecuteNonQuery()
-        Catch ex As MySqlException
-            ExecSQLParamsMySql = "Fehler " & CStr(ex.ErrorCode) & ": " & ex.Message & " SQL: " & strSQL
-        End Try
-        CNn.Close()
-    End Function
 End Class
