@@ -201,23 +201,18 @@ Anfang:
                 ' both cases.
                 If Not ErrorText = "" And InStr(UCase(ErrorText), "CREATE USER FAILED FOR") > 0 Then
                     Sql_Stmt = "GRANT ALL PRIVILEGES ON " & DBPeldaTecName.Text & ".* TO 'BDPMGTUSER'"
-                    ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "mysql")
-                    If Not ErrorText = "" Then
-                        RadMessageBox.Show(Me, "Benutzerrechte können nicht geändert werden. Ursache: " & ErrorText, "Fehler")
-                        Exit Sub
-                    End If
                 Else
 
                     ' The grant covers only DBPeldaTecName. GRANT combined with IDENTIFIED BY is
                     ' MariaDB syntax. On a server that rejects this form, the run stops here, after
                     ' the first tables already exist.
                     Sql_Stmt = "GRANT ALL PRIVILEGES ON " & DBPeldaTecName.Text & ".* TO 'BDPMGTUSER' IDENTIFIED BY '" & Replace(Replace(PWRenverelMgtuser.Text, "\", "\\"), "'", "''") & "'"
+                End If
 
-                    ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "mysql")
-                    If Not ErrorText = "" Then
-                        RadMessageBox.Show(Me, "Benutzerrechte können nicht geändert werden. Ursache: " & ErrorText, "Fehler")
-                        Exit Sub
-                    End If
+                ErrorText = ExecSQLSQLMySql_NewDB(Sql_Stmt, Admin.Text, AdminPW.Text, "mysql")
+                If Not ErrorText = "" Then
+                    RadMessageBox.Show(Me, "Benutzerrechte können nicht geändert werden. Ursache: " & ErrorText, "Fehler")
+                    Exit Sub
                 End If
 
                 ' Status defaults to 'aktiv'. The views list only 'aktiv' contacts, or 'aktiv' and
