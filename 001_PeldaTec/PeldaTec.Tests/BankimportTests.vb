@@ -50,12 +50,7 @@ Public Class BankimportTests
         Dim iban2 = "DE89" & stamp.Substring(stamp.Length - 18, 17) & "1"
         Dim institution, donor1, donor2 As Integer
         Using con = Connection()
-            ' The institution whose donation account the statement is for, and the payment method of transfers.
-            Execute(con, "INSERT INTO Einrichtung (Name,Beschreibung,Spendenkonto,Status) VALUES ('Bankimport-Test','Konto des Tests',@p0,'aktiv')", account)
-            institution = Convert.ToInt32(Execute(con, "SELECT LAST_INSERT_ID()"))
-            If Execute(con, "SELECT COUNT(*) FROM Zahlungsmethode WHERE Zahlungsmethode='Überweisung'") = 0 Then
-                Execute(con, "INSERT INTO Zahlungsmethode (Zahlungsmethode,Beschreibung,Status) VALUES ('Überweisung','Zahlung durch Überweisung','aktiv')")
-            End If
+            institution = NewInstitution(con, account)
             donor1 = NewDonor(con, "Anna", "Bankimport", iban1)
             donor2 = NewDonor(con, "Bernd", "Bankimport", iban2)
         End Using
@@ -63,27 +58,13 @@ Public Class BankimportTests
         Dim valueDate = Date.Today.AddDays(-3)
         Dim d = valueDate.ToString("yyMMdd", CultureInfo.InvariantCulture)
         Dim md = valueDate.ToString("MMdd", CultureInfo.InvariantCulture)
-        ' The statement starts with the separator line "-", as the import expects of its files.
-        File.WriteAllText(_file, String.Join(vbCrLf, {
-            "-",
-            ":20:STARTUMSE",
-            ":25:50010517/" & account,
-            ":28C:00001/001",
-            ":60F:C" & d & "EUR1000,00",
+        Assert.Equal("Importergebnis: OK", Import(account, valueDate,
             ":61:" & d & md & "CR50,00NTRFNONREF//000000001",
             ":86:166?00GUTSCHR. UEBERWEISUNG?109310?20EREF+NOTPROVIDED?21SVWZ+Spende Sommerfest?30COBADEFFXXX?31" & iban1 & "?32BANKIMPORT, ANNA",
             ":61:" & d & md & "CR25,50NTRFNONREF//000000002",
             ":86:166?00GUTSCHR. UEBERWEISUNG?109310?20SVWZ+Spende Jugendarbeit?30BYLADEM1001?31" & iban2 & "?32BANKIMPORT, BERND",
             ":61:" & d & md & "DR12,00NMSCNONREF",
-            ":86:805?00ABSCHLUSS?20Kontofuehrung",
-            ":62F:C" & d & "EUR1063,50",
-            "-", ""}), Encoding.GetEncoding(1252))
-
-        Using form As New PeldaTec.Bankimport()
-            form.GetType().GetField("fileName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, _file)
-            DatabaseTestUi.WithDialogsClosed(Sub() DatabaseTestUi.Invoke(form, "RadButton1_Click", Nothing, EventArgs.Empty))
-            Assert.Equal("Importergebnis: OK", DatabaseTestUi.Part(form, "RadTextBox2").Text)
-        End Using
+            ":86:805?00ABSCHLUSS?20Kontofuehrung"))
 
         Using con = Connection()
             Dim rows As New DataTable()
@@ -116,6 +97,7 @@ Public Class BankimportTests
     ''' <summary>Imports a statement of the account with the given :61:/:86: lines; gives the import's result text.</summary>
     Private Function Import(account As String, valueDate As Date, ParamArray lines() As String) As String
         Dim d = valueDate.ToString("yyMMdd", CultureInfo.InvariantCulture)
+        ' The statement starts with the separator line "-", as the import expects of its files.
         File.WriteAllText(_file, String.Join(vbCrLf, {"-", ":20:STARTUMSE", ":25:50010517/" & account, ":28C:00001/001", ":60F:C" & d & "EUR1000,00"}.
             Concat(lines).Concat({":62F:C" & d & "EUR1000,00", "-", ""})), Encoding.GetEncoding(1252))
         Using form As New PeldaTec.Bankimport()

@@ -21,13 +21,7 @@ Public Class PeldaTecDatabaseFixture
         DatabaseTestUi.WithDialogsClosed(Sub() ready = Db.feldreadMySQL("Benutzerverwaltung", "Benutzername", "'admin'", "LKZ"))
         If ready = "N" Then Return
         Dim settings As New PeldaTec.Einstellungen()
-        DatabaseTestUi.Part(settings, "MariaDBServer").Text = "127.0.0.1"
-        DatabaseTestUi.Part(settings, "MariaPort").Text = port
-        DatabaseTestUi.Part(settings, "Admin").Text = "root"
-        DatabaseTestUi.Part(settings, "AdminPW").Text = "peldatec"
-        DatabaseTestUi.Part(settings, "DBPeldaTecName").Text = "PELDATEC"
-        DatabaseTestUi.Part(settings, "PWRenverelMgtuser").Text = login.PWRenverelMgtuser
-        Dim shown = DatabaseTestUi.WithDialogsClosed(Sub() DatabaseTestUi.Invoke(settings, "RadButton1_Click", Nothing, EventArgs.Empty))
+        Dim shown = DatabaseTestUi.InitialiseDatabase(settings, "127.0.0.1", port, "PELDATEC", login.PWRenverelMgtuser)
         If Not shown.Any(Function(t) t.Contains("wurde für den App-Benutzer 'BDPMGTUSER'")) Then
             Throw New InvalidOperationException("Datenbank initialisieren: " & String.Join(" | ", shown))
         End If
@@ -47,6 +41,18 @@ Friend Module DatabaseTestUi
     ''' <summary>A control of a form (the designer declares them Friend).</summary>
     Function Part(owner As Object, name As String) As Control
         Return DirectCast(owner.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(owner), Control)
+    End Function
+
+    ''' <summary>„Datenbank initialisieren" of the settings window as the server's administrator; gives the
+    ''' texts of the dialogs it showed.</summary>
+    Function InitialiseDatabase(settings As Object, server As String, port As String, database As String, password As String) As List(Of String)
+        Part(settings, "MariaDBServer").Text = server
+        Part(settings, "MariaPort").Text = port
+        Part(settings, "Admin").Text = "root"
+        Part(settings, "AdminPW").Text = "peldatec"
+        Part(settings, "DBPeldaTecName").Text = database
+        Part(settings, "PWRenverelMgtuser").Text = password
+        Return WithDialogsClosed(Sub() Invoke(settings, "RadButton1_Click", Nothing, EventArgs.Empty))
     End Function
 
     ''' <summary>Runs a (private) event handler of a form as its click would.</summary>
@@ -257,13 +263,7 @@ Public Class DatabaseTests
         Assert.Equal("", _db.ExecSQLSQLMySql("INSERT Kontaktliste (Name, Status) VALUES ('" & only & "', 'aktiv')"))
         Try
             Dim settings As New PeldaTec.Einstellungen()
-            DatabaseTestUi.Part(settings, "MariaDBServer").Text = login.Servername
-            DatabaseTestUi.Part(settings, "MariaPort").Text = login.Port
-            DatabaseTestUi.Part(settings, "Admin").Text = "root"
-            DatabaseTestUi.Part(settings, "AdminPW").Text = "peldatec"
-            DatabaseTestUi.Part(settings, "DBPeldaTecName").Text = other
-            DatabaseTestUi.Part(settings, "PWRenverelMgtuser").Text = login.PWRenverelMgtuser
-            Dim shown = DatabaseTestUi.WithDialogsClosed(Sub() DatabaseTestUi.Invoke(settings, "RadButton1_Click", Nothing, EventArgs.Empty))
+            Dim shown = DatabaseTestUi.InitialiseDatabase(settings, login.Servername, login.Port, other, login.PWRenverelMgtuser)
             Assert.Contains(shown, Function(t) t.Contains("wurde für den App-Benutzer 'BDPMGTUSER'"))
             ' The program's account has rights on its databases only.
             Assert.StartsWith("Fehler", _db.ExecSQLSQLMySql("SELECT User FROM mysql.user"))
@@ -291,13 +291,7 @@ Public Class DatabaseTests
         Dim settings As New PeldaTec.Einstellungen()
         Try
             Assert.Equal("", settings.ExecSQLSQLMySql_NewDB("DROP USER 'BDPMGTUSER'", "root", "peldatec", "mysql"))
-            DatabaseTestUi.Part(settings, "MariaDBServer").Text = login.Servername
-            DatabaseTestUi.Part(settings, "MariaPort").Text = login.Port
-            DatabaseTestUi.Part(settings, "Admin").Text = "root"
-            DatabaseTestUi.Part(settings, "AdminPW").Text = "peldatec"
-            DatabaseTestUi.Part(settings, "DBPeldaTecName").Text = other
-            DatabaseTestUi.Part(settings, "PWRenverelMgtuser").Text = ""
-            Dim shown = DatabaseTestUi.WithDialogsClosed(Sub() DatabaseTestUi.Invoke(settings, "RadButton1_Click", Nothing, EventArgs.Empty))
+            Dim shown = DatabaseTestUi.InitialiseDatabase(settings, login.Servername, login.Port, other, "")
             Assert.Contains(shown, Function(t) t.Contains("wurde für den App-Benutzer 'BDPMGTUSER'"))
             ' The program connects with the default password that the save wrote to the ini file.
             Assert.Equal(login.PWRenverelMgtuser, _db.IniRead("Konfiguration", "PWRenverelMgtuser"))
