@@ -11,6 +11,7 @@ Public Class DBClasses
 
     Dim strSQL As String
     Dim AppIniFile As String
+    Public LastDocid As String ' id des zuletzt mit DocExecSQLSQLMySql gespeicherten Dokuments
     Shared TmpGeleert As Boolean ' alte Temp-Dateien nur beim ersten Ini-Zugriff des Programmlaufs löschen
 
     ' The ini file is read and written in the format of the Windows profile functions
@@ -884,6 +885,7 @@ checkende:
             p.Value = ba2
             DocExecSQLSQLMySql = ""
             myCMD.ExecuteNonQuery()
+            LastDocid = CStr(New MySqlCommand("SELECT LAST_INSERT_ID()", CNn).ExecuteScalar()) ' id dieser Verbindung, nicht die höchste aller Benutzer
         Catch ex As MySqlException
             DocExecSQLSQLMySql = "Fehler " & CStr(ex.ErrorCode) & ": " & ex.Message
         End Try
@@ -1740,7 +1742,7 @@ checkende:
         ba2 = getFileBytes(Pfad)
         ExecRtrn = DocExecSQLSQLMySql(ba2)
         If Not ExecRtrn = "" Then RadMessageBox.Show(ExecRtrn, "Fehler") : GoTo checkende
-        lastid = GetlastrowMySQL("Dokumente")
+        lastid = LastDocid
         Inhalt = UCase(Replace(Replace(Replace(Inhalt, vbTab, " "), Chr(10), " "), Chr(12), " "))
         ' Insert
         Dim Docgruppe, Dateipfad As String
@@ -1982,7 +1984,7 @@ checkende:
         ba2 = getFileBytes(Pfad)
         ExecRtrn = DocExecSQLSQLMySql(ba2)
         If Not ExecRtrn = "" Then RadMessageBox.Show(ExecRtrn, "Fehler") : GoTo checkende
-        lastid = GetlastrowMySQL("Dokumente")
+        lastid = LastDocid
         Inhalt = UCase(Replace(Replace(Replace(Inhalt, vbTab, " "), Chr(10), " "), Chr(12), " "))
         ' Insert
         Dim Docgruppe, Dateipfad As String

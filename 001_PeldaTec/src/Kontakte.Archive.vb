@@ -358,7 +358,7 @@ Partial Public Class Kontakte
                     Cursor = Cursors.Default
                     Exit Sub
                 Else
-                    Docid = oDBClasses.GetlastrowMySQL("Dokumente")
+                    Docid = oDBClasses.LastDocid
                 End If
 
                 myText = UCase(Replace(Replace(Replace(myText, Chr(9), " "), Chr(10), " "), Chr(12), " "))

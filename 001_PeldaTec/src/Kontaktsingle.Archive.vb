@@ -258,7 +258,7 @@ Partial Public Class Kontaktsingle
                     Exit Sub
                 End If
 
-                Docid = oDBClasses.GetlastrowMySQL("Dokumente")
+                Docid = oDBClasses.LastDocid
                 sContent1 = UCase(Replace(Replace(Replace(sContent1, vbTab, " "), vbLf, " "), vbFormFeed, " "))
                 Dim Schlagworte As String
                 Dim drfStr As String
