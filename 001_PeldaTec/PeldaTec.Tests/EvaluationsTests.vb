@@ -689,7 +689,8 @@ Public Class EvaluationsTests
         Dim all = "Dauerspendenliste|Alle"
         If Scalar("SELECT COUNT(*) FROM Tabellenmanager WHERE Tabelle=@p0", all) = "0" Then Exec("INSERT Tabellenmanager (Tabelle, Spalten, Alias, LKZ) VALUES (@p0, 'KontaktID,Name,Ort', 'Ident-Nr.,Spender,Wohnort', 'N')", all)
         Dim forAll = Scalar("SELECT Spalten FROM Tabellenmanager WHERE LKZ='N' AND Tabelle=@p0", all).Split(","c)
-        Exec("INSERT Tabellenmanager (Tabelle, Spalten, Alias, LKZ) VALUES (@p0, 'Name,Betrag,Zahlweise', 'Spender,Beitrag,Rhythmus', 'N')", mine)
+        ' The user's list also names the ident number, which is no column of this grid and shows no other.
+        Exec("INSERT Tabellenmanager (Tabelle, Spalten, Alias, LKZ) VALUES (@p0, 'Name,Betrag,Zahlweise,Ident-Nr.', 'Spender,Beitrag,Rhythmus,Ident-Nr.', 'N')", mine)
 
         Dim list = Open(12)
         Dim visible = Grid(list).Columns.Cast(Of GridViewColumn)().Where(Function(c) c.IsVisible AndAlso TypeOf c IsNot GridViewCommandColumn).ToList()

@@ -608,7 +608,7 @@ checkende:
                 Dim Col As GridViewDataColumn = TryCast(column, GridViewDataColumn)
                 Col.IsVisible = False
                 For irows = 0 To words.length - 2
-                    If UCase(Col.Name) = UCase(words(irows)) Or UCase(Col.Name) = "KONTAKT-NR" Or UCase(words(irows)) = "IDENT-NR." Then
+                    If UCase(Col.Name) = UCase(words(irows)) Or UCase(Col.Name) = "KONTAKT-NR" Or UCase(Col.Name) = "IDENT-NR." Then
                         Col.IsVisible = True
                         If aliasnamen.length = words.length Then Col.HeaderText = aliasnamen(irows) 'sicherstellen, das auch alias dastehen
                         Exit For
