@@ -448,4 +448,21 @@ Public Class DonationCsvImportTests
         Assert.Equal(1L, Execute("SELECT COUNT(*) FROM Spenden WHERE KontaktID=(SELECT MAX(id) FROM Kontaktliste WHERE Name='Bankspender' AND Vorname='')"))
     End Sub
 
+    <Fact>
+    Public Sub Exports_overlapping_the_last_import_book_only_the_rows_after_it()
+        ' The web account was imported up to Hans's donation day, the bank account up to Nora's.
+        Execute("INSERT INTO Einrichtung (Name,Beschreibung,Status) VALUES ('Webimport-Test','Webspenden des Tests','aktiv')")
+        Dim institution = Convert.ToInt32(Execute("SELECT MAX(id) FROM Einrichtung WHERE Name='Webimport-Test'"))
+        Execute("INSERT INTO Lastimport (Konto,Last_Import) VALUES (@p0,'2024-03-18')", "Webkonto " & institution)
+        If _hospiceMade Then Execute("INSERT INTO Einrichtung (Name,Beschreibung,Status) VALUES ('Hospiz Dalrilin','Hospiz','aktiv')")
+        Execute("INSERT INTO Lastimport (Konto,Last_Import) VALUES (@p0,'2024-03-20')", BankKey)
+
+        Assert.Equal("Importergebnis: OK", Import("RaiseNow", "Webimport-Test", "RaiseNow.csv").Result)
+        Assert.Equal("Importergebnis: OK", Import("Deutsche Bank", "Hospiz Dalrilin", "DeutscheBank.csv").Result)
+
+        Assert.Equal({New Date(2024, 3, 20)}, Rows("SELECT Tag_der_Zuwendung FROM Spenden WHERE EinrichtungID=@p0", institution).Rows.Cast(Of DataRow)().Select(Function(r) CDate(r(0))))
+        Assert.Equal(1L, Execute("SELECT COUNT(*) FROM Spenden WHERE IBAN=@p0", BankIbans(0)))
+        Assert.Equal(0L, Execute("SELECT COUNT(*) FROM Spenden WHERE IBAN=@p0", BankIbans(1)))
+    End Sub
+
 End Class

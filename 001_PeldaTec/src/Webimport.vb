@@ -105,10 +105,11 @@ Public Class Webimport
                 Exit Sub
             End If
             EinrichtungsID0 = RadDropDownList3.SelectedValue
-            ' Only row 0's date is stored as the new Last_Import after the loop, so the duplicate
-            ' check holds only if row 0 carries the latest date in the file. With no preview
-            ' loaded, dt has no rows, Rows(0) throws and the Catch shows the exception.
+            ' Only row 0's date is stored as the new Last_Import after the loop, so it should carry
+            ' the latest date in the file. With no preview loaded, dt has no rows, Rows(0) throws
+            ' and the Catch shows the exception.
             LastimportDatum = Strings.Left(LTrim(dt.Rows(0)("Erstellt").ToString), 10)
+            Dim LetzterImport As String = Strings.Left(feldread("Lastimport", "Konto", "'" & EinrichtungsName0 & "'", "Last_Import"), 10)
 
             If Strings.Left(oDBClasses.feldreadMySQL("Lastimport", "Konto", "'" & EinrichtungsName0 & "'", "Last_Import"), 10) <> "" Then
                 ' index is still 0 here, so the first row's Erstellt date is tested. VB reads this
@@ -134,6 +135,8 @@ Public Class Webimport
                 ' ignores case and surrounding blanks.
                 If UCase(LTrim(RTrim(dt.Rows(index)("Status").ToString))) = "FAILED" Then Continue For
                 If UCase(LTrim(RTrim(dt.Rows(index)("Status").ToString))) = "PENDING" Then Continue For
+                ' Rows on or before the stored Last_Import were booked by an earlier import.
+                If LetzterImport <> "" AndAlso Not CDate(Strings.Left(LTrim(RTrim(dt.Rows(index)("Erstellt").ToString)), 10)) > CDate(LetzterImport) Then Continue For
 
                 Kommentar = ""
                 Spendendatum = Strings.Left(LTrim(RTrim(dt.Rows(index)("Erstellt").ToString)), 10)
@@ -881,6 +884,7 @@ Public Class Webimport
             ' while each donation gets its date from the Wert column. An empty preview makes
             ' Rows(0) throw into the Catch.
             LastimportDatum = Format(CDate(LTrim(RTrim(dt.Rows(0)("Buchungstag").ToString))), "yyyy-MM-dd")
+            Dim LetzterImport As String = Strings.Left(feldread("Lastimport", "Konto", "'" & Konto & "'", "Last_Import"), 10)
             If Strings.Left(oDBClasses.feldreadMySQL("Lastimport", "Konto", "'" & Konto & "'", "Last_Import"), 10) <> "" Then
                 ' This reads (first Buchungstag > stored date) = False, so the whole file is
                 ' rejected when its first booking day is not later than the last import.
@@ -893,6 +897,8 @@ Public Class Webimport
             End If
 
             For index = dt.Rows.Count() - 1 To 0 Step -1
+                ' Rows booked on or before the stored Last_Import came with an earlier import.
+                If LetzterImport <> "" AndAlso Not CDate(LTrim(RTrim(dt.Rows(index)("Buchungstag").ToString))) > CDate(LetzterImport) Then Continue For
                 sZahlungsfeld = LTrim(RTrim(dt.Rows(index)("Umsatzart").ToString))
                 Zahlungsmethode_ID = 0
                 ' In the condition below, And binds tighter than Or. "Gutschrift" and "berweisung"
