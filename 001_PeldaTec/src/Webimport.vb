@@ -111,13 +111,13 @@ Public Class Webimport
             LastimportDatum = Strings.Left(LTrim(dt.Rows(0)("Erstellt").ToString), 10)
             Dim LetzterImport As String = Strings.Left(feldread("Lastimport", "Konto", "'" & EinrichtungsName0 & "'", "Last_Import"), 10)
 
-            If Strings.Left(oDBClasses.feldreadMySQL("Lastimport", "Konto", "'" & EinrichtungsName0 & "'", "Last_Import"), 10) <> "" Then
+            If LetzterImport <> "" Then
                 ' index is still 0 here, so the first row's Erstellt date is tested. VB reads this
                 ' as (row date > stored date) = False. The import stops when that date is on or
                 ' before the stored Last_Import and runs only when it is later. CDate parses both
                 ' with the current culture.
-                If CDate(Strings.Left(LTrim(RTrim(dt.Rows(index)("Erstellt").ToString)), 10)) > CDate(Strings.Left(feldread("Lastimport", "Konto", "'" & EinrichtungsName0 & "'", "Last_Import"), 10)) = False Then
-                    RadTextBox2.Text = "Importergebnis: Daten für Webkonto " & RadDropDownList3.SelectedValue & " bereits importiert. Letztes Datum ist " & Strings.Left(feldread("Lastimport", "Konto", "'" & EinrichtungsName0 & "'", "Last_Import"), 10)
+                If CDate(Strings.Left(LTrim(RTrim(dt.Rows(index)("Erstellt").ToString)), 10)) > CDate(LetzterImport) = False Then
+                    RadTextBox2.Text = "Importergebnis: Daten für Webkonto " & RadDropDownList3.SelectedValue & " bereits importiert. Letztes Datum ist " & LetzterImport
                     RadTextBox2.Refresh()
                     Me.Cursor = Cursors.Default
                     Exit Sub
@@ -885,11 +885,11 @@ Public Class Webimport
             ' Rows(0) throw into the Catch.
             LastimportDatum = Format(CDate(LTrim(RTrim(dt.Rows(0)("Buchungstag").ToString))), "yyyy-MM-dd")
             Dim LetzterImport As String = Strings.Left(feldread("Lastimport", "Konto", "'" & Konto & "'", "Last_Import"), 10)
-            If Strings.Left(oDBClasses.feldreadMySQL("Lastimport", "Konto", "'" & Konto & "'", "Last_Import"), 10) <> "" Then
+            If LetzterImport <> "" Then
                 ' This reads (first Buchungstag > stored date) = False, so the whole file is
                 ' rejected when its first booking day is not later than the last import.
-                If CDate(LTrim(RTrim(dt.Rows(0)("Buchungstag").ToString))) > CDate(Strings.Left(feldread("Lastimport", "Konto", "'" & Konto & "'", "Last_Import"), 10)) = False Then
-                    RadTextBox2.Text = "Importergebnis: Daten für Bankkonto bereits über CSV- oder STA-Format importiert. Letztes Datum ist " & Strings.Left(feldread("Lastimport", "Konto", "'" & Konto & "'", "Last_Import"), 10)
+                If CDate(LTrim(RTrim(dt.Rows(0)("Buchungstag").ToString))) > CDate(LetzterImport) = False Then
+                    RadTextBox2.Text = "Importergebnis: Daten für Bankkonto bereits über CSV- oder STA-Format importiert. Letztes Datum ist " & LetzterImport
                     RadTextBox2.Refresh()
                     Me.Cursor = Cursors.Default
                     Exit Sub
