@@ -35,6 +35,14 @@ Public Class BankimportTests
     End Function
 
     ''' <summary>A donor with the bank account the statement names.</summary>
+    ''' <summary>An account number and two IBANs that no earlier run used.</summary>
+    Private Shared Sub NewNumbers(ByRef account As String, ByRef iban1 As String, ByRef iban2 As String)
+        Dim stamp = DateTime.UtcNow.Ticks.ToString(CultureInfo.InvariantCulture)
+        account = "7" & stamp.Substring(stamp.Length - 8)
+        iban1 = "DE02" & stamp.Substring(stamp.Length - 18)
+        iban2 = "DE89" & stamp.Substring(stamp.Length - 18, 17) & "1"
+    End Sub
+
     Private Shared Function NewDonor(con As MySqlConnection, first As String, last As String, iban As String) As Integer
         Execute(con, "INSERT INTO Kontaktliste (Anr_Titel,Vorname,Name,Status) VALUES ('',@p0,@p1,'aktiv')", first, last)
         Dim id = Convert.ToInt32(Execute(con, "SELECT LAST_INSERT_ID()"))
@@ -44,10 +52,8 @@ Public Class BankimportTests
 
     <Fact>
     Public Sub Statement_with_two_credit_transfers_becomes_two_donations()
-        Dim stamp = DateTime.UtcNow.Ticks.ToString(CultureInfo.InvariantCulture)
-        Dim account = "7" & stamp.Substring(stamp.Length - 8)
-        Dim iban1 = "DE02" & stamp.Substring(stamp.Length - 18)
-        Dim iban2 = "DE89" & stamp.Substring(stamp.Length - 18, 17) & "1"
+        Dim account, iban1, iban2 As String
+        NewNumbers(account, iban1, iban2)
         Dim institution, donor1, donor2 As Integer
         Using con = Connection()
             institution = NewInstitution(con, account)
@@ -111,9 +117,8 @@ Public Class BankimportTests
 
     <Fact>
     Public Sub Purpose_with_an_apostrophe_is_kept_in_the_donation()
-        Dim stamp = DateTime.UtcNow.Ticks.ToString(CultureInfo.InvariantCulture)
-        Dim account = "7" & stamp.Substring(stamp.Length - 8)
-        Dim iban = "DE02" & stamp.Substring(stamp.Length - 18)
+        Dim account, iban, unused As String
+        NewNumbers(account, iban, unused)
         Dim donor As Integer
         Using con = Connection()
             NewInstitution(con, account)
@@ -133,10 +138,8 @@ Public Class BankimportTests
 
     <Fact>
     Public Sub Failed_donation_insert_leaves_the_last_import_date_unset()
-        Dim stamp = DateTime.UtcNow.Ticks.ToString(CultureInfo.InvariantCulture)
-        Dim account = "7" & stamp.Substring(stamp.Length - 8)
-        Dim iban1 = "DE02" & stamp.Substring(stamp.Length - 18)
-        Dim iban2 = "DE89" & stamp.Substring(stamp.Length - 18, 17) & "1"
+        Dim account, iban1, iban2 As String
+        NewNumbers(account, iban1, iban2)
         Using con = Connection()
             NewInstitution(con, account)
             NewDonor(con, "Dora", "Bankimport", iban1)

@@ -43,6 +43,16 @@ Friend Module DatabaseTestUi
         Return DirectCast(owner.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(owner), Control)
     End Function
 
+    ''' <summary>Notes the connection settings of the ini file; the action gives them back.</summary>
+    Function KeepIni(db As PeldaTec.DBClasses) As Action
+        Dim before = {"Servername", "Port", "DBPeldaTecName", "PWRenverelMgtuser", "Programmversion"}.ToDictionary(Function(k) k, Function(k) db.IniRead("Konfiguration", k))
+        Return Sub()
+                   For Each k In before.Keys.ToList()
+                       db.IniWrite("Konfiguration", k, before(k))
+                   Next
+               End Sub
+    End Function
+
     ''' <summary>„Datenbank initialisieren" of the settings window as the server's administrator; gives the
     ''' texts of the dialogs it showed.</summary>
     Function InitialiseDatabase(settings As Object, server As String, port As String, database As String, password As String) As List(Of String)
@@ -254,8 +264,7 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub Datenbank_initialisieren_under_another_name_builds_the_views_on_that_databases_tables()
-        Dim keys = {"Servername", "Port", "DBPeldaTecName", "PWRenverelMgtuser", "Programmversion"}
-        Dim before = keys.ToDictionary(Function(k) k, Function(k) _db.IniRead("Konfiguration", k))
+        Dim restoreIni = DatabaseTestUi.KeepIni(_db)
         Dim login = DatabaseTestUi.DefaultForm("LoginForm1")
         Dim other = "PELDATEC_ZWEI"
         ' A contact that only the first database holds.
@@ -274,9 +283,7 @@ Public Class DatabaseTests
             Assert.Equal(table.Rows.Count, listed.Count)
             Assert.DoesNotContain(listed, Function(n) n.Contains(only))
         Finally
-            For Each k In keys
-                _db.IniWrite("Konfiguration", k, before(k))
-            Next
+            restoreIni()
             _db.ExecSQLSQLMySql("DELETE FROM Kontaktliste WHERE Name='" & only & "'")
             _db.ExecSQLSQLMySql("DROP DATABASE IF EXISTS " & other)
         End Try
@@ -284,8 +291,7 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub Datenbank_initialisieren_with_an_empty_app_password_makes_the_account_with_the_default_password()
-        Dim keys = {"Servername", "Port", "DBPeldaTecName", "PWRenverelMgtuser", "Programmversion"}
-        Dim before = keys.ToDictionary(Function(k) k, Function(k) _db.IniRead("Konfiguration", k))
+        Dim restoreIni = DatabaseTestUi.KeepIni(_db)
         Dim login = DatabaseTestUi.DefaultForm("LoginForm1")
         Dim other = "PELDATEC_DREI"
         Dim settings As New PeldaTec.Einstellungen()
@@ -299,9 +305,7 @@ Public Class DatabaseTests
                 connection.Open()
             End Using
         Finally
-            For Each k In keys
-                _db.IniWrite("Konfiguration", k, before(k))
-            Next
+            restoreIni()
             settings.ExecSQLSQLMySql_NewDB("DROP DATABASE IF EXISTS " & other, "root", "peldatec", "mysql")
             ' The new account has rights on the new database only: it gets them back on PELDATEC.
             settings.ExecSQLSQLMySql_NewDB("GRANT ALL PRIVILEGES ON " & login.DBPeldaTecName & ".* TO 'BDPMGTUSER'", "root", "peldatec", "mysql")

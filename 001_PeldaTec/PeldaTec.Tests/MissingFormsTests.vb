@@ -169,8 +169,7 @@ Public Class MissingFormsTests
 
     <Fact>
     Public Sub The_ini_password_the_settings_dialog_writes_is_the_one_it_shows_again()
-        Dim keys = {"Servername", "Port", "DBPeldaTecName", "PWRenverelMgtuser", "Programmversion"}
-        Dim before = keys.ToDictionary(Function(k) k, Function(k) _db.IniRead("Konfiguration", k))
+        Dim restoreIni = DatabaseTestUi.KeepIni(_db)
         Dim password = "Test$" & Guid.NewGuid().ToString("N").Substring(0, 8) & "#"
         Try
             Dim written As New PeldaTec.Einstellungen()
@@ -184,9 +183,7 @@ Public Class MissingFormsTests
             DatabaseTestUi.WithDialogsClosed(Sub() DatabaseTestUi.Invoke(shown, "Einstellungen_Load", Nothing, EventArgs.Empty))
             Assert.Equal(password, DatabaseTestUi.Part(shown, "PWRenverelMgtuser").Text)
         Finally
-            For Each k In keys
-                _db.IniWrite("Konfiguration", k, before(k))
-            Next
+            restoreIni()
         End Try
     End Sub
 
